@@ -1,0 +1,65 @@
+Partial Class AssignmentList
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SU As System.Windows.Forms.TextBox
+    Friend WithEvents RU As System.Windows.Forms.TextBox
+    Friend WithEvents TS4label As System.Windows.Forms.TextBox
+    Friend WithEvents DPSC As System.Windows.Forms.TextBox
+    Friend WithEvents PSC As System.Windows.Forms.TextBox
+    Friend WithEvents TS3label As System.Windows.Forms.TextBox
+    Friend WithEvents TS2label As System.Windows.Forms.TextBox
+    Friend WithEvents pList3 As System.Windows.Forms.ComboBox
+    Friend WithEvents pList4 As System.Windows.Forms.ComboBox
+    Friend WithEvents pList5 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents SB2label As System.Windows.Forms.TextBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents SB1label As System.Windows.Forms.TextBox
+    Friend WithEvents SB2FU As System.Windows.Forms.TextBox
+    Friend WithEvents SB2MU As System.Windows.Forms.TextBox
+    Friend WithEvents SB2COM As System.Windows.Forms.TextBox
+    Friend WithEvents SB2DIR As System.Windows.Forms.TextBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents SB1GU As System.Windows.Forms.TextBox
+    Friend WithEvents SB1FU As System.Windows.Forms.TextBox
+    Friend WithEvents SB1SU As System.Windows.Forms.TextBox
+    Friend WithEvents SB1DIR As System.Windows.Forms.TextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents DLSC As System.Windows.Forms.TextBox
+    Friend WithEvents LSC As System.Windows.Forms.TextBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents OPB1label As System.Windows.Forms.TextBox
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents OBD1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents DOSC As System.Windows.Forms.TextBox
+    Friend WithEvents OSC As System.Windows.Forms.TextBox
+    Friend WithEvents AODB2 As System.Windows.Forms.TextBox
+    Friend WithEvents AODB2label As System.Windows.Forms.TextBox
+    Friend WithEvents AOBD1 As System.Windows.Forms.TextBox
+    Friend WithEvents AOBD1label As System.Windows.Forms.TextBox
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents AOBD As System.Windows.Forms.TextBox
+    Friend WithEvents DG15 As System.Windows.Forms.TextBox
+    Friend WithEvents DG15label As System.Windows.Forms.TextBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents DG14 As System.Windows.Forms.TextBox
+    Friend WithEvents DG14label As System.Windows.Forms.TextBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents DG13 As System.Windows.Forms.TextBox
+
+End Class
