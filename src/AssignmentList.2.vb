@@ -183,7 +183,7 @@ Partial Public Class AssignmentList
         Catch ex As Exception
 
         End Try
-        DateAdd(DateInterval.Hour, perOffset, currentOperiod)
+        DateAdd(DateInterval.Hour, perOffset, CDate(currentOperiod))
         Dim members As New Hashtable
 
         I = SQLquery("SELECT name, capid FROM ICS211 WHERE incidentDate='" & MYSQLdate(Incident_Date) & "' AND incident='" & fixTic(myMissionName) & "' GROUP BY name, capid ORDER by name")
@@ -203,7 +203,7 @@ Partial Public Class AssignmentList
                 End Try
             Next
         End If
-        FillFacilities()
+        FillFacilities(ICPname)
         ' Setting the index to -1 first makes the change back to 2 raise SelectedIndexChanged.
         ' Setting it to 2 again while it is already 2 would raise no event.
         PeriodSelector.SelectedIndex = -1

@@ -16,6 +16,14 @@ Module Module1
     Public eMsg As String = ""
     Public LogTime As String = Now.ToFileTime                                   ' temporarily referece this as a global - can be used to retrieve the transaction
     Public WMIRSmode As Boolean = False
+    ''' <summary>
+    ''' The database connection, from the settings (section Database: Server, Database, User,
+    ''' Password); unset, it is the wing_info database on this machine.
+    ''' </summary>
+    Private Function DatabaseConnection() As String
+        Return "server=" & r.GetSetting("ICS Toolbox", "Database", "Server", "localhost") & ";database=" & r.GetSetting("ICS Toolbox", "Database", "Database", "wing_info") &
+            ";uid=" & r.GetSetting("ICS Toolbox", "Database", "User", "toolbox") & ";pwd=" & r.GetSetting("ICS Toolbox", "Database", "Password", "toolbox")
+    End Function
     Public Function SQLquery(ByVal sqlString As String) As DataSet
         '
         ' Queries the toolbox SQL database with sqlStr and returns the results in a dataset
@@ -28,7 +36,7 @@ Module Module1
         Dim myDataAdapter As MySql.Data.MySqlClient.MySqlDataAdapter
         '
         Dim dataSet As New DataSet()
-        Dim connectionString As String = "server=203.0.113.10;database=wing_info;uid=YOUR_DB_USER;pwd=YOUR_DB_PASSWORD"
+        Dim connectionString As String = DatabaseConnection()
         Dim sql As String = sqlString
         Dim tableName As String
         Dim i1 As Integer
@@ -66,7 +74,7 @@ Module Module1
         '   Returns 1 of execution is successful, -1 if not
         '
         SQLexecute = 1
-        Dim conStr As String = "server=203.0.113.10;database=wing_info;uid=YOUR_DB_USER;pwd=YOUR_DB_PASSWORD"
+        Dim conStr As String = DatabaseConnection()
         Dim myConnection As New MySql.Data.MySqlClient.MySqlConnection(conStr)
         Dim myCommand As New MySql.Data.MySqlClient.MySqlCommand(sqlstring, myConnection)
         Try

@@ -622,12 +622,5 @@ Partial Public Class SituationUnitManager
 
     End Sub
 
-    ''' <summary>
-    ''' Escapes a value for use inside a single-quoted MySQL literal. Values must still be wrapped
-    ''' in quotes by the caller.
-    ''' </summary>
-    Private Shared Function SqlText(ByVal value As String) As String
-        Return Global.MySql.Data.MySqlClient.MySqlHelper.EscapeString(value)
-    End Function
 
 End Class

@@ -695,6 +695,10 @@ Partial Public Class SituationUnitManager
 
     End Sub
 
+    ''' <summary>
+    ''' Escapes a value for use inside a single-quoted MySQL literal. Values must still be wrapped
+    ''' in quotes by the caller.
+    ''' </summary>
     Private Shared Function sqlText(ByVal value As String) As String
         Return MySqlHelper.EscapeString(If(value, ""))
     End Function

@@ -122,7 +122,7 @@ Partial Module SystemCommon1
         roundmins = Int(mins / 5)
         If mins Mod 5 > 2 Then roundmins = roundmins + 1
         totmins = hrs + roundmins * 5
-        WMIRStime = DateAdd(DateInterval.Minute, totmins, DateSerial(Year(WMIRStime), Month(WMIRStime), Day(WMIRStime)))
+        WMIRStime = DateAdd(DateInterval.Minute, totmins, DateSerial(Year(WMIRStime), Month(WMIRStime), DateAndTime.Day(WMIRStime)))
     End Function
     Function time2five(timeString As String) As hoursMinutes
         Dim HM As hoursMinutes

@@ -26,7 +26,7 @@ Partial Module SystemCommon1
         workingPeriod = opsPeriod
         ' Rows are stored under the period shifted by ICPoffset hours, so 08:00 with an offset of
         ' -5 matches eventtime 03:00.
-        dt = DateAdd(DateInterval.Hour, ICPoffset, opsPeriod)
+        dt = DateAdd(DateInterval.Hour, ICPoffset, CDate(opsPeriod))
 
         parms.Clear()
         parms.Add("IncidentName", myMissionName & "  (" & facility & ")")
@@ -184,7 +184,7 @@ Partial Module SystemCommon1
                     stamper = New PdfStamper(reader, fsOutput)
                     Overlay = stamper.GetOverContent(1)
 
-                    gimage = iTextSharp.text.Image.GetInstance(MyImage, System.Drawing.Imaging.ImageFormat.Jpeg)
+                    gimage = iTextSharp.text.Image.GetInstance(ImageBytes(MyImage, System.Drawing.Imaging.ImageFormat.Jpeg))
                     gimage.SetAbsolutePosition(xpos, yPos)
                     gimage.ScaleAbsoluteHeight(y)
                     gimage.ScaleAbsoluteWidth(x)
@@ -212,7 +212,7 @@ Partial Module SystemCommon1
                 Dim stamper = New PdfStamper(reader, fsOutput)
                 Dim Overlay As Object = stamper.GetOverContent(1)
 
-                Dim gimage = iTextSharp.text.Image.GetInstance(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
+                Dim gimage = iTextSharp.text.Image.GetInstance(ImageBytes(ms, System.Drawing.Imaging.ImageFormat.Jpeg))
 
                 ' scale is height over width. The fit box is 500 wide and 285 tall. A 400x400
                 ' image gives scale 1, is sized 285x285 and shifted (500-285)/2 = 107.5 right.

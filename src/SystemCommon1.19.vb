@@ -132,7 +132,6 @@ Partial Module SystemCommon1
 
     End Function
 
-    Private Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
     Function GARSGrid(ByVal longitude As Double, ByVal latitude As Double) As String
         GARSGrid = ""
         Dim x As Integer

@@ -356,7 +356,7 @@ Partial Module SystemCommon1
                 ' The tracking number is the wing ID, "A", the day of month without padding, a
                 ' dash and the sortie. For example, day 7 and sortie 3 give the wing ID followed
                 ' by A7-3.
-                control1 = control1 & "<TD valign=top align=center><FONT size=2>" & WingID & "A" & Day(CDate(row("incidentDate"))) & "-" & row("sortie") & "</FONT></TD>"
+                control1 = control1 & "<TD valign=top align=center><FONT size=2>" & WingID & "A" & DateAndTime.Day(CDate(row("incidentDate"))) & "-" & row("sortie") & "</FONT></TD>"
                 control1 = control1 & "<TD valign=top><FONT size=2>" & Format(row("incidentDate"), "MM/dd/yy") & "</FONT></TD>"
                 control1 = control1 & "<TD valign=top><FONT size=2>" & sortieType & "</FONT></TD>"
 
@@ -800,7 +800,7 @@ Partial Module SystemCommon1
                 control1 = control1 & "<TD align=center valign=center>" & rows & "</TD>"
                 rows = rows + 1
                 ' Same pattern as the aircraft tracking number, with "V" in place of "A".
-                control1 = control1 & "<TD valign=top align=center>" & WingID & "V" & Day(CDate(row("incidentDate"))) & "-" & row("sortie") & "</TD>"
+                control1 = control1 & "<TD valign=top align=center>" & WingID & "V" & DateAndTime.Day(CDate(row("incidentDate"))) & "-" & row("sortie") & "</TD>"
                 control1 = control1 & "<TD valign=top>" & Format(row("incidentDate"), "MM/dd/yy") & "</TD>"
                 control1 = control1 & "<TD valign=top>" & sortieType & "</TD>"
 

@@ -273,7 +273,9 @@ Partial Module SystemCommon1
 
                         reader = New iTextSharp.text.pdf.PdfReader(PDF)
 
-                        copy.AddDocument(reader)
+                        For p As Integer = 1 To reader.NumberOfPages
+                            copy.AddPage(copy.GetImportedPage(reader, p))
+                        Next
                         reader.Close()
 
                     Next

@@ -86,7 +86,7 @@ Partial Module SystemCommon1
         ' The date is parsed and reformatted with the current culture, so a caller can pass any
         ' form CDate accepts.
         iDate = Format(CDate(iDate), "MM/dd/yyyy HH:mm")
-        endDate = DateAdd(DateInterval.Day, opPeriodHours, iDate)
+        endDate = DateAdd(DateInterval.Day, opPeriodHours, CDate(iDate))
         Dim tempOutputFile As String
         Dim filefillin As FillinForm
         Dim pdfFileNames() As String

@@ -21,7 +21,7 @@ Public Class TaskBuilder
 
         Dim rsTemp As DataSet = SQLquery("SELECT incident FROM IncidentComplex WHERE name='" & fixTic(myMissionName) & "' order by incident")
         If Not dataEOF(rsTemp) Then
-            For Each r In rsTemp.Tables(0).Rows
+            For Each r As DataRow In rsTemp.Tables(0).Rows
                 MissionNumber.Items.Add(UCase(r("incident")))
             Next
         End If
@@ -29,7 +29,7 @@ Public Class TaskBuilder
         If MissionNumber.Items.Count = 1 Then MissionNumber.SelectedIndex = 0
         rsTemp = SQLquery("SELECT pgroup FROM TaskRequests GROUP BY pgroup")
         If Not dataEOF(rsTemp) Then
-            For Each r In rsTemp.Tables(0).Rows
+            For Each r As DataRow In rsTemp.Tables(0).Rows
                 MissionNumber.Items.Add("[Archive] - " & UCase(r("pgroup").ToString))
             Next
         End If
@@ -1429,7 +1429,7 @@ Public Class TaskBuilder
             rst = SQLquery("SELECT shortname FROM TaskRequests WHERE pgroup='" & fixTic(newIncident) & "'")
             ' archive 
             If Not dataEOF(rst) Then
-                For Each r In rst.Tables(0).Rows
+                For Each r As DataRow In rst.Tables(0).Rows
                     shortName.Items.Add(r("shortname"))
                 Next
             End If

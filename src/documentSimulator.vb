@@ -108,7 +108,7 @@ Public Class documentSimulator
         ' instead of adding another ten.
         SQLexecute("DELETE FROM ICS211 WHERE incidentDate='" & MYSQLdate(Incident_Date) & "'")
 
-        For r = 0 To 9
+        For r As Integer = 0 To 9
 
             Dim fieldList = "incidentDate"
             Dim valueList = "'" & MYSQLdate(Incident_Date) & "'"
@@ -407,24 +407,24 @@ Public Class documentSimulator
 
         ' Int on the box text throws if it is not numeric. In these first four checks that ends
         ' the handler, and the later forms are not checked on this tick.
-        If DateAdd(DateInterval.Second, Int(ICS211Delay.Text), BaseTime.Text) < Now And ICS211Delay.BackColor <> Color.Green Then
+        If DateAdd(DateInterval.Second, Int(ICS211Delay.Text), CDate(BaseTime.Text)) < Now And ICS211Delay.BackColor <> Color.Green Then
             createICS211()
             ICS211Delay.BackColor = Color.Green
         End If
 
 
-        If DateAdd(DateInterval.Second, Int(ICS202Delay.Text), BaseTime.Text) < Now And ICS202Delay.BackColor <> Color.Green Then
+        If DateAdd(DateInterval.Second, Int(ICS202Delay.Text), CDate(BaseTime.Text)) < Now And ICS202Delay.BackColor <> Color.Green Then
             createICS202()
             ICS202Delay.BackColor = Color.Green
         End If
 
-        If DateAdd(DateInterval.Second, Int(ICS203Delay.Text), BaseTime.Text) < Now And ICS203Delay.BackColor <> Color.Green Then
+        If DateAdd(DateInterval.Second, Int(ICS203Delay.Text), CDate(BaseTime.Text)) < Now And ICS203Delay.BackColor <> Color.Green Then
             createICS203()
             ICS203Delay.BackColor = Color.Green
         End If
 
 
-        If DateAdd(DateInterval.Second, Int(ICS205Delay.Text), BaseTime.Text) < Now And ICS205Delay.BackColor <> Color.Green Then
+        If DateAdd(DateInterval.Second, Int(ICS205Delay.Text), CDate(BaseTime.Text)) < Now And ICS205Delay.BackColor <> Color.Green Then
             createICS205()
             ICS205Delay.BackColor = Color.Green
         End If
@@ -432,7 +432,7 @@ Public Class documentSimulator
         ' An error here is swallowed before the box turns green, so this form is tried again on
         ' the next tick.
         Try
-            If DateAdd(DateInterval.Second, Int(ICS206Delay.Text), BaseTime.Text) < Now And ICS206Delay.BackColor <> Color.Green Then
+            If DateAdd(DateInterval.Second, Int(ICS206Delay.Text), CDate(BaseTime.Text)) < Now And ICS206Delay.BackColor <> Color.Green Then
                 createICS206()
                 ICS206Delay.BackColor = Color.Green
             End If
@@ -441,7 +441,7 @@ Public Class documentSimulator
         End Try
 
         Try
-            If DateAdd(DateInterval.Second, Int(ICS208Delay.Text), BaseTime.Text) < Now And ICS208Delay.BackColor <> Color.Green Then
+            If DateAdd(DateInterval.Second, Int(ICS208Delay.Text), CDate(BaseTime.Text)) < Now And ICS208Delay.BackColor <> Color.Green Then
                 createICS208()
                 ICS208Delay.BackColor = Color.Green
             End If

@@ -1,0 +1,4 @@
+Partial Public Class TaskingObjects
+    Private Sub fillGrid()
+    End Sub
+End Class

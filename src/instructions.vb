@@ -1,0 +1,3 @@
+Public Class instructions
+
+End Class

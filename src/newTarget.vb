@@ -1,0 +1,3 @@
+Public Class newTarget
+
+End Class

@@ -1,0 +1,3 @@
+Public Class waitForm
+
+End Class
