@@ -30,6 +30,113 @@ Partial Module SystemCommon1
         End Using
     End Function
 
+    ''' <summary>
+    ''' Makes the named mission of the database the current one: the globals that the windows read
+    ''' are set from its rows in IncidentComplex, and the name is kept in the settings.
+    ''' </summary>
+    Public Sub OpenMission(ByVal missionName As String)
+        myMissionName = missionName
+        incident_Numbers.Clear()
+        Dim ds As DataSet = SQLquery("SELECT incident FROM IncidentComplex WHERE name='" & fixTic(missionName) & "' ORDER BY incident")
+        If Not dataEOF(ds) Then
+            For Each row As DataRow In ds.Tables(0).Rows
+                incident_Numbers.Add(fixNull(row("incident")))
+            Next
+        End If
+        incident_Number = If(incident_Numbers.Count > 0, incident_Numbers(0), "")
+        user_name = ownerName
+        r.SaveSetting("Settings", "Initial", "missionName", missionName)
+    End Sub
+
     Public Sub buildSituationFiles(ByVal filter As String)
+    End Sub
+
+    ''' <summary>
+    ''' Fills an operational-period list with the recent periods of the incident and the periods
+    ''' of its archived ICS 201 forms, each as "MM/dd/yy HH:mm to MM/dd/yy HH:mm".
+    ''' </summary>
+    Public Sub FillPeriodSelector(ByVal PeriodSelector As ComboBox)
+        Dim testSQL As DataSet
+        Dim testRow As DataRow
+        Dim IAP As Integer = 0
+        ' Periods are built only when the incident date is valid. Otherwise PeriodSelector keeps
+        ' its designer items.
+        If IsDate(Incident_Date) Then
+            ' set up the operational periods.
+            Dim MyDateRange() As IAP.OpsPeriodDef
+            Dim thistime As Date
+            ' This is the end of the first period; the loop below builds periods up to one period
+            ' past it.
+            thistime = DateAdd(DateInterval.Hour, opPeriodHours, Incident_Date)
+
+            Dim RecDate As Date = Incident_Date
+            ' Periods start at the incident date and step by opPeriodHours until they pass one
+            ' period beyond it. With 12 hours this builds two periods, 0–12 and 12–24, so IAP ends
+            ' at 2.
+            While RecDate <= thistime
+                IAP = IAP + 1
+                ' The upper bound is IAP, so the array always has one unused element at the end.
+                ' Only indexes 0 to IAP-1 are filled and read.
+                ReDim Preserve MyDateRange(IAP)
+                MyDateRange(IAP - 1).OpsPeriod = IAP
+                MyDateRange(IAP - 1).StartTime = RecDate
+                RecDate = DateAdd(DateInterval.Hour, opPeriodHours, RecDate)
+                MyDateRange(IAP - 1).EndTime = RecDate
+                ' this is so we catch cases where a user is setting a pio for multiple days.
+                If RecDate > DateAdd(DateInterval.Day, 2, thistime) Then Exit While
+            End While
+            PeriodSelector.Items.Clear()
+
+            ' This adds the newest period first, then up to two older ones. With fewer than three
+            ' periods the index goes below zero, and the catch stops the adding while keeping the
+            ' entries already added. With 12-hour periods that leaves two entries.
+            Try
+                Dim temp As String
+                ' The "MM/dd/yy HH:mm" start time is exactly 14 characters, which is what
+                ' Mid(PeriodSelector.Text, 1, 14) reads back in the checkbox handlers. Changing
+                ' this format breaks those CDate calls.
+                temp = Format(MyDateRange(IAP - 1).StartTime, "MM/dd/yy HH:mm") & " to " & Format(MyDateRange(IAP - 1).EndTime, "MM/dd/yy HH:mm")
+                PeriodSelector.Items.Add(temp)
+                temp = Format(MyDateRange(IAP - 2).StartTime, "MM/dd/yy HH:mm") & " to " & Format(MyDateRange(IAP - 2).EndTime, "MM/dd/yy HH:mm")
+                PeriodSelector.Items.Add(temp)
+                temp = Format(MyDateRange(IAP - 3).StartTime, "MM/dd/yy HH:mm") & " to " & Format(MyDateRange(IAP - 3).EndTime, "MM/dd/yy HH:mm")
+                PeriodSelector.Items.Add(temp)
+            Catch ex As Exception
+            End Try
+
+            ' Results come newest first, so periods found from the archive are added in that order
+            ' after the recent ones.
+            testSQL = SQLquery("SELECT eventTime FROM ICS201 WHERE incident='" & fixTic(myMissionName) & "' GROUP BY eventtime ORDER BY eventtime DESC")
+            If Not dataEOF(testSQL) Then
+                For Each testRow In testSQL.Tables(0).Rows
+                    Dim PIONum As Integer = -1
+                    For thisnum As Integer = 0 To IAP - 1
+                        ' Each archived 201 time is matched with the start inclusive and the end
+                        ' exclusive. A time outside every built period leaves PIONum at -1 and is
+                        ' skipped.
+                        If CDate(testRow("eventTime")) >= MyDateRange(thisnum).StartTime And CDate(testRow("eventTime")) < MyDateRange(thisnum).EndTime Then
+                            PIONum = thisnum
+                            Exit For
+                        End If
+                    Next
+
+                    ' found it store the required info.
+                    If PIONum > -1 Then
+                        Dim temp As String = Format(MyDateRange(PIONum).StartTime, "MM/dd/yy HH:mm") & " to " & Format(MyDateRange(PIONum).EndTime, "MM/dd/yy HH:mm")
+                        ' but add it only if the op period isn't already in the combobox
+                        PIONum = -1
+                        ' This compares the display text, so a period already listed from the
+                        ' recent ones is not added twice. Only whether a match exists matters, not
+                        ' which index.
+                        For thisnum As Integer = 0 To PeriodSelector.Items.Count - 1
+                            If PeriodSelector.Items(thisnum) = temp Then PIONum = thisnum
+                        Next
+                        If PIONum = -1 Then
+                            PeriodSelector.Items.Add(temp)
+                        End If
+                    End If
+                Next
+            End If
+        End If
     End Sub
 End Module

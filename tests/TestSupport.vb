@@ -43,3 +43,27 @@ Public Class DialogWatcher
         timer.Dispose()
     End Sub
 End Class
+
+''' <summary>
+''' Test helpers that reach the program as its windows do.
+''' </summary>
+Public Module TestSupport
+    ''' <summary>Calls a (private) method of the program, such as an event handler, by name.</summary>
+    Public Function CallPrivate(target As Object, methodName As String, ParamArray args() As Object) As Object
+        Dim m = target.GetType.GetMethod(methodName, BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase)
+        Return m.Invoke(target, If(args.Length = 0 AndAlso m.GetParameters.Length = 2, New Object() {Nothing, EventArgs.Empty}, args))
+    End Function
+
+    ''' <summary>
+    ''' Stores a mission with the given incidents in IncidentComplex and opens it as the main
+    ''' window does; returns the mission's name, unique to this call.
+    ''' </summary>
+    Public Function NewMission(ParamArray incidents() As String) As String
+        Dim name As String = "Test mission " & Guid.NewGuid.ToString("N").Substring(0, 8)
+        For Each incident In incidents
+            SQLexecute("INSERT INTO IncidentComplex (incident, name) VALUES ('" & incident & "', '" & name & "')")
+        Next
+        OpenMission(name)
+        Return name
+    End Function
+End Module
