@@ -57,6 +57,7 @@ Public Class ICS201
     Private Sub ICS201_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         PreparedBy.Text = user_name
         PreparedDate.Text = Now().ToUniversalTime.ToShortDateString
+        FillPeriodSelector(PeriodSelector)
         Dim eventDate As String = ""
         Dim eventPeriod As Integer
         Dim ds As DataSet = SQLquery("SELECT eventTime FROM ICS201 WHERE incident='" & fixTic(stripIncident(incident_Number)) & "' GROUP BY eventtime ORDER BY eventtime DESC")
@@ -217,7 +218,7 @@ Public Class ICS201
     End Sub
 
     Private Sub ICS201_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        Dim key As String = Mid(PeriodSelector.Text, 1, 16)
+        Dim key As String = Mid(PeriodSelector.Text, 1, 14)
         lastValue = ""
         PreparedBy_LostFocus(PreparedBy, Nothing)
         Try
@@ -293,7 +294,7 @@ Public Class ICS201
 
     Private Sub PeriodSelector_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PeriodSelector.SelectedIndexChanged
         clearForm()
-        Dim tempDate As Date = Mid(PeriodSelector.Text, 1, 16)
+        Dim tempDate As Date = Mid(PeriodSelector.Text, 1, 14)
         Dim eTime As Date = DateAdd(DateInterval.Hour, ICPoffset, tempDate)
         thisEventTime = eTime
         Dim k As Integer = InStr(PeriodSelector.Text, " to ")
@@ -381,7 +382,7 @@ Public Class ICS201
                         SQLexecute(queryString)
                     Else
                         queryString = "INSERT INTO ICS201 (fid,Incident, facility, EventTime, Wing, type, Value1) " & _
-                            "VALUES ('" & Now().ToFileTimeUtc.ToString & "', '" & fixTic(myMissionName) & "', '" & fixTic(ICPname.Text) & " ', '" & MYSQLdate(thisEventTime) & "', '" & Trim(WingID) & "', '" & objName & "', '" & fixTic(sender.text) & "')"
+                            "VALUES ('" & Now().ToFileTimeUtc.ToString & "', '" & fixTic(myMissionName) & "', '" & fixTic(ICPname.Text) & "', '" & MYSQLdate(thisEventTime) & "', '" & Trim(WingID) & "', '" & objName & "', '" & fixTic(sender.text) & "')"
                         SQLexecute(queryString)
                     End If
                 End If
@@ -456,7 +457,7 @@ Public Class ICS201
     Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
         lastValue = ""
         PreparedBy_LostFocus(PreparedBy, Nothing)
-        Dim key As String = Mid(PeriodSelector.Text, 1, 16)
+        Dim key As String = Mid(PeriodSelector.Text, 1, 14)
         printICS201(ICPname.Text, key, True)
     End Sub
 

@@ -9,6 +9,7 @@ Public Class ICS202
     Private Sub ICS202_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         PreparedBy.Text = user_name
         PreparedDate.Text = Now.ToShortDateString
+        FillPeriodSelector(PeriodSelector)
         ICS202Clear()
 
         id.Text = "0"
@@ -24,7 +25,7 @@ Public Class ICS202
     ''' <param name="e"></param>
     Private Sub PeriodSelector_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles PeriodSelector.SelectedIndexChanged
         ICS202Clear()
-        Dim stime As Date = CDate(Mid(PeriodSelector.Text, 1, 16))
+        Dim stime As Date = CDate(Mid(PeriodSelector.Text, 1, 14))
         thisEventTime = DateAdd(DateInterval.Hour, ICPoffset, stime)
         Dim x As Integer = InStr(PeriodSelector.Text, " to ")
         If x > 0 Then
@@ -165,7 +166,7 @@ Public Class ICS202
             End If
 
             If resultSAF <> "" Then
-                values &= ", safety='" & fixTic(resultSAF) & "'"
+                values &= ", safety='" & fixTic(FixXML(resultSAF)) & "'"
             Else
                 values &= ", safety=NULL"
             End If
@@ -213,7 +214,7 @@ Public Class ICS202
             comm = "INSERT INTO ICS202 (" & em & ") VALUES (" & start & ")"
         End If
         SQLexecute(comm)
-        ICS202PDF(ICPname.Text, myMissionName, Incident_Date, False)
+        ICS202PDF(ICPname.Text, myMissionName, thisEventTime, False)
         ICS202Enter.Enabled = False
         MenuItem4.Enabled = True
     End Sub
@@ -261,7 +262,7 @@ Public Class ICS202
 
     Private Sub MenuItem2_Click(sender As System.Object, e As System.EventArgs) Handles MenuItem2.Click
         Dim startTime As String = incident_Numbers(0)
-        SQLexecute("delete FROM ICS202 WHERE id=" & id.Text)
+        SQLexecute("delete FROM ICS202 WHERE fid='" & id.Text & "'")
         ICS202Clear()
         id.Text = "0"
         MenuItem4.Enabled = False

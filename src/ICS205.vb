@@ -120,6 +120,7 @@ Public Class ICS205
         ICS205incident.Items.Add(myMissionName)
         ICS205incident.SelectedIndex = 0
         FillFacilities()
+        FillPeriodSelector(PeriodSelector)
 
         Dim data = SQLquery("SELECT designator, remarks FROM WingDesignators WHERE wing='" & Trim(WingID) & "' order by sequence, designator")
         Dim row As DataRow
@@ -310,11 +311,12 @@ Public Class ICS205
         Dim command3 As String
         Dim x As Integer
         Dim data As DataSet
-        Dim startTime = DateAdd("h", ICPoffset, CDate(Mid$(PeriodSelector.Text, 1, 16)))
+        Dim startTime = DateAdd("h", ICPoffset, CDate(Mid$(PeriodSelector.Text, 1, 14)))
         Dim endTime = DateAdd("n", opPeriodHours * 60 - 1, startTime)
         data = SQLquery("SELECT fid FROM ICS205 WHERE incidentDate='" & MYSQLdate(startTime) & "' AND incident='" & fixTic(myMissionName) & "' AND facility='" & fixTic(Facility.Text) & "'")
 
         If Not dataEOF(data) Then
+            id.Text = data.Tables(0).Rows(0)("fid")
             command3 = "periodstart='" & MYSQLdate(startTime) & "'"
             command3 = command3 & ", periodend='" & MYSQLdate(endTime) & "'"
             If Facility.Text <> "" Then command3 = command3 & ", facility='" & fixTic(Facility.Text) & "'"
@@ -410,21 +412,21 @@ Public Class ICS205
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", geoAreaRow"
-                    If Zone1.Text <> "" Then
+                    If GeoAreaRow1.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(GeoAreaRow1.Text) & "'"
                         ok = True
                     Else
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", AssignmentRow"
-                    If Zone1.Text <> "" Then
+                    If AssignmentRow1.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(AssignmentRow1.Text) & "'"
                         ok = True
                     Else
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", mode"
-                    If Zone1.Text <> "" Then
+                    If Mode1.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(Mode1.Text) & "'"
                         ok = True
                     Else
@@ -467,21 +469,21 @@ Public Class ICS205
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", geoAreaRow"
-                    If Zone2.Text <> "" Then
+                    If GeoAreaRow2.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(GeoAreaRow2.Text) & "'"
                         ok = True
                     Else
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", AssignmentRow"
-                    If Zone2.Text <> "" Then
+                    If AssignmentRow2.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(AssignmentRow2.Text) & "'"
                         ok = True
                     Else
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", mode"
-                    If Zone2.Text <> "" Then
+                    If Mode2.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(Mode2.Text) & "'"
                         ok = True
                     Else
@@ -524,21 +526,21 @@ Public Class ICS205
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", geoAreaRow"
-                    If Zone3.Text <> "" Then
+                    If GeoAreaRow3.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(GeoAreaRow3.Text) & "'"
                         ok = True
                     Else
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", AssignmentRow"
-                    If Zone3.Text <> "" Then
+                    If AssignmentRow3.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(AssignmentRow3.Text) & "'"
                         ok = True
                     Else
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", mode"
-                    If Zone3.Text <> "" Then
+                    If Mode3.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(Mode3.Text) & "'"
                         ok = True
                     Else
@@ -581,21 +583,21 @@ Public Class ICS205
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", geoAreaRow"
-                    If Zone4.Text <> "" Then
+                    If GeoAreaRow4.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(GeoAreaRow4.Text) & "'"
                         ok = True
                     Else
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", AssignmentRow"
-                    If Zone4.Text <> "" Then
+                    If AssignmentRow4.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(AssignmentRow4.Text) & "'"
                         ok = True
                     Else
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", mode"
-                    If Zone4.Text <> "" Then
+                    If Mode4.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(Mode4.Text) & "'"
                         ok = True
                     Else
@@ -638,21 +640,21 @@ Public Class ICS205
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", geoAreaRow"
-                    If Zone5.Text <> "" Then
+                    If GeoAreaRow5.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(GeoAreaRow5.Text) & "'"
                         ok = True
                     Else
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", AssignmentRow"
-                    If Zone5.Text <> "" Then
+                    If AssignmentRow5.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(AssignmentRow5.Text) & "'"
                         ok = True
                     Else
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", mode"
-                    If Zone5.Text <> "" Then
+                    If Mode5.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(Mode5.Text) & "'"
                         ok = True
                     Else
@@ -695,21 +697,21 @@ Public Class ICS205
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", geoAreaRow"
-                    If Zone6.Text <> "" Then
+                    If GeoAreaRow6.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(GeoAreaRow6.Text) & "'"
                         ok = True
                     Else
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", AssignmentRow"
-                    If Zone6.Text <> "" Then
+                    If AssignmentRow6.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(AssignmentRow6.Text) & "'"
                         ok = True
                     Else
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", mode"
-                    If Zone6.Text <> "" Then
+                    If Mode6.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(Mode6.Text) & "'"
                         ok = True
                     Else
@@ -752,21 +754,21 @@ Public Class ICS205
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", geoAreaRow"
-                    If Zone7.Text <> "" Then
+                    If GeoAreaRow7.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(GeoAreaRow7.Text) & "'"
                         ok = True
                     Else
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", AssignmentRow"
-                    If Zone7.Text <> "" Then
+                    If AssignmentRow7.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(AssignmentRow7.Text) & "'"
                         ok = True
                     Else
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", mode"
-                    If Zone7.Text <> "" Then
+                    If Mode7.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(Mode7.Text) & "'"
                         ok = True
                     Else
@@ -809,21 +811,21 @@ Public Class ICS205
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", geoAreaRow"
-                    If Zone8.Text <> "" Then
+                    If GeoAreaRow8.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(GeoAreaRow8.Text) & "'"
                         ok = True
                     Else
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", AssignmentRow"
-                    If Zone8.Text <> "" Then
+                    If AssignmentRow8.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(AssignmentRow8.Text) & "'"
                         ok = True
                     Else
                         command2 = command2 & ", NULL"
                     End If
                     command1 = command1 & ", mode"
-                    If Zone8.Text <> "" Then
+                    If Mode8.Text <> "" Then
                         command2 = command2 & ", '" & fixTic(Mode8.Text) & "'"
                         ok = True
                     Else
@@ -885,7 +887,7 @@ Public Class ICS205
 
         If found Then
             For Each row In data.Tables(0).Rows
-                If row("incident") = incident_Numbers(0) Then
+                If row("incident") = myMissionName Then
                     id.Text = row("fid")
                 Else
                     id.Text = ""
@@ -903,10 +905,10 @@ Public Class ICS205
                     line = line + 1
                     Select Case line
                         Case 1
-                            FunctionRow1.Text = row("description").ToString()
-                            AltNameRow1.Text = row("altname").ToString()
-                            frequency1.Text = row("channel").ToString()
-                            Zone1.Text = row("value110").ToString()
+                            FunctionRow1.Text = row("FunctionRow").ToString()
+                            AltNameRow1.Text = row("AltNameRow").ToString()
+                            frequency1.Text = row("Frequency").ToString()
+                            Zone1.Text = row("Zone").ToString()
                         Case 2
 
                         Case 3
@@ -935,7 +937,7 @@ Public Class ICS205
 
     Private Sub PeriodSelector_SelectedIndexChanged(sender As Object, e As EventArgs) Handles PeriodSelector.SelectedIndexChanged
         ICS205Clear()
-        Dim thisStartTime = CDate(Mid$(PeriodSelector.Text, 1, 16))
+        Dim thisStartTime = CDate(Mid$(PeriodSelector.Text, 1, 14))
         thisEventTime = DateAdd("h", ICPoffset, thisStartTime)
         getInformation()
     End Sub

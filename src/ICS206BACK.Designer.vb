@@ -1167,7 +1167,7 @@ Partial Class ICS206
         '
         'baseName
         '
-        Me.baseName.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.baseName.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown
         Me.baseName.FormattingEnabled = True
         Me.baseName.Location = New System.Drawing.Point(64, 51)
         Me.baseName.Name = "baseName"

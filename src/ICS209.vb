@@ -14,6 +14,7 @@ Public Class ICS209
     Private Sub ICS209_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         FillFacilities()
+        FillPeriodSelector(beginningOpPeriod)
 
         Dim rsData As DataRow
         Dim rs As DataSet
@@ -77,7 +78,7 @@ Public Class ICS209
         rs = SQLquery("SELECT reportVersion, reportNumber, timeCreated FROM ICS209 " + _
                      "WHERE facility='" & fixTic(ICPName.Text) & "' AND " + _
                      "incident='" & fixTic(myMissionName) & "' AND " + _
-                     "incidentDate='" & MYSQLdate(Mid(beginningOpPeriod.Text, 1, 16)) & "' " + _
+                     "incidentDate='" & MYSQLdate(Mid(beginningOpPeriod.Text, 1, 14)) & "' " + _
                      "ORDER BY timecreated")
         Dim rsData As DataRow
 
@@ -181,9 +182,9 @@ Public Class ICS209
             If Not dataEOF(rs) Then
                 For Each rsData In rs.Tables(0).Rows
                     Dim nextField As String = rsData.Item("estDeparture")
-                    Dim target = DateAdd(DateInterval.Hour, opPeriodHours, CDate(Mid(Me.beginningOpPeriod.Text, 1, 16)))
+                    Dim target = DateAdd(DateInterval.Hour, opPeriodHours, CDate(Mid(Me.beginningOpPeriod.Text, 1, 14)))
                     Dim flag As Short = DateTime.Compare(target, CDate(nextField))
-                    Dim flag2 As Short = DateTime.Compare(target, CDate(Mid(Me.beginningOpPeriod.Text, 1, 16)))
+                    Dim flag2 As Short = DateTime.Compare(target, CDate(Mid(Me.beginningOpPeriod.Text, 1, 14)))
                     If System.Convert.ToBoolean((flag >= 0) And (flag2 < 0)) Then
                         Select Case rsData.Item("status")
                             Case "Complete"
@@ -206,9 +207,9 @@ Public Class ICS209
             If Not dataEOF(rs) Then
                 For Each rsData In rs.Tables(0).Rows
                     Dim nextField As String = rsData.Item("ETD")
-                    Dim target = DateAdd(DateInterval.Hour, opPeriodHours, CDate(Mid(Me.beginningOpPeriod.Text, 1, 16)))
+                    Dim target = DateAdd(DateInterval.Hour, opPeriodHours, CDate(Mid(Me.beginningOpPeriod.Text, 1, 14)))
                     Dim flag As Short = DateTime.Compare(target, CDate(nextField))
-                    Dim flag2 As Short = DateTime.Compare(target, CDate(Mid(Me.beginningOpPeriod.Text, 1, 16)))
+                    Dim flag2 As Short = DateTime.Compare(target, CDate(Mid(Me.beginningOpPeriod.Text, 1, 14)))
                     If System.Convert.ToBoolean((flag >= 0) And (flag2 < 0)) Then
                         Select Case rsData.Item("status")
                             Case "Complete"
@@ -232,7 +233,7 @@ Public Class ICS209
             i_33.Text = "Our first priority is the safety of our Personnel and resources."
             rs = SQLquery("SELECT safetyMessage FROM ICS208 " + _
                         "WHERE facility='" & fixTic(ICPName.Text) & "' AND incident='" & fixTic(myMissionName) & "' AND " + _
-                        "periodStart='" & MYSQLdate(Mid(Me.beginningOpPeriod.Text, 1, 16)) & "'")
+                        "periodStart='" & MYSQLdate(Mid(Me.beginningOpPeriod.Text, 1, 14)) & "'")
             If Not dataEOF(rs) Then
                 Me.i_33.Text = rs.Tables(0).Rows(0).Item(0)
             End If
@@ -241,7 +242,7 @@ Public Class ICS209
             i_35.Text = ""
             rs = SQLquery("SELECT weather FROM ICS202 " + _
                           "WHERE facility='" & fixTic(ICPName.Text) & "' AND incident='" & fixTic(myMissionName) & "' AND " + _
-                          "incidentdate='" + MYSQLdate(Mid(Me.beginningOpPeriod.Text, 1, 16)) + "'")
+                          "incidentdate='" + MYSQLdate(Mid(Me.beginningOpPeriod.Text, 1, 14)) + "'")
             If Not dataEOF(rs) Then
                 i_35.Text = rs.Tables(0).Rows(0).Item(0)
             End If
@@ -257,14 +258,14 @@ Public Class ICS209
                 For Each rsData In rs.Tables(0).Rows
                     Dim dueTime As String = rsData.Item("dueDTG")
                     dueTime = Mid(dueTime, 1, 2) + " " + Mid(dueTime, 3, 3) + " " + Mid(dueTime, 6, 4) + " " + Mid(dueTime, 10, 2) + ":" + Mid(dueTime, 12, 2)
-                    If DateTime.Compare(DateAdd(DateInterval.Hour, opPeriodHours, CDate(Mid(Me.beginningOpPeriod.Text, 1, 16))), CDate(dueTime)) >= 0 Then
+                    If DateTime.Compare(DateAdd(DateInterval.Hour, opPeriodHours, CDate(Mid(Me.beginningOpPeriod.Text, 1, 14))), CDate(dueTime)) >= 0 Then
                         i_36.Text = i_36.Text & "Tasking " & rsData.Item("shortName") & " is due at " & dueTime & " and has not been assigned to a sortie " & vbNewLine
                     End If
                 Next
             End If
 
             'Fill in ALL the targetss
-            Dim newNext = DateAdd(DateInterval.Hour, opPeriodHours, CDate(Mid(Me.beginningOpPeriod.Text, 1, 16)))
+            Dim newNext = DateAdd(DateInterval.Hour, opPeriodHours, CDate(Mid(Me.beginningOpPeriod.Text, 1, 14)))
             rs = SQLquery("Select * From targets " + _
                              "Where desired < '" & newNext & "' AND " + _
                              "facility='" & fixTic(ICPName.Text) & "' AND incident='" & fixTic(myMissionName) & "' AND " + _
@@ -280,7 +281,7 @@ Public Class ICS209
             i_37.Text = "."
             rs = SQLquery("SELECT objectives FROM ICS202 " + _
                         "WHERE facility='" & fixTic(ICPName.Text) & "' AND incident='" & fixTic(myMissionName) & "' AND " + _
-                        "incidentDate='" & MYSQLdate(Mid(Me.beginningOpPeriod.Text, 1, 16)) & "'")
+                        "incidentDate='" & MYSQLdate(Mid(Me.beginningOpPeriod.Text, 1, 14)) & "'")
             If Not dataEOF(rs) Then
                 i_37.Text = rs.Tables(0).Rows(0).Item(0)
             End If
@@ -295,7 +296,7 @@ Public Class ICS209
                 For Each rsData In rs.Tables(0).Rows
                     Dim dueTime As String = rsData.Item("dueDTG")
                     dueTime = Mid(dueTime, 1, 2) + " " + Mid(dueTime, 3, 3) + " " + Mid(dueTime, 6, 4) + " " + Mid(dueTime, 10, 2) + ":" + Mid(dueTime, 12, 2)
-                    If DateTime.Compare(DateAdd(DateInterval.Hour, opPeriodHours, CDate(Mid(Me.beginningOpPeriod.Text, 1, 16))), CDate(dueTime)) >= 0 Then
+                    If DateTime.Compare(DateAdd(DateInterval.Hour, opPeriodHours, CDate(Mid(Me.beginningOpPeriod.Text, 1, 14))), CDate(dueTime)) >= 0 Then
                         i_41.Text = i_41.Text & "Tasking " & rsData.Item("shortName") & " is due at " & dueTime & vbNewLine
                     End If
                 Next
@@ -304,7 +305,7 @@ Public Class ICS209
             i_53.Text = ""
             rs = SQLquery("SELECT aircraft, number, model, stagingArea FROM ICS218 " + _
                           "WHERE facility='" & fixTic(ICPName.Text) & "' AND incident='" & fixTic(myMissionName) & "' AND " + _
-                          "incidentDate='" & MYSQLdate(Mid(beginningOpPeriod.Text, 1, 16)) & "' " + _
+                          "incidentDate='" & MYSQLdate(Mid(beginningOpPeriod.Text, 1, 14)) & "' " + _
                           "ORDER BY aircraft desc")
             If Not dataEOF(rs) Then
                 For Each rsData In rs.Tables(0).Rows
@@ -318,14 +319,14 @@ Public Class ICS209
 
             rs = SQLquery("SELECT stagingArea FROM ICS211 " + _
                           "WHERE facility='" & fixTic(ICPName.Text) & "' AND incident='" & fixTic(myMissionName) & "' AND " + _
-                          "incidentDate='" & MYSQLdate(Mid(beginningOpPeriod.Text, 1, 16)) & "' GROUP BY stagingArea ORDER BY stagingArea")
+                          "incidentDate='" & MYSQLdate(Mid(beginningOpPeriod.Text, 1, 14)) & "' GROUP BY stagingArea ORDER BY stagingArea")
             If Not dataEOF(rs) Then
                 Dim rs2 As DataSet
                 For Each rsData In rs.Tables(0).Rows
                     rs2 = SQLquery("SELECT count(capid) as mbrCnt FROM ICS211 " & _
                            "WHERE stagingArea='" & fixTic(rsData.Item("stagingArea").ToString) & "' AND " & _
                            "facility='" & fixTic(ICPName.Text) & "' AND incident='" & fixTic(myMissionName) & "' AND " & _
-                           "incidentDate='" & MYSQLdate(Mid(Me.beginningOpPeriod.Text, 1, 16)) & "'")
+                           "incidentDate='" & MYSQLdate(Mid(Me.beginningOpPeriod.Text, 1, 14)) & "'")
 
                     i_53.Text = ((i_53.Text & "Personnel at " & rsData.Item("stagingArea") & ":  " & rs2.Tables(0).Rows(0).Item(0) & " are available") & ControlChars.NewLine) & ControlChars.NewLine
                 Next
@@ -338,7 +339,7 @@ Public Class ICS209
 
             Dim rs As DataSet = SQLquery("SELECT * FROM ICS209 " + _
                             "WHERE facility='" & fixTic(ICPName.Text) & "' AND incident='" & fixTic(myMissionName) + "' AND " + _
-                            "incidentDate='" & MYSQLdate(Mid(beginningOpPeriod.Text, 1, 16)) + "' AND " + _
+                            "incidentDate='" & MYSQLdate(Mid(beginningOpPeriod.Text, 1, 14)) + "' AND " + _
                             "reportNumber=" & Val(readDash(currentForms.Text)).ToString(System.Globalization.CultureInfo.InvariantCulture))
             If Not dataEOF(rs) Then
                 rsData = rs.Tables(0).Rows(0)
@@ -370,7 +371,7 @@ Public Class ICS209
                 i_35.Text = rsData.Item("box35").ToString
                 i_36.Text = rsData.Item("box36").ToString
                 i_37.Text = rsData.Item("box37").ToString
-                i_40.Text = rsData.Item("box40").ToString
+                RichTextBox7.Text = rsData.Item("box40").ToString
                 i_41.Text = rsData.Item("box41").ToString
                 i_53.Text = rsData.Item("box53").ToString
 
@@ -388,7 +389,7 @@ Public Class ICS209
         i_35.Text = ""
         i_36.Text = ""
         i_37.Text = ""
-        i_40.Text = ""
+        RichTextBox7.Text = ""
         i_41.Text = ""
         i_53.Text = ""
         i_29.Text = ""
@@ -407,13 +408,16 @@ Public Class ICS209
         End If
 
         fields = "incident"
-        values = "'" & fixTic(incident_Numbers(0)) & "'"
+        values = "'" & fixTic(myMissionName) & "'"
+
+        fields += ", facility"
+        values += ", '" & fixTic(ICPName.Text) & "'"
 
         fields += ", incidentDate"
-        values += ", '" & MYSQLdate(Incident_Date) & "'"
+        values += ", '" & MYSQLdate(Mid(beginningOpPeriod.Text, 1, 14)) & "'"
 
         fields += ", opperiodEnd"
-        values += ", '" + DateAdd(DateInterval.Hour, opPeriodHours, Incident_Date) + "'"
+        values += ", '" + DateAdd(DateInterval.Hour, opPeriodHours, CDate(Mid(beginningOpPeriod.Text, 1, 14))) + "'"
 
         If initial.Checked Then
             fields += ", reportVersion"
@@ -505,9 +509,9 @@ Public Class ICS209
             values += ", '" & fixTic(i_37.Text) & "'"
         End If
 
-        If i_40.Text <> "" Then
+        If RichTextBox7.Text <> "" Then
             fields += ", box40"
-            values += ", '" & fixTic(i_40.Text) & "'"
+            values += ", '" & fixTic(RichTextBox7.Text) & "'"
         End If
 
         If i_41.Text <> "" Then

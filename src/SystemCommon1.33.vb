@@ -115,7 +115,7 @@ Partial Module SystemCommon1
         ics209Hash.Add("28 Significant Events For the Time Period Reported summarize significant progress made evacuations incident growth etc", dr.Item("box28"))
         ics209Hash.Add("29 Primary Materials Or Hazards Involved hazardous chemicals fuel types infectious agents radiation etc", dr.Item("box29"))
         ics209Hash.Add("30 Damage Assessment Information summarize damage andor restriction Of use Or availability To residential Or commercial Property natural resources critical infrastructure And key resources etc", dr.Item("box30"))
-        ics209Hash.Add("33 Life Safety And Health StatusThreat Remarks", dr.Item("box35"))
+        ics209Hash.Add("33 Life Safety And Health StatusThreat Remarks", dr.Item("box33"))
         ics209Hash.Add("Text1", dr.Item("box36"))
         ics209Hash.Add("37 Strategic Objectives define planned endstate For incident", dr.Item("box37"))
         ics209Hash.Add("Box40", dr.Item("box40"))

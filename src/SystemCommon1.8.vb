@@ -31,9 +31,9 @@ Partial Module SystemCommon1
                     myValues.Add("1 Incident Name", irw("incident").ToString)
 
                     myValues.Add("3 Operational Period Date From Date", Format(CDate(irw("periodStart")), "MM/dd/yyyy"))
-                    myValues.Add("3 Operational Period Date From Date To", Format(CDate(irw("periodStart")), "HH:mm"))
-                    myValues.Add("3 Operational Period Date From Time From", Format(CDate(irw("periodStart")), "MM/dd/yyyy"))
-                    myValues.Add("3 Operational Period Time To", Format(CDate(irw("periodStart")), "HH:mm"))
+                    myValues.Add("3 Operational Period Date From Date To", Format(CDate(irw("periodEnd")), "MM/dd/yyyy"))
+                    myValues.Add("3 Operational Period Date From Time From", Format(CDate(irw("periodStart")), "HH:mm"))
+                    myValues.Add("3 Operational Period Time To", Format(CDate(irw("periodEnd")), "HH:mm"))
 
                     myValues.Add("2 DateTime Prepared Date", Format(Now.ToUniversalTime, "MM/dd/yyyy"))
                     ' "Z" is not a format specifier and is copied as is, so the time reads like
