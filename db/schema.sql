@@ -1081,6 +1081,7 @@ CREATE TABLE IF NOT EXISTS Targets (
   `delivery` MEDIUMTEXT,
   `desired` DATETIME,
   `email` TEXT,
+  `facility` TEXT,
   `fid` VARCHAR(30),
   `fulladdressval` TEXT,
   `Grid` TEXT,

@@ -1,0 +1,372 @@
+Imports iTextSharp.text.pdf
+
+''' <summary>
+''' The ICS form editors (ICS201, 202, 205, 206, 207, 209, 302) through their own handlers, on a
+''' mission with one command post whose first period is 12/14/26 06:00 to 12/14/26 18:00.
+''' </summary>
+Public Class ICSFormsTests
+    Const Period As String = "12/14/26 06:00 to 12/14/26 18:00"
+
+    Private Function OpenTestMission() As String
+        Dim name As String = NewMission("99M0001")
+        Incident_Date = #12/14/2026 6:00:00 AM#
+        opPeriodHours = 12
+        ICPoffset = 0
+        user_name = "DOE, J"
+        SQLexecute("INSERT INTO Facilities (facilityName, facilityType, incident) VALUES ('TEST ICP', 'ICP', '" & name & "')")
+        Return name
+    End Function
+
+    Private Shared Function PdfField(path As String, field As String) As String
+        Dim reader As New PdfReader(path)
+        Try
+            Return reader.AcroFields.GetField(field)
+        Finally
+            reader.Close()
+        End Try
+    End Function
+
+    Private Shared Function Scalar(sql As String) As Object
+        Dim ds As DataSet = SQLquery(sql)
+        Return If(dataEOF(ds), Nothing, ds.Tables(0).Rows(0)(0))
+    End Function
+
+
+    ''' <summary>Runs the action while a timer answers each modal form whose type name contains typeName.</summary>
+    Private Shared Sub Answering(typeName As String, answer As Action(Of Form), action As Action)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.Modal AndAlso f.Visible AndAlso f.GetType.Name.Contains(typeName) Then answer(f)
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ICS205_EnterStoresThePlanThatThePeriodLoadsBackAndPrints()
+        Dim mission = OpenTestMission()
+        Using f As New ICS205, w As New DialogWatcher()
+            f.Show()
+            f.Facility.Text = "TEST ICP"
+            f.PeriodSelector.Text = Period
+            f.FunctionRow1.Text = "COMMAND"
+            f.frequency1.Text = "155.160"
+            f.GeoAreaRow1.Text = "NORTH"
+            f.AssignmentRow1.Text = "ALL"
+            CallPrivate(f, "ICS205Enter_Click")
+            Assert.Contains(w.Messages, Function(m) m.Contains("The ICS 205 has been updated"))
+            Assert.Equal("NORTH", Scalar("SELECT GeoAreaRow FROM ICS205detail WHERE incident='" & mission & "' AND FunctionRow='COMMAND'"))
+            Dim pdf As String = BuildTargetPDFfolder("2026-12-14 06:00:00") & "\ICS205-TEST ICP.pdf"
+            Assert.Equal("NORTH", PdfField(pdf, "GeoAreaRow1"))
+            Assert.Equal("17:59", PdfField(pdf, "3 Operational Period Time To"))
+        End Using
+        Using f As New ICS205
+            f.Show()
+            f.Facility.Text = "TEST ICP"
+            f.PeriodSelector.Text = Period
+            Assert.Equal("155.160", f.frequency1.Text)
+            Assert.Equal("ALL", f.AssignmentRow1.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ICS205_EnterWithoutFacilityAsksForOne()
+        OpenTestMission()
+        Using f As New ICS205, w As New DialogWatcher()
+            f.Show()
+            f.Facility.Text = ""
+            CallPrivate(f, "ICS205Enter_Click")
+            Assert.Contains("You must select a Facility", w.Messages.Single())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ICS201_FieldsSavedOnLeavingLoadBackForTheCommandPostAndPeriod()
+        Dim mission = OpenTestMission()
+        Using f As New ICS201
+            f.Show()
+            f.ICPname.Text = "TEST ICP"
+            f.PeriodSelector.Text = Period
+            Assert.True(f.TabControl1.Enabled)
+            f.Situation.Text = "AIRCRAFT OVERDUE"
+            CallPrivate(f, "Situation_LostFocus")
+            f.ICname.Text = "SMITH"
+            CallPrivate(f, "fields_lostfocus", f.ICname, EventArgs.Empty)
+        End Using
+        Assert.Equal("TEST ICP", Scalar("SELECT facility FROM ICS201 WHERE incident='" & mission & "' AND type='IC'"))
+        Using f As New ICS201
+            f.Show()
+            f.ICPname.Text = "TEST ICP"
+            f.PeriodSelector.Text = Period
+            Assert.Equal("AIRCRAFT OVERDUE", f.Situation.Text)
+            Assert.Equal("SMITH", f.ICname.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ICS201_ExitPrintsTheBriefing()
+        OpenTestMission()
+        Dim f As New ICS201
+        f.Show()
+        f.ICPname.Text = "TEST ICP"
+        f.PeriodSelector.Text = Period
+        f.Objectives.Text = "SEARCH GRID 12"
+        CallPrivate(f, "Objectives_LostFocus")
+        CallPrivate(f, "ExitToolStripMenuItem_Click")
+        Assert.True(f.IsDisposed)
+        Dim pdf As String = BuildTargetPDFfolder("12/14/26 06:00") & "\ICS201.pdf"
+        Assert.Equal("SEARCH GRID 12", PdfField(pdf, "ActionsRow"))
+    End Sub
+
+    <Fact>
+    Public Sub ICS201_GoogleMapGivesTheInstructionsAndStoresTheSavedImage()
+        Dim mission = OpenTestMission()
+        Dim cloud As String = IO.Path.Combine(IO.Path.GetTempPath, "cloud-" & Guid.NewGuid.ToString("N"))
+        r.SaveSetting("SituationUnit", "Values", "Cloud", cloud)
+        Dim image As String = cloud & "\" & mission & "\ICS201 Map 12_14_26 0600 to 12_14_26 1800.jpg"
+        IO.Directory.CreateDirectory(cloud & "\" & mission)
+        IO.File.WriteAllText(image, "")
+        Dim shown As String = ""
+        Try
+            Using f As New ICS201
+                f.Show()
+                f.ICPname.Text = "TEST ICP"
+                f.PeriodSelector.Text = Period
+                Answering("TaskingObjects", Sub(d) d.DialogResult = DialogResult.Cancel,
+                          Sub() Answering("instructions", Sub(d)
+                                                              shown = CType(d, instructions).Label1.Text
+                                                              d.Close()
+                                                          End Sub, Sub() CallPrivate(f, "MenuItem2_Click")))
+            End Using
+        Finally
+            r.SaveSetting("SituationUnit", "Values", "Cloud", "")
+        End Try
+        Assert.Contains(image, shown)
+        Assert.Equal(image, Scalar("SELECT value1 FROM ICS201 WHERE incident='" & mission & "' AND type='SKETCH'"))
+    End Sub
+
+    <Fact>
+    Public Sub ICS201_SituationObjectsOpenTheObjectsEditor()
+        OpenTestMission()
+        Dim caption As String = ""
+        Using f As New ICS201
+            f.Show()
+            Answering("TaskingObjects", Sub(d)
+                                            caption = CType(d, TaskingObjects).tasking.Text
+                                            d.DialogResult = DialogResult.OK
+                                        End Sub, Sub() CallPrivate(f, "CreateSituationObjectsToolStripMenuItem_Click"))
+        End Using
+        Assert.Equal("SITUATION OBJECTS", caption)
+    End Sub
+
+    Private Function NewICS202() As ICS202
+        Dim f As New ICS202
+        f.Show()
+        f.ICPname.Text = "TEST ICP"
+        f.PeriodSelector.Text = Period
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub ICS202_EnterStoresThe202ThatThePeriodLoadsAndAnUpdateKeepsTheTicks()
+        Dim mission = OpenTestMission()
+        Using f = NewICS202()
+            f.ICS202Objective.Text = "LOCATE THE AIRCRAFT"
+            f.F012.Checked = True
+            CallPrivate(f, "ICS202Enter_Click")
+        End Using
+        Assert.Equal("2026-12-14 06:00:00", Scalar("SELECT startTime FROM ICS202 WHERE incident='" & mission & "'"))
+        Using f = NewICS202()
+            Assert.Equal("LOCATE THE AIRCRAFT", f.ICS202Objective.Text)
+            Assert.True(f.F012.Checked)
+            f.ICS202Control.Text = "GRID 12"
+            f.F013.Checked = True
+            CallPrivate(f, "ICS202Enter_Click")
+        End Using
+        Using f = NewICS202()
+            Assert.Equal("GRID 12", f.ICS202Control.Text)
+            Assert.True(f.F012.Checked AndAlso f.F013.Checked)
+            CallPrivate(f, "ICS202new_Click")
+            f.ICS202Weather.Text = "CLEAR"
+            CallPrivate(f, "ICS202Enter_Click")
+        End Using
+        Assert.Equal(2L, Scalar("SELECT COUNT(*) FROM ICS202 WHERE incident='" & mission & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub ICS202_ApprovedPrintAndDelete()
+        Dim mission = OpenTestMission()
+        Using f = NewICS202()
+            f.ICS202Objective.Text = "LOCATE THE AIRCRAFT"
+            f.ICApproval.Checked = True
+            Assert.Equal(user_name, f.F016.Text)
+            CallPrivate(f, "ICS202Enter_Click")
+        End Using
+        Using f = NewICS202()
+            Assert.True(f.MenuItem4.Enabled)
+            CallPrivate(f, "MenuItem4_Click")
+            Dim pdf As String = BuildTargetPDFfolder("12/14/26 06:00") & "\ICS202.pdf"
+            Assert.Equal("LOCATE THE AIRCRAFT", PdfField(pdf, "F006"))
+            CallPrivate(f, "MenuItem2_Click")
+        End Using
+        Assert.Null(Scalar("SELECT fid FROM ICS202 WHERE incident='" & mission & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub ICS202_ShowLoadsTheArchived202Chosen()
+        OpenTestMission()
+        Using f = NewICS202()
+            f.ICS202Objective.Text = "LOCATE THE AIRCRAFT"
+            CallPrivate(f, "ICS202Enter_Click")
+        End Using
+        Using f As New ICS202
+            f.Show()
+            f.ICPname.Text = "TEST ICP"
+            Answering("ICS202Selector", Sub(d)
+                                            CType(d, ICS202Selector).ListBox1.SelectedIndex = 0
+                                            d.DialogResult = DialogResult.OK
+                                        End Sub, Sub() CallPrivate(f, "MenuItem3_Click"))
+            Assert.Equal("LOCATE THE AIRCRAFT", f.ICS202Objective.Text)
+        End Using
+    End Sub
+
+    Private Function NewICS206(medFacility As String) As ICS206
+        Dim f As New ICS206
+        f.Show()
+        f.baseName.Text = "TEST ICP"
+        f.medFacilityName.Text = medFacility
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub ICS206_NewMedicalFacilityIsAddedForTheBase()
+        Dim mission = OpenTestMission()
+        Using f = NewICS206("New ...")
+            Answering("Form", Sub(d)
+                                  d.Controls.OfType(Of TextBox).First.Text = "Aid tent " & mission
+                                  d.AcceptButton.PerformClick()
+                              End Sub, Sub() CallPrivate(f, "medFacilityName_Click"))
+            Assert.Equal(UCase("Aid tent " & mission), f.medFacilityName.Text)
+        End Using
+        Assert.Equal(UCase("Aid tent " & mission), Scalar("SELECT MedName FROM ICS206Alias WHERE incident='" & mission & "' AND facility='TEST ICP'"))
+    End Sub
+
+    <Fact>
+    Public Sub ICS206_PlanFieldsSavedOnLeavingShowForTheFacilityAndPrintOnExit()
+        Dim mission = OpenTestMission()
+        Dim medical As String = "MED " & mission
+        Using f = NewICS206("New ...")
+            f.medFacilityName.Items.Add(medical)
+            f.medFacilityName.Text = medical
+            f.AidName1.Text = "FIRST AID TENT"
+            CallPrivate(f, "AidName1_LostFocus", f.AidName1, EventArgs.Empty)
+            f.HosName1.Text = "ST MARY"
+            CallPrivate(f, "AidName1_LostFocus", f.HosName1, EventArgs.Empty)
+            f.HosBurn1.Checked = True
+            CallPrivate(f, "Checkboxes_LostFocus", f.HosBurn1, EventArgs.Empty)
+        End Using
+        Dim g = NewICS206(medical)
+        Assert.Equal("FIRST AID TENT", g.AidName1.Text)
+        Assert.True(g.HosBurn1.Checked)
+        CallPrivate(g, "ExitToolStripMenuItem_Click")
+        Dim pdf As String = BuildTargetPDFfolder("Generic") & "\ICS206 - " & medical & ".pdf"
+        Assert.Equal("ST MARY", PdfField(pdf, "HosName1"))
+        Assert.Equal("FIRST AID TENT", PdfField(pdf, "AidName1"))
+    End Sub
+
+    <Fact>
+    Public Sub ICS206_TypedBaseIsAddedToTheList()
+        OpenTestMission()
+        Using f As New ICS206
+            f.Show()
+            CallPrivate(f, "ComboBox1_GotFocus", f.baseName, EventArgs.Empty)
+            f.baseName.Text = "new base"
+            CallPrivate(f, "baseName_LostFocus")
+            Assert.Contains("NEW BASE", f.baseName.Items.Cast(Of Object).Select(Function(i) i.ToString))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ICS207_PrintsTheChartFromTheICS203Assignments()
+        Dim mission = OpenTestMission()
+        SQLexecute("INSERT INTO ICS203 (facility, incident, incidentDate, leader, mySection, unitType) VALUES ('TEST ICP', '" & mission & "', '2026-12-14 06:00:00', 'JONES', 'osc', 'ICS203')")
+        Using f As New ICS207
+            f.Show()
+            f.baseName.Text = "TEST ICP"
+            CallPrivate(f, "Button2_Click")
+        End Using
+        Assert.Equal("JONES", PdfField(BuildTargetPDFfolder(Incident_Date) & "\ICS207.pdf", "Operations Section ChiefRow1"))
+    End Sub
+
+    <Fact>
+    Public Sub ICS209_NewReportIsSavedListedLoadedAndPrinted()
+        Dim mission = OpenTestMission()
+        Using w As New DialogWatcher(), f As New ICS209
+            f.Show()
+            f.ICPName.Text = "TEST ICP"
+            f.beginningOpPeriod.Text = Period
+            Assert.Equal("New ...", f.currentForms.Text)
+            f.i_25.Text = "NORTH RIDGE"
+            f.RichTextBox7.Text = "CONTAIN"
+            CallPrivate(f, "SaveToolStripMenuItem_Click")
+            Assert.Equal("", String.Join(";", w.Messages))
+        End Using
+        Assert.Equal("TEST ICP", Scalar("SELECT facility FROM ICS209 WHERE incident='" & mission & "' AND incidentDate='2026-12-14 06:00:00'"))
+        Using f As New ICS209
+            f.Show()
+            f.ICPName.Text = "TEST ICP"
+            f.beginningOpPeriod.Text = Period
+            Assert.StartsWith("1 - ", f.currentForms.Text)
+            Assert.Equal("NORTH RIDGE", f.i_25.Text)
+            Assert.Equal("CONTAIN", f.RichTextBox7.Text)
+            CallPrivate(f, "PrintToolStripMenuItem_Click")
+        End Using
+        Dim pdf As String = BuildTargetPDFfolder("12/14/26 06:00") & "\ICS209_1.pdf"
+        Assert.Equal("Our first priority is the safety of our Personnel and resources.", PdfField(pdf, "33 Life Safety And Health StatusThreat Remarks"))
+        Assert.Equal("CONTAIN", PdfField(pdf, "Box40"))
+    End Sub
+
+    Private Function SaveLead(f As ICS302, type As String) As String
+        f.leads.Text = "New ..."
+        f.LeadType.Text = type
+        CallPrivate(f, "Button1_Click")
+        Return f.leads.Text
+    End Function
+
+    <Fact>
+    Public Sub ICS302_NewLeadIsStoredAndPrintedThenClosedAndListed()
+        Dim mission = OpenTestMission()
+        Dim f As New ICS302 With {.callButton = New Button}
+        f.Show()
+        Assert.Equal("ICS302_1_Smoke.pdf", SaveLead(f, "Smoke"))
+        Assert.Equal("99M0001", PdfField(BuildTargetPDFfolder("common") & "\ICS302_1_Smoke.pdf", "V001"))
+        Assert.Equal("1", f.LeadNum.Text)
+        Answering("GetDate", Sub(d) d.DialogResult = DialogResult.OK, Sub() CallPrivate(f, "Label6_Click"))
+        CallPrivate(f, "Button1_Click")
+        Assert.NotNull(Scalar("SELECT leadclosed FROM leads WHERE incident='99M0001' AND leadName='ICS302_1_Smoke.pdf' AND leadclosed IS NOT NULL"))
+        SaveLead(f, "Sound")
+        f.showClosed.Checked = True
+        Assert.Equal({"ICS302_1_Smoke.pdf", "New ..."}, f.leads.Items.Cast(Of String))
+        f.showOpen.Checked = True
+        Assert.Equal({"ICS302_2_Sound.pdf", "New ..."}, f.leads.Items.Cast(Of String))
+        CallPrivate(f, "ExitToolStripMenuItem_Click")
+        Assert.Equal(Color.Lime, CType(f.callButton, Button).BackColor)
+    End Sub
+
+    <Fact>
+    Public Sub ICS302_SaveWithoutTypeAsksForTypeAndDate()
+        OpenTestMission()
+        Using f As New ICS302 With {.callButton = New Button}, w As New DialogWatcher()
+            f.Show()
+            f.leads.Text = "New ..."
+            CallPrivate(f, "Button1_Click")
+            Assert.Contains("You must enter a Lead Type and Date Received", w.Messages.Single())
+        End Using
+    End Sub
+End Class
