@@ -53,9 +53,10 @@ Partial Module SystemCommon1
 
     ''' <summary>
     ''' Fills an operational-period list with the recent periods of the incident and the periods
-    ''' of its archived ICS 201 forms, each as "MM/dd/yy HH:mm to MM/dd/yy HH:mm".
+    ''' of its archived ICS 201 forms, each as "MM/dd/yy HH:mm to MM/dd/yy HH:mm" (or in the
+    ''' periodFormat given, for the windows that read the start as 16 characters).
     ''' </summary>
-    Public Sub FillPeriodSelector(ByVal PeriodSelector As ComboBox)
+    Public Sub FillPeriodSelector(ByVal PeriodSelector As ComboBox, Optional ByVal periodFormat As String = "MM/dd/yy HH:mm")
         Dim testSQL As DataSet
         Dim testRow As DataRow
         Dim IAP As Integer = 0
@@ -95,11 +96,11 @@ Partial Module SystemCommon1
                 ' The "MM/dd/yy HH:mm" start time is exactly 14 characters, which is what
                 ' Mid(PeriodSelector.Text, 1, 14) reads back in the checkbox handlers. Changing
                 ' this format breaks those CDate calls.
-                temp = Format(MyDateRange(IAP - 1).StartTime, "MM/dd/yy HH:mm") & " to " & Format(MyDateRange(IAP - 1).EndTime, "MM/dd/yy HH:mm")
+                temp = Format(MyDateRange(IAP - 1).StartTime, periodFormat) & " to " & Format(MyDateRange(IAP - 1).EndTime, periodFormat)
                 PeriodSelector.Items.Add(temp)
-                temp = Format(MyDateRange(IAP - 2).StartTime, "MM/dd/yy HH:mm") & " to " & Format(MyDateRange(IAP - 2).EndTime, "MM/dd/yy HH:mm")
+                temp = Format(MyDateRange(IAP - 2).StartTime, periodFormat) & " to " & Format(MyDateRange(IAP - 2).EndTime, periodFormat)
                 PeriodSelector.Items.Add(temp)
-                temp = Format(MyDateRange(IAP - 3).StartTime, "MM/dd/yy HH:mm") & " to " & Format(MyDateRange(IAP - 3).EndTime, "MM/dd/yy HH:mm")
+                temp = Format(MyDateRange(IAP - 3).StartTime, periodFormat) & " to " & Format(MyDateRange(IAP - 3).EndTime, periodFormat)
                 PeriodSelector.Items.Add(temp)
             Catch ex As Exception
             End Try
@@ -122,7 +123,7 @@ Partial Module SystemCommon1
 
                     ' found it store the required info.
                     If PIONum > -1 Then
-                        Dim temp As String = Format(MyDateRange(PIONum).StartTime, "MM/dd/yy HH:mm") & " to " & Format(MyDateRange(PIONum).EndTime, "MM/dd/yy HH:mm")
+                        Dim temp As String = Format(MyDateRange(PIONum).StartTime, periodFormat) & " to " & Format(MyDateRange(PIONum).EndTime, periodFormat)
                         ' but add it only if the op period isn't already in the combobox
                         PIONum = -1
                         ' This compares the display text, so a period already listed from the

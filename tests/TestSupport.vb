@@ -4,13 +4,14 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Answers the program's modal message boxes during a test: while a DialogWatcher is alive, each
-''' MessageBox (or other modal form named in the constructor) is closed with the next queued answer
-''' (OK when none is queued) and its text is recorded in Messages.
+''' MessageBox is closed with the next queued answer (OK when none is queued) and its text is
+''' recorded in Messages; each InputBox gets the next text of Inputs and is closed with OK.
 ''' </summary>
 Public Class DialogWatcher
     Implements IDisposable
 
     Public ReadOnly Messages As New List(Of String)
+    Public ReadOnly Inputs As New Queue(Of String)
     Private ReadOnly answers As New Queue(Of DialogResult)
     Private WithEvents timer As New Timer With {.Interval = 50}
 
@@ -26,6 +27,9 @@ Public Class DialogWatcher
             If f.Modal AndAlso f.GetType.FullName.Contains("MessageBox") Then
                 Messages.Add(MessageText(f))
                 f.DialogResult = If(answers.Count > 0, answers.Dequeue(), DialogResult.OK)
+            ElseIf f.Modal AndAlso f.GetType Is GetType(Form) AndAlso Inputs.Count > 0 Then
+                f.Controls.OfType(Of TextBox).First.Text = Inputs.Dequeue()
+                f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
             End If
         Next
     End Sub
