@@ -34,7 +34,7 @@ Public Class AssetLocationTool
         Dim dRow As DataRow = Nothing
         AssetID.Items.Clear()
         ' Grouping gives one list entry per call sign, even when it flew several sorties.
-        SQL = "SELECT callsign FROM SortieList WHERE " & fixIncidentNumbers("incident") & " " & "`GROUP` BY callsign"
+        SQL = "SELECT callsign FROM SortieList WHERE " & fixIncidentNumbers("incident") & " " & "GROUP BY callsign"
         ds = SQLquery(SQL)
         If Not dataEOF(ds) Then
             For Each dRow In ds.Tables(0).Rows

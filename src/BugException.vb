@@ -50,7 +50,7 @@ Public Class BugException : Inherits ApplicationException
             SQL = "SELECT chart, grid, sectionID AS S1, POD, incidentDate FROM Grid WHERE incident='" & Replace(myIncident, "'", "''") & "' ORDER BY chart, Grid, sectionID, incidentDate"
         Else
             ' Adding 1439 minutes (23 h 59 m) keeps every row dated on the dateLimit day itself.
-            SQL = "SELECT chart, grid, sectionID AS S1, POD, incidentDate FROM Grid WHERE incidentDate<#" & MYSQLdate(DateAdd(DateInterval.Minute, 1439, CDate(dateLimit))) & "# AND incident='" & Replace(myIncident, "'", "''") & "' ORDER BY chart, Grid, sectionID, incidentDate"
+            SQL = "SELECT chart, grid, sectionID AS S1, POD, incidentDate FROM Grid WHERE incidentDate<'" & MYSQLdate(DateAdd(DateInterval.Minute, 1439, CDate(dateLimit))) & "' AND incident='" & Replace(myIncident, "'", "''") & "' ORDER BY chart, Grid, sectionID, incidentDate"
         End If
 
         rsTemp = SQLquery(SQL)

@@ -224,7 +224,7 @@ Partial Public Class CAPF122
                 Try
                     Dim C As String = Month(Incident_Date) & "/" & Mid(F4A.Text, 1, 2) & "/" & Year(Incident_Date) & " " & Mid(F4A.Text, 3, 2) & ":" & Mid(F4A.Text, 5, 2)
 
-                    SQLexecute("UPDATE mission_info SET closeDate='" & Format(CDate(C), "HH:mm MM/dd/yy") & "'")
+                    SQLexecute("UPDATE mission_info SET closeDate='" & Format(CDate(C), "HH:mm MM/dd/yy") & "' WHERE mission='" & fixTic(incident) & "'")
                 Catch ex As Exception
 
                 End Try
@@ -232,7 +232,7 @@ Partial Public Class CAPF122
 
             Else
                 Z = "UPDATE CAPF122 SET f4a=NULL WHERE fid='" & ID.Text & "'"
-                Dim Q As String = "UPDATE mission_info SET closeDate=NULL"
+                Dim Q As String = "UPDATE mission_info SET closeDate=NULL WHERE mission='" & fixTic(incident) & "'"
                 SQLexecute(Z)
                 SQLexecute(Q)
 

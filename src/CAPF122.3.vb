@@ -78,7 +78,7 @@ Partial Public Class CAPF122
         ' missing values blank.
         clear122()
 
-        S = SQLquery("SELECT * FROM CAPF122 WHERE mission='" & fixTic(incident) & "' AND [missiondate]='" & Incident_Date & "' and wing='" & fixTic(WingSelector.Items(WingSelector.SelectedIndex)) & "'")
+        S = SQLquery("SELECT * FROM CAPF122 WHERE mission='" & fixTic(incident) & "' AND `missiondate`='" & Incident_Date & "' and wing='" & fixTic(WingSelector.Items(WingSelector.SelectedIndex)) & "'")
         If dataEOF(S) Then
             ' 260 is Yes/No (4) plus second button as default (256), so No is preselected; 6 is
             ' the Yes result.

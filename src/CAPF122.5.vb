@@ -247,7 +247,7 @@ Partial Public Class CAPF122
         '' initial setup
         dt = "1/1/1950"
         cmdText = "report='" & fixTic(reportedBy.Text) & "'"
-        cmdText = cmdText & ", [dateTimeZ]='" & fixTic(dateTimeZ.Text) & "'"
+        cmdText = cmdText & ", `dateTimeZ`='" & fixTic(dateTimeZ.Text) & "'"
         If (WingSelector.Text = Trim(WingID)) Then
             report = "SELECT Grid.* FROM (CAPF104 INNER JOIN Taskings ON CAPF104.task = Taskings.shortDesc) INNER JOIN Grid ON Taskings.taskGrids = Grid.sortie " & _
                 "WHERE (((CAPF104.incidentDate)='" & MYSQLdate(Incident_Date) & "')) ORDER BY chart, Grid, [section]"
@@ -546,7 +546,7 @@ Partial Public Class CAPF122
         If Me.Text = "CAPF 122 Mission Report" Then
             If Not IsNumeric(ID.Text) Then
                 report = Now.ToFileTime
-                SQLexecute("INSERT INTO CAPF122 (fid, mission, [missiondate], report, wing) VALUES ('" & Now.ToFileTimeUtc.ToString & "', '" & fixTic(incident) & "', '" & Incident_Date & "', '" & report & "', '" & fixTic(Trim(WingID)) & "')")
+                SQLexecute("INSERT INTO CAPF122 (fid, mission, `missiondate`, report, wing) VALUES ('" & Now.ToFileTimeUtc.ToString & "', '" & fixTic(incident) & "', '" & Incident_Date & "', '" & report & "', '" & fixTic(Trim(WingID)) & "')")
                 ds = SQLquery("SELECT fid FROM CAPF122 WHERE report='" & report & "'")
                 dr = ds.Tables(0).Rows(0)
                 ID.Text = dr("fid")

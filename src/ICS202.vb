@@ -154,9 +154,9 @@ Public Class ICS202
                 values &= ", objectives=NULL"
             End If
             If ICS202Control.Text <> "" Then
-                values &= ", [control]='" & fixTic(ICS202Control.Text) & "'"
+                values &= ", `control`='" & fixTic(ICS202Control.Text) & "'"
             Else
-                values &= ", [control]=NULL"
+                values &= ", `control`=NULL"
             End If
             If ICS202Weather.Text <> "" Then
                 values &= ", weather='" & fixTic(ICS202Weather.Text) & "'"

@@ -276,7 +276,7 @@ Public Class RouteSeachGrids
                 newKeys &= ", '" & fixTic(myMissionName) & "'"
                 newValues &= ", objType"
                 newKeys &= ", 'Grid'"
-                newValues &= ", group"
+                newValues &= ", `group`"
                 newKeys &= ", 'Situation'"
 
                 ' A matching sector, cell, letter and incident name is updated rather than

@@ -144,7 +144,7 @@ Partial Public Class SituationUnitManager
     End Sub
     Private Sub ClearAllObjectsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClearAllObjectsToolStripMenuItem.Click
         ' All map objects of the current incident are removed before its files are deleted.
-        SQLexecute("Delete * FROM SituationObjects WHERE incident='" & fixTic(myMissionName) & "'")
+        SQLexecute("Delete FROM SituationObjects WHERE incident='" & fixTic(myMissionName) & "'")
         Dim di As New IO.DirectoryInfo(DropBoxPath)
         Dim aryFi As IO.FileInfo() = di.GetFiles("*.kml")
         Dim fi As IO.FileInfo

@@ -105,10 +105,10 @@ Partial Public Class SituationUnitManager
                                         aliasTail.deltaLong = deltaLong
                                         demoAlias.Add(singleLine(9), aliasTail)
 
-                                        cmdText = "DELETE FROM linkADSB WHERE incident='" & incident_Numbers(0) & "' AND wing='" & WingID & "' AND key='" & sqlText(singleLine(9)) & "'"
+                                        cmdText = "DELETE FROM linkADSB WHERE incident='" & incident_Numbers(0) & "' AND wing='" & WingID & "' AND `key`='" & sqlText(singleLine(9)) & "'"
                                         SQLexecute(cmdText)
 
-                                        cmdText = "INSERT INTO linkADSB (key ,aliasTail, callSign, deltaLat, deltaLong) VALUES ('" & sqlText(singleLine(0)) & "', '" & .Item("asset") & "', '" & getUnit("callSign") & "', '" & deltaLat & "', '" & deltaLong & "')"
+                                        cmdText = "INSERT INTO linkADSB (`key` ,aliasTail, callSign, deltaLat, deltaLong) VALUES ('" & sqlText(singleLine(0)) & "', '" & .Item("asset") & "', '" & getUnit("callSign") & "', '" & deltaLat & "', '" & deltaLong & "')"
                                         SQLexecute(cmdText)
 
 

@@ -204,7 +204,7 @@ Public Class SortieManager
                         valList &= ", 'Ref'"
                         fldLIst &= ", modified"
                         valList &= ", '" & Now.ToFileTimeUtc & "'"
-                        fldLIst &= ", group"
+                        fldLIst &= ", `group`"
                         valList &= ", 'Situation'"
                         SQLexecute("INSERT INTO situationObjects (" & fldLIst & ") VALUES (" & valList & ")")
                     End If

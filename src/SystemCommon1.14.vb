@@ -190,7 +190,7 @@ Partial Module SystemCommon1
         getCAPIDfromName = "000000"
         pos = InStr(mbrName, "[")
         If pos > 0 Then mbrName = Trim(Mid(mbrName, 1, pos - 1))
-        ICS211rst = SQLquery("SELECT TOP 1 capid FROM ICS211 WHERE ICS211.name='" & fixTic(mbrName) & "'")
+        ICS211rst = SQLquery("SELECT capid FROM ICS211 WHERE ICS211.name='" & fixTic(mbrName) & "'")
         If Not dataEOF(ICS211rst) Then getCAPIDfromName = ICS211rst.Tables(0).Rows(0).Item("capid")
     End Function
     Function buildMemberName(fullName As String) As String

@@ -303,6 +303,7 @@ Partial Module SystemCommon1
             Dim fldList As String = "incident"
             Dim dataList As String = "'" & stripIncident(incident_Number) & "'"
             fldList &= ", incidentDate"
+            dataList &= ", '" & MYSQLdate(Incident_Date) & "'"
             fldList &= ", wing"
             dataList &= ", '" & Trim(WingID) & "'"
             fldList &= ", WMIRSwing"
@@ -311,6 +312,7 @@ Partial Module SystemCommon1
             dataList &= ", 'UNKNOWN'"
             fldList &= ", checkin"
             fldList &= ", checkout"
+            dataList &= ", NULL, NULL"
 
             fldList &= ", agncy"
             If NonMemberCompany <> "" Then

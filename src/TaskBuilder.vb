@@ -536,7 +536,7 @@ Public Class TaskBuilder
             strSQL = "SELECT position FROM ICS207 WHERE incident='" & fixTic(MissionNumber.Text) & "' AND capid='" & userCAPID & "'"
             rsTemp = SQLquery(strSQL)
             If Not dataEOF(rsTemp) Then
-                columnDef = columnDef & ", [position]"
+                columnDef = columnDef & ", `position`"
                 valueDef = valueDef & ", '" & fixTic(rsTemp.Tables(0).Rows(0).Item(0).ToString) & "'"
             End If
 

@@ -193,7 +193,7 @@ Public Class TaskingBuilder
             q = q & ", description='" & fixTic(taskDescription.Text) & "'"
             q = q & ", deliverables='" & fixTic(taskDeliverables.Text) & "'"
             q = q & ", preparedBy='" & fixTic(preparedBy.Text) & "'"
-            q = q & ", [position]='" & fixTic(position.Text) & "'"
+            q = q & ", `position`='" & fixTic(position.Text) & "'"
             q = q & ", phoneNumber='" & fixTic(phone.Text) & "'"
             q = q & ", safetyName='" & fixTic(safetyName.Text) & "'"
             q = q & ", reqType='Basic'"
@@ -274,7 +274,7 @@ Public Class TaskingBuilder
             End If
 
             If position.Text <> "" Then
-                c1 = c1 & ", [position]"
+                c1 = c1 & ", `position`"
                 q = q & ", '" & fixTic(position.Text) & "'"
             End If
 

@@ -225,7 +225,7 @@ Public Class demoSortieListManager
         ' Update Sortie Table
         Grid.Rows.Clear()
         Dim Temp As DataSet
-        Temp = SQLquery("SELECT * FROM SortieList WHERE" & fixIncidentNumbers("incident") & " ORDER BY [sortieNumber]")
+        Temp = SQLquery("SELECT * FROM SortieList WHERE" & fixIncidentNumbers("incident") & " ORDER BY `sortieNumber`")
         If dataEOF(Temp) = False Then
             For Each Rtemp In Temp.Tables(0).Rows
                 Grid.Rows.Add()
