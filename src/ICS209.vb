@@ -413,7 +413,7 @@ Public Class ICS209
         values += ", '" & MYSQLdate(Incident_Date) & "'"
 
         fields += ", opperiodEnd"
-        values += ", '" + DateAdd(DateInterval.Hour, opPeriodHours, Incident_Date) + "'"
+        values += ", '" + MYSQLdate(DateAdd(DateInterval.Hour, opPeriodHours, Incident_Date)) + "'"
 
         If initial.Checked Then
             fields += ", reportVersion"

@@ -284,11 +284,9 @@ Partial Public Class SituationUnitManager
             sqlFields = sqlFields & ", incidentName"
             sqlValues = sqlValues & ", '" & fixTic(myMissionName) & "'"
             sqlFields = sqlFields & ", fid"
-            ' These hold a culture-formatted date string, not the FILETIME number that routes and
-            ' sitMaster use, so the two cannot be compared numerically.
-            sqlValues = sqlValues & ", '" & Now.ToUniversalTime.ToString & "'"
+            sqlValues = sqlValues & ", '" & Now.ToFileTimeUtc.ToString & "'"
             sqlFields = sqlFields & ", modified"
-            sqlValues = sqlValues & ", '" & Now.ToUniversalTime.ToString & "'"
+            sqlValues = sqlValues & ", '" & Now.ToFileTimeUtc.ToString & "'"
             sqlFields = sqlFields & ", objType"
             sqlValues = sqlValues & ", 'Grid'"
             sqlFields = sqlFields & ", `group`"

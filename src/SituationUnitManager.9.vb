@@ -46,7 +46,7 @@ Partial Public Class SituationUnitManager
 
         fillGrid()
 
-        cmdText = "SELECT asset FROM ICS218 WHERE aircraft<>0 AND incidentDate='" & Incident_Date & "' AND " & fixIncidentNumbers("Incident") & " GROUP BY asset"
+        cmdText = "SELECT asset FROM ICS218 WHERE aircraft<>0 AND incidentDate='" & MYSQLdate(Incident_Date) & "' AND " & fixIncidentNumbers("Incident") & " GROUP BY asset"
         Dim ics218 As DataSet = SQLquery(cmdText)
 
         If dataEOF(ics218) = False Then
@@ -279,7 +279,7 @@ Partial Public Class SituationUnitManager
                                 SQLexecute(cmdText)
                             Else
 
-                                cmdText = "INSERT INTO sortieContacts (incident, incidentDate, sortie, air, eventTime, eventType, source, fid) VALUES ('" & incident_Numbers(0) & "', '" & Incident_Date & "', '" & sortieCheck.Tables(0).Rows(0)(0) & "', 1, '" & Now.ToUniversalTime & "', 'ADS-B', 'Comm', '" & Now.ToFileTimeUtc.ToString & "')"
+                                cmdText = "INSERT INTO sortieContacts (incident, incidentDate, sortie, air, eventTime, eventType, source, fid) VALUES ('" & incident_Numbers(0) & "', '" & MYSQLdate(Incident_Date) & "', '" & sortieCheck.Tables(0).Rows(0)(0) & "', 1, '" & Now.ToUniversalTime & "', 'ADS-B', 'Comm', '" & Now.ToFileTimeUtc.ToString & "')"
                                 SQLexecute(cmdText)
 
                             End If
@@ -314,9 +314,9 @@ Partial Public Class SituationUnitManager
                                     tic = "Sortie: " & foo("sortieNumber") & ";  Tasking: " & foo("trackingNo").ToString
                                     Exit For
                                 Else
-                                    cmdText = "SELECT recordNumber FROM CAPF110 WHERE mission='" & incident_Numbers(0) & "' AND incidentDate='" & Incident_Date & "' AND aircraft=1 AND `call`='" & sqlText(singleSortie.Call_Sign) & "' AND mType='ATA - Actual Time of Arrival' AND sortie='" & foo("sortieNumber") & "'"
+                                    cmdText = "SELECT recordNumber FROM CAPF110 WHERE mission='" & incident_Numbers(0) & "' AND incidentDate='" & MYSQLdate(Incident_Date) & "' AND aircraft=1 AND `call`='" & sqlText(singleSortie.Call_Sign) & "' AND mType='ATA - Actual Time of Arrival' AND sortie='" & foo("sortieNumber") & "'"
                                     If dataEOF(SQLquery(cmdText)) = True Then
-                                        cmdText = "SELECT recordNumber FROM CAPF110 WHERE mission='" & incident_Numbers(0) & "' AND incidentDate='" & Incident_Date & "' AND aircraft=1 AND `call`='" & sqlText(singleSortie.Call_Sign) & "' AND mType='ATD - Actual Time of Departure' AND sortie='" & foo("sortieNumber") & "'"
+                                        cmdText = "SELECT recordNumber FROM CAPF110 WHERE mission='" & incident_Numbers(0) & "' AND incidentDate='" & MYSQLdate(Incident_Date) & "' AND aircraft=1 AND `call`='" & sqlText(singleSortie.Call_Sign) & "' AND mType='ATD - Actual Time of Departure' AND sortie='" & foo("sortieNumber") & "'"
                                         SQLquery(cmdText)
                                         tic = tic & "Sortie: " & foo("sortieNumber") & ";  Tasking: " & foo("trackingNo").ToString & vbNewLine
                                     End If

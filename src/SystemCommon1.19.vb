@@ -382,7 +382,7 @@ Partial Module SystemCommon1
                         Else
                             Select Case LCase(dataType)
                                 Case "string" : MySystemFields = MySystemFields & " '" & fixTic(Value) & "',"
-                                Case "datetime" : MySystemFields = MySystemFields & " '" & Value & "',"
+                                Case "datetime" : MySystemFields = MySystemFields & " '" & MYSQLdate(Value) & "',"
                                 Case "dbnull"
                                 Case "int32" : MySystemFields = MySystemFields & " " & Value & ","
                                 Case "boolean"

@@ -170,7 +170,7 @@ Partial Module SystemCommon1
                 ' is null or no period covers it, the newest period for the incident is used
                 ' instead.
                 If Not checkNull(row("etd")) Then
-                    SQL = "SELECT * FROM ICS205 WHERE incident='" & sqlText104(row("incident")) & "' AND periodStart<='" & row("etd") & "' AND periodEnd>='" & row("etd") & "'"
+                    SQL = "SELECT * FROM ICS205 WHERE incident='" & sqlText104(row("incident")) & "' AND periodStart<='" & MYSQLdate(row("etd")) & "' AND periodEnd>='" & MYSQLdate(row("etd")) & "'"
                 Else
                     SQL = "SELECT * FROM ICS205 WHERE incident='" & sqlText104(row("incident")) & "' ORDER BY periodstart DESC"
                 End If

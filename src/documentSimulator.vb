@@ -34,7 +34,7 @@ Public Class documentSimulator
         valueList &= ", '" & WingID & "'"
 
         fieldList &= ", startTime"
-        valueList &= ", '" & Incident_Date & "'"
+        valueList &= ", '" & MYSQLdate(Incident_Date) & "'"
 
         fieldList &= ", author"
         valueList &= ", '" & "Harlow, Jordan" & "'"
@@ -206,13 +206,13 @@ Public Class documentSimulator
         valueList &= ", '" & WingID & "'"
 
         fieldList &= ", periodStart"
-        valueList &= ", '" & Incident_Date & "'"
+        valueList &= ", '" & MYSQLdate(Incident_Date) & "'"
 
 
         fieldList &= ", periodEnd"
         ' End is the start plus whole minutes of opPeriodHours. 12 hours gives 720 minutes and 1.5
         ' gives 90, and Int drops any fraction of a minute.
-        valueList &= ", '" & DateAdd(DateInterval.Minute, Int(opPeriodHours * 60), Incident_Date) & "'"
+        valueList &= ", '" & MYSQLdate(DateAdd(DateInterval.Minute, Int(opPeriodHours * 60), Incident_Date)) & "'"
 
 
         fieldList &= ", author"
@@ -371,11 +371,11 @@ Public Class documentSimulator
         valueList &= ", '" & incident_Numbers(0) & "'"
 
         fieldList &= ", periodStart"
-        valueList &= ", '" & Incident_Date & "'"
+        valueList &= ", '" & MYSQLdate(Incident_Date) & "'"
 
 
         fieldList &= ", periodEnd"
-        valueList &= ", '" & DateAdd(DateInterval.Minute, Int(opPeriodHours * 60), Incident_Date) & "'"
+        valueList &= ", '" & MYSQLdate(DateAdd(DateInterval.Minute, Int(opPeriodHours * 60), Incident_Date)) & "'"
 
         fieldList &= ", safetyMessage"
         Dim tic As String = "Educate everyone in the workplace about the safety requirements and consider posting a list of workplace safety tips." & vbCrLf & vbCrLf

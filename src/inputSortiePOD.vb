@@ -106,7 +106,7 @@ Public Class inputSortiePOD
 
         data = SQLquery("SELECT sortieDate FROM sortieList WHERE incident='" & incident_Numbers(0) &
                         "' AND sortieNumber='" & sortieSelecttor.Text & "'")
-        incDate = Format(CDate(data.Tables(0).Rows(0)("sortieDate")), "MM/dd/yyyy")
+        incDate = Format(CDate(data.Tables(0).Rows(0)("sortieDate")), "yyyy-MM-dd")
 
         secNum = 0
         If sectionSelector.Text = "_ALL" Then
