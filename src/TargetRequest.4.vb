@@ -399,28 +399,6 @@ Partial Public Class TargetRequest
                 If impactAssesssment.Checked = True Then
                     insertFields = insertFields & ", type"
                     insertValues = insertValues & ", 'ImpactAssessment'"
-                    'Break the lat/long down
-                    If IsNumeric(latDegrees.Text) And Not IsNumeric(latMinutes.Text) Then
-                        insertFields = insertFields & ", latitude"
-                        insertValues = insertValues & ", " & latDegrees.Text
-                    Else
-                        If IsNumeric(latDegrees.Text) And IsNumeric(latMinutes.Text) Then
-                            insertFields = insertFields & ", latitude"
-                            Dim lat = Int(latDegrees.Text) + (latMinutes.Text / 60)
-                            insertValues = insertValues & ", " & lat
-                        End If
-                    End If
-
-                    If IsNumeric(longDegrees.Text) And Not IsNumeric(longMinutes.Text) Then
-                        insertFields = insertFields & ", longitude"
-                        insertValues = insertValues & ", " & longDegrees.Text
-                    Else
-                        If IsNumeric(longDegrees.Text) And IsNumeric(longMinutes.Text) Then
-                            insertFields = insertFields & ", longitude"
-                            Dim temp = Int(longDegrees.Text) + (longMinutes.Text / 60)
-                            insertValues = insertValues & ", " & temp
-                        End If
-                    End If
                 End If
                 If Other.Checked = True Then
                     insertFields = insertFields & ", type"
