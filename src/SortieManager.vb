@@ -216,7 +216,7 @@ Public Class SortieManager
 
     Private Sub sortie_Period_SelectedIndexChanged(sender As Object, e As EventArgs) Handles sortie_Period.SelectedIndexChanged
         sortieList.Items.Clear()
-        Dim ds = SQLquery("SELECT sortie, opPeriod, etd FROM sorties WHERE wing='" & WingID & "' AND mission='" & incident_Numbers(0) & "' AND opPeriod='" & Format(CDate(sortie_Period.Text), "MM/dd/yyyy HH:mm") & "' ORDER BY sortie")
+        Dim ds = SQLquery("SELECT sortie, opPeriod, etd FROM sorties WHERE wing='" & WingID & "' AND mission='" & incident_Numbers(0) & "' AND opPeriod='" & CDate(sortie_Period.Text) & "' ORDER BY sortie")
         If dataEOF(ds) = False Then
             For Each r As DataRow In ds.Tables(0).Rows
                 Dim thisDate = CDate(Format(CDate(r.Item("opPeriod").ToString), "MM/dd/yyyy") & " " & Format(CDate(r.Item("etd")), "HH:mm"))
