@@ -166,7 +166,7 @@ Partial Public Class IAP
             Dim outputFileSource As String
 
             'ProgramCharts
-            textWebURL = "https://www.weather.gov/oun/sfcmaps"
+            textWebURL = r.GetSetting("ICS Toolbox", "Web", "SurfaceMaps", "http://127.0.0.1:8089/weather/sfcmaps")
             WaitFlag = True
             WebBrowser1.Navigate(textWebURL)
             ' This loop only ends once WaitFlag becomes False. If that never happens, the build
@@ -197,7 +197,7 @@ Partial Public Class IAP
             results(resultscnt) = outputFile
 
             'Satelite
-            textWebURL = "https://weather.msfc.nasa.gov/goes/abi/goesEastconusband02.html"
+            textWebURL = r.GetSetting("ICS Toolbox", "Web", "Satellite", "http://127.0.0.1:8089/weather/goes")
             WaitFlag = True
             WebBrowser1.Navigate(textWebURL)
             While WaitFlag = True
@@ -226,7 +226,7 @@ Partial Public Class IAP
 
             ' RadarList must have a selection. SelectedIndex is -1 when nothing is selected, which
             ' would index outside radarsites.
-            Dim radarImage As String = "https://radar.weather.gov/radar.php?product=N0R&rid=" + radarsites(RadarList.SelectedIndex) + "&loop=no"
+            Dim radarImage As String = r.GetSetting("ICS Toolbox", "Web", "Radar", "http://127.0.0.1:8089/weather/radar") + "?product=N0R&rid=" + radarsites(RadarList.SelectedIndex) + "&loop=no"
 
             textWebURL = radarImage
             WaitFlag = True
@@ -272,7 +272,7 @@ Partial Public Class IAP
                 MsgBox("No stations identifiers have been entered for both the Local location. The Metar page will not be available.", , "Incident Mnagement System")
             Else
 
-                textWebURL = "https://www.aviationweather.gov/metar/data?ids=" + LocalICAO.Text + "&format=decoded&hours=0&taf=on&layout=on"
+                textWebURL = r.GetSetting("ICS Toolbox", "Web", "Metar", "http://127.0.0.1:8089/weather/metar") + "?ids=" + LocalICAO.Text + "&format=decoded&hours=0&taf=on&layout=on"
                 WaitFlag = True
                 WebBrowser1.Navigate(textWebURL)
                 While WaitFlag = True
@@ -305,7 +305,7 @@ Partial Public Class IAP
                 MsgBox("No stations identifiers have been entered for both the Target location. The Metar page will not be available.", , "Incident Mnagement System")
             Else
 
-                textWebURL = "https://www.aviationweather.gov/metar/data?ids=" + TargetICAO.Text + "&format=decoded&hours=0&taf=on&layout=on"
+                textWebURL = r.GetSetting("ICS Toolbox", "Web", "Metar", "http://127.0.0.1:8089/weather/metar") + "?ids=" + TargetICAO.Text + "&format=decoded&hours=0&taf=on&layout=on"
                 WaitFlag = True
                 WebBrowser1.Navigate(textWebURL)
                 While WaitFlag = True

@@ -438,7 +438,7 @@ Partial Module SystemCommon1
         Try
             ' True only when the request completes with HTTP 200. GetResponse throws a
             ' WebException for error status codes, and every exception returns False.
-            Dim objRequest As Net.HttpWebRequest = Net.WebRequest.Create("http://www.google.com")
+            Dim objRequest As Net.HttpWebRequest = Net.WebRequest.Create(r.GetSetting("ICS Toolbox", "Web", "InternetCheck", "http://127.0.0.1:8089/"))
             Dim objResponse As Net.HttpWebResponse = objRequest.GetResponse
             objRequest.Abort()
 

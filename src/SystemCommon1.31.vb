@@ -34,7 +34,7 @@ Partial Module SystemCommon1
             If includeAsset Then
                 Try
                     Dim objStream As Stream = Net.WebRequest _
-                        .Create("https://api.findmespot.com/spot-main-web/consumer/rest-api/2.0/public/feed/" &
+                        .Create(r.GetSetting("ICS Toolbox", "Web", "SPOT", "http://127.0.0.1:8089/spot/feed/") &
                                 oneRec("link") & "/message").GetResponse.GetResponseStream()
                     Dim objReader As New StreamReader(objStream)
                     XMLreply = objReader.ReadToEnd()
@@ -47,7 +47,7 @@ Partial Module SystemCommon1
                         indx1 = InStr(x, XMLreply, "dateTime")
                         indx2 = InStr(indx1, XMLreply, ",")
                         MsgTime = Iso8601TimeToLocalVbTime(Mid(XMLreply, indx1 + 11, indx2 - indx1 - 12))
-                        ds2 = SQLquery("select fid FROM APRS where id='" & fixTic(oneRec("linkName").ToString) & "' AND wing='" &
+                        ds2 = SQLquery("select * FROM APRS where id='" & fixTic(oneRec("linkName").ToString) & "' AND wing='" &
                                        Trim(WingID) & "' AND EventtimeStamp='" & MYSQLdate(MsgTime) & "'")
                         If dataEOF(ds2) Then
                             indx1 = InStr(x, XMLreply, "latitude")

@@ -12,7 +12,7 @@ Partial Module SystemCommon1
         fullAddress = ""
         ' Only spaces are encoded, so the address must not contain characters that need other URL
         ' escaping.
-        Dim uriString As String = "https://maps.googleapis.com/maps/api/geocode/json?address=" + addr.Replace(" ", "+") + "&key=YOUR_GOOGLE_API_KEY"
+        Dim uriString As String = r.GetSetting("ICS Toolbox", "Web", "Geocoder", "http://127.0.0.1:8089/maps/api/geocode/json") + "?address=" + addr.Replace(" ", "+") + "&key=YOUR_GOOGLE_API_KEY"
         Dim myrequest As HttpWebRequest = WebRequest.Create(uriString)
         Dim myResponse As HttpWebResponse = CType(myrequest.GetResponse(), HttpWebResponse)
         ' Callers get 0, 0 here. HttpWebRequest raises WebException for error statuses instead of
@@ -195,10 +195,10 @@ Partial Module SystemCommon1
 
     End Function
     Sub UploadFTPFiles(ByVal fileToUpload As String, ByVal targetFileName As String, Optional ByVal deletePhoto As Boolean = True)
-        Dim ftpName As String = "ftp.toolbox-files.example"
-        Dim ftpUser As String = "ftpuser@toolbox-files.example"
-        Dim ftpPwd As String = "FTP_PASSWORD_PLACEHOLDER"
-        Dim request As System.Net.FtpWebRequest = DirectCast(System.Net.WebRequest.Create(New Uri("ftp://" & ftpName & "/Toolbox/" & targetFileName)), System.Net.FtpWebRequest)
+        Dim ftpName As String = r.GetSetting("ICS Toolbox", "FTP", "Host", "127.0.0.1:2121")
+        Dim ftpUser As String = r.GetSetting("ICS Toolbox", "FTP", "User", "toolbox")
+        Dim ftpPwd As String = r.GetSetting("ICS Toolbox", "FTP", "Password", "toolbox")
+        Dim request As System.Net.FtpWebRequest = DirectCast(System.Net.WebRequest.Create(New Uri("ftp://" & ftpName & r.GetSetting("ICS Toolbox", "FTP", "Folder", "/Toolbox/") & targetFileName)), System.Net.FtpWebRequest)
         request.Credentials = New System.Net.NetworkCredential(ftpUser, ftpPwd)
         request.Method = System.Net.WebRequestMethods.Ftp.UploadFile
         ' The whole file is read into memory before the upload starts.
@@ -220,15 +220,15 @@ Partial Module SystemCommon1
     Sub DownloadFTPFiles(ByVal FTPfileName As String, ByVal taregtFileName As String)
         ' This overload does not overwrite, so an existing taregtFileName raises an error.
         My.Computer.Network.DownloadFile(
-    "ftp://ftp.toolbox-files.example/Toolbox/" & FTPfileName,
+    "ftp://" & r.GetSetting("ICS Toolbox", "FTP", "Host", "127.0.0.1:2121") & r.GetSetting("ICS Toolbox", "FTP", "Folder", "/Toolbox/") & FTPfileName,
     taregtFileName,
-    "ftpuser@toolbox-files.example", "FTP_PASSWORD_PLACEHOLDER")
+    r.GetSetting("ICS Toolbox", "FTP", "User", "toolbox"), r.GetSetting("ICS Toolbox", "FTP", "Password", "toolbox"))
     End Sub
     Function getImageFromFTP(fileName As String) As Stream
-        Dim ftpName As String = "ftp.toolbox-files.example"
-        Dim ftpUser As String = "ftpuser@toolbox-files.example"
-        Dim ftpPwd As String = "FTP_PASSWORD_PLACEHOLDER"
-        Dim request As System.Net.FtpWebRequest = DirectCast(System.Net.WebRequest.Create("ftp://" & ftpName & "/Toolbox/" & fileName), System.Net.FtpWebRequest)
+        Dim ftpName As String = r.GetSetting("ICS Toolbox", "FTP", "Host", "127.0.0.1:2121")
+        Dim ftpUser As String = r.GetSetting("ICS Toolbox", "FTP", "User", "toolbox")
+        Dim ftpPwd As String = r.GetSetting("ICS Toolbox", "FTP", "Password", "toolbox")
+        Dim request As System.Net.FtpWebRequest = DirectCast(System.Net.WebRequest.Create("ftp://" & ftpName & r.GetSetting("ICS Toolbox", "FTP", "Folder", "/Toolbox/") & fileName), System.Net.FtpWebRequest)
         request.Method = System.Net.WebRequestMethods.Ftp.DownloadFile
         request.Credentials = New System.Net.NetworkCredential(ftpUser, ftpPwd)
         Dim response As System.Net.FtpWebResponse = DirectCast(request.GetResponse(), System.Net.FtpWebResponse)
