@@ -48,14 +48,14 @@ Public Class Login
         Dim dox As Integer = CInt(DateDiff(DateInterval.Day, Now, CDate("6/4/2011"), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
         computerZone = computerZ
 
-        If Not System.IO.Directory.Exists(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\ICS Toolbox\App_Data") Then
+        If Not System.IO.Directory.Exists(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\ICS Toolbox\app_data") Then
             Try
                 System.IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\ICS Toolbox")
             Catch ex As Exception
 
             End Try
             Try
-                System.IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\ICS Toolbox\App_Data")
+                System.IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\ICS Toolbox\app_data")
             Catch ex As Exception
 
             End Try
