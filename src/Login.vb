@@ -75,6 +75,7 @@ Public Class Login
                 r.SaveSetting("ICS Toolbox", "Network", "wing", Trim(iName))
             End If
         Else
+            LANpath = r.GetSetting("ICS Toolbox", "Network", "LANpath", Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox")
             Dim selectDB As String = CStr(r.GetSetting("ICS Toolbox", "Network", "Wng", ""))
             If Not System.IO.Directory.Exists(LANpath + "\" + Trim(selectDB)) Then
                 System.IO.Directory.CreateDirectory(LANpath + "\" + Trim(selectDB))
@@ -238,6 +239,7 @@ Public Class Login
                        "VALUES ('" & Environment.MachineName & "', 'ICS Toolbox', '" & fixTic(yourName.Text) & "', '" & fixTic(yourEmail.Text) & "', '" &
                        fixTic(yourOrganization.Text) & "', '" & fixTic(yourState.Text) & "', '" & CStr(Now()) + "' ,'" & CStr(Now()) + "')")
             myOrganization = yourOrganization.Text
+            ownerName = yourName.Text
             DialogResult = Windows.Forms.DialogResult.Yes
         End If
     End Sub

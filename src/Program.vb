@@ -6,6 +6,7 @@ Module Program
         Application.EnableVisualStyles()
         Dim result As DialogResult = New Login().ShowDialog()
         If result = DialogResult.OK OrElse result = DialogResult.Yes Then
+            Application.Run(New MainWindow())
         End If
     End Sub
 End Module

@@ -45,6 +45,17 @@ Partial Module SystemCommon1
         End If
         incident_Number = If(incident_Numbers.Count > 0, incident_Numbers(0), "")
         user_name = ownerName
+        LANpath = r.GetSetting("ICS Toolbox", "Network", "LANpath", Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox")
+        IMUdbPath = LANpath & "\"
+        myDocumentFolder = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+        opPeriodHours = CInt(r.GetSetting("ICS Toolbox", "Parameters", "opPeriodHours", "12"))
+        ICPoffset = CInt(r.GetSetting("ICS Toolbox", "Parameters", "ICPoffset", "0"))
+        ' The period starts at the mission's perstart time of day (midnight without one), stepped
+        ' by opPeriodHours to the period that holds the present time.
+        Incident_Date = If(dataEOF(SQLquery("SELECT perstart FROM mission_info WHERE perstart IS NOT NULL AND wing='" & fixTic(WingID) & "' AND mission='" & fixTic(incident_Number) & "'")), Today, getPeriodStart(Now))
+        Do While Incident_Date > Now : Incident_Date = DateAdd(DateInterval.Hour, -opPeriodHours, Incident_Date) : Loop
+        Do While DateAdd(DateInterval.Hour, opPeriodHours, Incident_Date) <= Now : Incident_Date = DateAdd(DateInterval.Hour, opPeriodHours, Incident_Date) : Loop
+        opsPeriodStart = Incident_Date
         r.SaveSetting("Settings", "Initial", "missionName", missionName)
     End Sub
 
