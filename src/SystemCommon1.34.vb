@@ -50,11 +50,14 @@ Partial Module SystemCommon1
         myDocumentFolder = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
         opPeriodHours = CInt(r.GetSetting("ICS Toolbox", "Parameters", "opPeriodHours", "12"))
         ICPoffset = CInt(r.GetSetting("ICS Toolbox", "Parameters", "ICPoffset", "0"))
-        ' The period starts at the mission's perstart time of day (midnight without one), stepped
-        ' by opPeriodHours to the period that holds the present time.
-        Incident_Date = If(dataEOF(SQLquery("SELECT perstart FROM mission_info WHERE perstart IS NOT NULL AND wing='" & fixTic(WingID) & "' AND mission='" & fixTic(incident_Number) & "'")), Today, getPeriodStart(Now))
-        Do While Incident_Date > Now : Incident_Date = DateAdd(DateInterval.Hour, -opPeriodHours, Incident_Date) : Loop
-        Do While DateAdd(DateInterval.Hour, opPeriodHours, Incident_Date) <= Now : Incident_Date = DateAdd(DateInterval.Hour, opPeriodHours, Incident_Date) : Loop
+        ' The periods start at the mission's perstart time of day (midnight when mission_info has
+        ' none); the current one is the period that holds the present time.
+        Try
+            Incident_Date = getPeriodStart(Now)
+        Catch ex As Exception
+            Incident_Date = Today
+        End Try
+        Incident_Date = getIncidentDate(Now)
         opsPeriodStart = Incident_Date
         r.SaveSetting("Settings", "Initial", "missionName", missionName)
     End Sub

@@ -28,13 +28,16 @@ Public Class documentSimulator
         Dim valueList = "'" & MYSQLdate(Incident_Date) & "'"
 
         fieldList &= ", incident"
-        valueList &= ", '" & incident_Numbers(0) & "'"
+        valueList &= ", '" & fixTic(myMissionName) & "'"
+
+        fieldList &= ", facility"
+        valueList &= ", 'ICP'"
 
         fieldList &= ", wing"
         valueList &= ", '" & WingID & "'"
 
         fieldList &= ", startTime"
-        valueList &= ", '" & Incident_Date & "'"
+        valueList &= ", '" & MYSQLdate(Incident_Date) & "'"
 
         fieldList &= ", author"
         valueList &= ", '" & "Harlow, Jordan" & "'"
@@ -114,7 +117,7 @@ Public Class documentSimulator
             Dim valueList = "'" & MYSQLdate(Incident_Date) & "'"
 
             fieldList &= ", incident"
-            valueList &= ", '" & incident_Numbers(0) & "'"
+            valueList &= ", '" & fixTic(myMissionName) & "'"
 
             fieldList &= ", wing"
             valueList &= ", '" & WingID & "'"
@@ -156,7 +159,10 @@ Public Class documentSimulator
 
 
         fieldList &= ", incident"
-        valueList &= ", '" & incident_Numbers(0) & "'"
+        valueList &= ", '" & fixTic(myMissionName) & "'"
+
+        fieldList &= ", facility"
+        valueList &= ", 'ICP'"
 
 
         fieldList &= ", wing"
@@ -200,19 +206,19 @@ Public Class documentSimulator
 
 
         fieldList &= ", incident"
-        valueList &= ", '" & incident_Numbers(0) & "'"
+        valueList &= ", '" & fixTic(myMissionName) & "'"
 
         fieldList &= ", wing"
         valueList &= ", '" & WingID & "'"
 
         fieldList &= ", periodStart"
-        valueList &= ", '" & Incident_Date & "'"
+        valueList &= ", '" & MYSQLdate(Incident_Date) & "'"
 
 
         fieldList &= ", periodEnd"
         ' End is the start plus whole minutes of opPeriodHours. 12 hours gives 720 minutes and 1.5
         ' gives 90, and Int drops any fraction of a minute.
-        valueList &= ", '" & DateAdd(DateInterval.Minute, Int(opPeriodHours * 60), Incident_Date) & "'"
+        valueList &= ", '" & MYSQLdate(DateAdd(DateInterval.Minute, Int(opPeriodHours * 60), Incident_Date)) & "'"
 
 
         fieldList &= ", author"
@@ -368,7 +374,10 @@ Public Class documentSimulator
         Dim valueList = "'" & MYSQLdate(Incident_Date) & "'"
 
         fieldList &= ", incidentNumber"
-        valueList &= ", '" & incident_Numbers(0) & "'"
+        valueList &= ", '" & fixTic(myMissionName) & "'"
+
+        fieldList &= ", facility"
+        valueList &= ", 'ICP'"
 
         fieldList &= ", periodStart"
         valueList &= ", '" & Incident_Date & "'"
