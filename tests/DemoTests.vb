@@ -1,14 +1,4 @@
 Public Class DemoTests
-    ''' <summary>Closes the next modal form of the given type from a timer, after letting a test set it up.</summary>
-    Private Shared Sub AnswerDialog(Of T As Form)(setUp As Action(Of T))
-        Dim tm As New Timer With {.Interval = 100}
-        AddHandler tm.Tick, Sub()
-                                Dim d = Application.OpenForms.OfType(Of T).FirstOrDefault()
-                                If d IsNot Nothing AndAlso d.Modal Then tm.Stop() : setUp(d)
-                            End Sub
-        tm.Start()
-    End Sub
-
     <Fact>
     Public Sub TimerWritesTheFormsThatTheirWindowsRead()
         Dim name As String = NewMission("97M0001")
@@ -31,7 +21,7 @@ Public Class DemoTests
         Using w As New DialogWatcher(), f As New ICS202
             f.Show()
             f.ICPname.Text = "ICP"
-            AnswerDialog(Of ICS202Selector)(Sub(d)
+            SharedPiecesTests.AnswerDialog(Of ICS202Selector)(Sub(d)
                                                 d.ListBox1.SelectedIndex = 0
                                                 d.DialogResult = DialogResult.OK
                                             End Sub)
@@ -49,8 +39,7 @@ Public Class DemoTests
             f.Show()
             Assert.Contains("ICP", f.medFacilityName.Items.Cast(Of Object).Select(Function(x) x.ToString))
         End Using
-        Using w As New DialogWatcher(), f As New AssignmentList
-            f.Show()
+        Using f As New AssignmentList
             f.ICPname.Items.Add("ICP")
             f.ICPname.Text = "ICP"
             f.getDuties(Incident_Date)

@@ -4,6 +4,7 @@ Public Class StartTests
         Dim up As Boolean = fnChkInternetConn()
         Using w As New DialogWatcher(), f As New Login
             f.Show()
+            Application.DoEvents()
             Assert.Equal(r.GetSetting("ICS Toolbox", "Network", "Wng", ""), WingID)
             Assert.Equal(Not up, w.Messages.Any(Function(m) m.Contains("requires an internet connection")))
         End Using
