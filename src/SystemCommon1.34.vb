@@ -32,7 +32,8 @@ Partial Module SystemCommon1
 
     ''' <summary>
     ''' Makes the named mission of the database the current one: the globals that the windows read
-    ''' are set from its rows in IncidentComplex, and the name is kept in the settings.
+    ''' are set from its rows in IncidentComplex, mission_info and the settings (paths, period
+    ''' length and offset), and the name is kept in the settings.
     ''' </summary>
     Public Sub OpenMission(ByVal missionName As String)
         myMissionName = missionName
