@@ -28,7 +28,10 @@ Public Class documentSimulator
         Dim valueList = "'" & MYSQLdate(Incident_Date) & "'"
 
         fieldList &= ", incident"
-        valueList &= ", '" & incident_Numbers(0) & "'"
+        valueList &= ", '" & fixTic(myMissionName) & "'"
+
+        fieldList &= ", facility"
+        valueList &= ", 'ICP'"
 
         fieldList &= ", wing"
         valueList &= ", '" & WingID & "'"
@@ -114,7 +117,7 @@ Public Class documentSimulator
             Dim valueList = "'" & MYSQLdate(Incident_Date) & "'"
 
             fieldList &= ", incident"
-            valueList &= ", '" & incident_Numbers(0) & "'"
+            valueList &= ", '" & fixTic(myMissionName) & "'"
 
             fieldList &= ", wing"
             valueList &= ", '" & WingID & "'"
@@ -156,7 +159,10 @@ Public Class documentSimulator
 
 
         fieldList &= ", incident"
-        valueList &= ", '" & incident_Numbers(0) & "'"
+        valueList &= ", '" & fixTic(myMissionName) & "'"
+
+        fieldList &= ", facility"
+        valueList &= ", 'ICP'"
 
 
         fieldList &= ", wing"
@@ -200,7 +206,7 @@ Public Class documentSimulator
 
 
         fieldList &= ", incident"
-        valueList &= ", '" & incident_Numbers(0) & "'"
+        valueList &= ", '" & fixTic(myMissionName) & "'"
 
         fieldList &= ", wing"
         valueList &= ", '" & WingID & "'"
@@ -368,7 +374,10 @@ Public Class documentSimulator
         Dim valueList = "'" & MYSQLdate(Incident_Date) & "'"
 
         fieldList &= ", incidentNumber"
-        valueList &= ", '" & incident_Numbers(0) & "'"
+        valueList &= ", '" & fixTic(myMissionName) & "'"
+
+        fieldList &= ", facility"
+        valueList &= ", 'ICP'"
 
         fieldList &= ", periodStart"
         valueList &= ", '" & MYSQLdate(Incident_Date) & "'"
