@@ -3,6 +3,7 @@ Public Class StartTests
     Public Sub LoginLoadTakesTheWingAndRunsTheInternetCheck()
         Dim up As Boolean = fnChkInternetConn()
         Using w As New DialogWatcher(), f As New Login
+            w.Inputs.Enqueue("NV")
             f.Show()
             Application.DoEvents()
             Assert.Equal(r.GetSetting("ICS Toolbox", "Network", "Wng", ""), WingID)
