@@ -417,7 +417,7 @@ Public Class ICS209
         values += ", '" & MYSQLdate(Mid(beginningOpPeriod.Text, 1, 14)) & "'"
 
         fields += ", opperiodEnd"
-        values += ", '" + DateAdd(DateInterval.Hour, opPeriodHours, CDate(Mid(beginningOpPeriod.Text, 1, 14))) + "'"
+        values += ", '" + MYSQLdate(DateAdd(DateInterval.Hour, opPeriodHours, CDate(Mid(beginningOpPeriod.Text, 1, 14)))) + "'"
 
         If initial.Checked Then
             fields += ", reportVersion"
