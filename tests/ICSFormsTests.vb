@@ -48,6 +48,14 @@ Public Class ICSFormsTests
         End Try
     End Sub
 
+    ''' <summary>Runs a handler that ends by opening its PDF, which Process.Start refuses here (README).</summary>
+    Private Shared Sub Opening(action As Action)
+        Try
+            action()
+        Catch ex As Reflection.TargetInvocationException When TypeOf ex.InnerException Is ComponentModel.Win32Exception
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ICS205_EnterStoresThePlanThatThePeriodLoadsBackAndPrints()
         Dim mission = OpenTestMission()
@@ -55,6 +63,7 @@ Public Class ICSFormsTests
             f.Show()
             f.Facility.Text = "TEST ICP"
             f.PeriodSelector.Text = Period
+            f.ICS205Author.Text = "DOE"
             f.FunctionRow1.Text = "COMMAND"
             f.frequency1.Text = "155.160"
             f.GeoAreaRow1.Text = "NORTH"
@@ -95,7 +104,7 @@ Public Class ICSFormsTests
             f.PeriodSelector.Text = Period
             Assert.True(f.TabControl1.Enabled)
             f.Situation.Text = "AIRCRAFT OVERDUE"
-            CallPrivate(f, "Situation_LostFocus")
+            CallPrivate(f, "Situation_LostFocus", f.Situation, EventArgs.Empty)
             f.ICname.Text = "SMITH"
             CallPrivate(f, "fields_lostfocus", f.ICname, EventArgs.Empty)
         End Using
@@ -117,7 +126,7 @@ Public Class ICSFormsTests
         f.ICPname.Text = "TEST ICP"
         f.PeriodSelector.Text = Period
         f.Objectives.Text = "SEARCH GRID 12"
-        CallPrivate(f, "Objectives_LostFocus")
+        CallPrivate(f, "Objectives_LostFocus", f.Objectives, EventArgs.Empty)
         CallPrivate(f, "ExitToolStripMenuItem_Click")
         Assert.True(f.IsDisposed)
         Dim pdf As String = BuildTargetPDFfolder("12/14/26 06:00") & "\ICS201.pdf"
@@ -148,7 +157,7 @@ Public Class ICSFormsTests
             r.SaveSetting("SituationUnit", "Values", "Cloud", "")
         End Try
         Assert.Contains(image, shown)
-        Assert.Equal(image, Scalar("SELECT value1 FROM ICS201 WHERE incident='" & mission & "' AND type='SKETCH'"))
+        Assert.EndsWith("ICS201 Map 12_14_26 0600 to 12_14_26 1800.jpg", Scalar("SELECT value1 FROM ICS201 WHERE incident='" & mission & "' AND type='SKETCH'"))
     End Sub
 
     <Fact>
@@ -181,7 +190,7 @@ Public Class ICSFormsTests
             f.F012.Checked = True
             CallPrivate(f, "ICS202Enter_Click")
         End Using
-        Assert.Equal("2026-12-14 06:00:00", Scalar("SELECT startTime FROM ICS202 WHERE incident='" & mission & "'"))
+        Assert.Equal(#12/14/2026 6:00:00 AM#, CDate(Scalar("SELECT startTime FROM ICS202 WHERE incident='" & mission & "'")))
         Using f = NewICS202()
             Assert.Equal("LOCATE THE AIRCRAFT", f.ICS202Objective.Text)
             Assert.True(f.F012.Checked)
@@ -210,7 +219,7 @@ Public Class ICSFormsTests
         End Using
         Using f = NewICS202()
             Assert.True(f.MenuItem4.Enabled)
-            CallPrivate(f, "MenuItem4_Click")
+            Opening(Sub() CallPrivate(f, "MenuItem4_Click"))
             Dim pdf As String = BuildTargetPDFfolder("12/14/26 06:00") & "\ICS202.pdf"
             Assert.Equal("LOCATE THE AIRCRAFT", PdfField(pdf, "F006"))
             CallPrivate(f, "MenuItem2_Click")
@@ -299,7 +308,7 @@ Public Class ICSFormsTests
         Using f As New ICS207
             f.Show()
             f.baseName.Text = "TEST ICP"
-            CallPrivate(f, "Button2_Click")
+            Opening(Sub() CallPrivate(f, "Button2_Click"))
         End Using
         Assert.Equal("JONES", PdfField(BuildTargetPDFfolder(Incident_Date) & "\ICS207.pdf", "Operations Section ChiefRow1"))
     End Sub
@@ -325,7 +334,7 @@ Public Class ICSFormsTests
             Assert.StartsWith("1 - ", f.currentForms.Text)
             Assert.Equal("NORTH RIDGE", f.i_25.Text)
             Assert.Equal("CONTAIN", f.RichTextBox7.Text)
-            CallPrivate(f, "PrintToolStripMenuItem_Click")
+            Opening(Sub() CallPrivate(f, "PrintToolStripMenuItem_Click"))
         End Using
         Dim pdf As String = BuildTargetPDFfolder("12/14/26 06:00") & "\ICS209_1.pdf"
         Assert.Equal("Our first priority is the safety of our Personnel and resources.", PdfField(pdf, "33 Life Safety And Health StatusThreat Remarks"))
@@ -335,7 +344,7 @@ Public Class ICSFormsTests
     Private Function SaveLead(f As ICS302, type As String) As String
         f.leads.Text = "New ..."
         f.LeadType.Text = type
-        CallPrivate(f, "Button1_Click")
+        Opening(Sub() CallPrivate(f, "Button1_Click"))
         Return f.leads.Text
     End Function
 
