@@ -378,4 +378,30 @@ Public Class ICSFormsTests
             Assert.Contains("You must enter a Lead Type and Date Received", w.Messages.Single())
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ICS201_SketchIsUploadedUnderItsRowAndPrinted()
+        Dim mission = OpenTestMission()
+        Dim sketch As String = IO.Path.Combine(IO.Path.GetTempPath, "sketch " & mission & ".jpg")
+        Using bmp As New Bitmap(20, 20)
+            bmp.Save(sketch, Imaging.ImageFormat.Jpeg)
+        End Using
+        Using f As New ICS201
+            f.Show()
+            f.ICPname.Text = "TEST ICP"
+            f.PeriodSelector.Text = Period
+            Dim field = Function(name As String) GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f.OpenFileDialog1)
+            Answering("DialogForm", Sub(d)
+                                        CType(field("fileNameComboBox"), ComboBox).Text = sketch
+                                        CType(field("openSaveButton"), Button).PerformClick()
+                                    End Sub, Sub() CallPrivate(f, "ImageURL_Click"))
+            Assert.Equal(IO.Path.GetFileName(sketch), f.ImageURL.Text)
+            Opening(Sub() CallPrivate(f, "MenuItem3_Click"))
+        End Using
+        Dim fid = Scalar("SELECT fid FROM ICS201 WHERE incident='" & mission & "' AND type='SKETCH'")
+        Using picture = Image.FromStream(getImageFromFTP(fid))
+            Assert.Equal(20, picture.Width)
+        End Using
+        Assert.True(IO.File.Exists(BuildTargetPDFfolder("12/14/26 06:00") & "\ICS201.pdf"))
+    End Sub
 End Class
