@@ -887,7 +887,7 @@ Public Class ICS205
 
         If found Then
             For Each row In data.Tables(0).Rows
-                If row("incident") = myMissionName Then
+                If row("incident") = incident_Numbers(0) Then
                     id.Text = row("fid")
                 Else
                     id.Text = ""
@@ -905,10 +905,10 @@ Public Class ICS205
                     line = line + 1
                     Select Case line
                         Case 1
-                            FunctionRow1.Text = row("FunctionRow").ToString()
-                            AltNameRow1.Text = row("AltNameRow").ToString()
-                            frequency1.Text = row("Frequency").ToString()
-                            Zone1.Text = row("Zone").ToString()
+                            FunctionRow1.Text = row("description").ToString()
+                            AltNameRow1.Text = row("altname").ToString()
+                            frequency1.Text = row("channel").ToString()
+                            Zone1.Text = row("value110").ToString()
                         Case 2
 
                         Case 3
