@@ -316,11 +316,13 @@ Public Class ICSFormsTests
     <Fact>
     Public Sub ICS209_NewReportIsSavedListedLoadedAndPrinted()
         Dim mission = OpenTestMission()
+        SQLexecute("INSERT INTO ICS202 (facility, incident, incidentDate, weather, objectives) VALUES ('TEST ICP', '" & mission & "', '2026-12-14 06:00:00', 'CLEAR', 'FIND')")
         Using w As New DialogWatcher(), f As New ICS209
             f.Show()
             f.ICPName.Text = "TEST ICP"
             f.beginningOpPeriod.Text = Period
             Assert.Equal("New ...", f.currentForms.Text)
+            Assert.Equal("CLEAR", f.i_35.Text)
             f.i_25.Text = "NORTH RIDGE"
             f.RichTextBox7.Text = "CONTAIN"
             CallPrivate(f, "SaveToolStripMenuItem_Click")
