@@ -504,13 +504,16 @@ Public Class ICS201
                 instrForm.ShowDialog()
                 If File.Exists(DropBoxPath & "\ICS201 Map " & keyString & ".jpg") = True Then
                     ImageURL.Text = DropBoxPath & "\ICS201 Map " & keyString & ".jpg"
+                    Dim fid As String = Now().ToFileTimeUtc.ToString
                     Dim ds As DataSet = SQLquery("SELECT fid FROM ICS201 WHERE facility='" & fixTic(ICPname.Text) & "' AND fid is not null and incident='" & fixTic(myMissionName) & "' AND eventTime='" & MYSQLdate(thisEventTime) & "' AND type='SKETCH'")
                     If Not dataEOF(ds) Then
                         Dim dRow As DataRow = ds.Tables(0).Rows(0)
+                        fid = dRow("fid")
                         SQLexecute("UPDATE ICS201 SET value1='" & fixTic(ImageURL.Text) & "' WHERE fid='" & dRow("fid") & "'")
                     Else
-                        SQLexecute("INSERT INTO ICS201 (Incident, facility, EventTime, Wing, type, Value1, fid) VALUES ('" & fixTic(myMissionName) & "', '" & fixTic(ICPname.Text) & "', '" & MYSQLdate(thisEventTime) & "', '" & Trim(WingID) & "', 'SKETCH', '" & fixTic(ImageURL.Text) & "', '" & Now().ToFileTimeUtc.ToString & "')")
+                        SQLexecute("INSERT INTO ICS201 (Incident, facility, EventTime, Wing, type, Value1, fid) VALUES ('" & fixTic(myMissionName) & "', '" & fixTic(ICPname.Text) & "', '" & MYSQLdate(thisEventTime) & "', '" & Trim(WingID) & "', 'SKETCH', '" & fixTic(ImageURL.Text) & "', '" & fid & "')")
                     End If
+                    UploadFTPFiles(ImageURL.Text, fid, False)
                 End If
             End If
         End If

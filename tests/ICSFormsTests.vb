@@ -140,7 +140,9 @@ Public Class ICSFormsTests
         r.SaveSetting("SituationUnit", "Values", "Cloud", cloud)
         Dim image As String = cloud & "\" & mission & "\ICS201 Map 12_14_26 0600 to 12_14_26 1800.jpg"
         IO.Directory.CreateDirectory(cloud & "\" & mission)
-        IO.File.WriteAllText(image, "")
+        Using bmp As New Bitmap(30, 20)
+            IO.File.WriteAllBytes(image, ImageBytes(bmp, Imaging.ImageFormat.Jpeg))
+        End Using
         Dim shown As String = ""
         Try
             Using f As New ICS201
@@ -157,7 +159,9 @@ Public Class ICSFormsTests
             r.SaveSetting("SituationUnit", "Values", "Cloud", "")
         End Try
         Assert.Contains(image, shown)
-        Assert.EndsWith("ICS201 Map 12_14_26 0600 to 12_14_26 1800.jpg", Scalar("SELECT value1 FROM ICS201 WHERE incident='" & mission & "' AND type='SKETCH'"))
+        Using picture = Drawing.Image.FromStream(getImageFromFTP(Scalar("SELECT fid FROM ICS201 WHERE incident='" & mission & "' AND type='SKETCH'")))
+            Assert.Equal(30, picture.Width)
+        End Using
     End Sub
 
     <Fact>
