@@ -1071,6 +1071,7 @@ CREATE TABLE IF NOT EXISTS Targets (
   `zip` TEXT
 );
 CREATE TABLE IF NOT EXISTS targetTemplate (
+  `objective` MEDIUMTEXT,
   `resource` TEXT,
   `title` TEXT,
   `type` TEXT

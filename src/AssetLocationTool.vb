@@ -88,7 +88,7 @@ Public Class AssetLocationTool
                     WMIRSsortie.Items.Add(dRow.Item("sortieNumber"))
                 Next
             Else
-                Dim dialogue As New SortieManager
+                Dim dialogue As New SortieManager : dialogue.ShowDialog()
                 Exit Sub
             End If
         Else

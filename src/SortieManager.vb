@@ -576,8 +576,10 @@ Public Class SortieManager
     End Sub
 
     Private Sub SortieManager_Closing(sender As Object, e As CancelEventArgs) Handles MyBase.Closing
-        callbutton.enabled = True
-        callbutton.backcolor = Color.Lime
+        If callbutton IsNot Nothing Then
+            callbutton.enabled = True
+            callbutton.backcolor = Color.Lime
+        End If
 
     End Sub
 

@@ -43,6 +43,7 @@ Partial Public Class TargetRequest
                 deliverySelector.SelectedIndex = -1
             End If
             clearForm()
+            TargetselectorLock = False
             f.Dispose()
         Else
             ' Looks up by incident and title together. The first matching row is used. With no

@@ -7,7 +7,7 @@ Imports System.IO
 Partial Public Class TargetRequest
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs, Optional showTarget As Boolean = True)
+    Private Sub Button1_Click(sender As Object, e As EventArgs, Optional showTarget As Boolean = True) Handles Button1.Click
         Dim myAddress As Lat_Long
         Dim SQL As String = ""
         Dim ds As DataSet

@@ -14,7 +14,7 @@ Partial Public Class TargetRequest
 
         Return ms.ToArray
     End Function
-    Private Sub latDegrees_LostFocus(sender As Object, e As System.EventArgs)
+    Private Sub latDegrees_LostFocus(sender As Object, e As System.EventArgs) Handles latDegrees.LostFocus, latMinutes.LostFocus, longDegrees.LostFocus, longMinutes.LostFocus
         coordinates.Text = ""
         If IsNumeric(latDegrees.Text) And Not IsNumeric(latMinutes.Text) And IsNumeric(longDegrees.Text) And Not IsNumeric(longMinutes.Text) Then
             coordinates.Text = latDegrees.Text + "N " + longDegrees.Text + "W"
@@ -64,7 +64,7 @@ Partial Public Class TargetRequest
 
     End Sub
 
-    Private Sub CreateFromCSVListToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub CreateFromCSVListToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CreateFromCSVListToolStripMenuItem.Click
         outputSheet = "NAME,AIR/GND,TYPE,ADDRESS,CITY,STATE,CUSTOMER,PRIORITY,LATITUDE,LONGITUDE,SECTOR,OBJECTIVE,ACCURACY,DESIRED" + vbCrLf
         Dim fd As New OpenFileDialog
         Dim fdName As String = ""
@@ -427,7 +427,7 @@ Partial Public Class TargetRequest
     ''' <summary>
     ''' The timer fires only once, then brings the form to the front.
     ''' </summary>
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         Timer1.Enabled = False
         Me.BringToFront()
     End Sub
@@ -436,12 +436,12 @@ Partial Public Class TargetRequest
     ''' lastValue is shared by the contact, phone, email, priority and customer fields. Each
     ''' LostFocus handler stores the text only if it changed since focus was gained.
     ''' </summary>
-    Private Sub Contact_GotFocus(sender As Object, e As EventArgs)
+    Private Sub Contact_GotFocus(sender As Object, e As EventArgs) Handles Contact.GotFocus, Phone.GotFocus, eMail.GotFocus, Priority.GotFocus, Customerselector.GotFocus
 
         lastValue = sender.text
     End Sub
 
-    Private Sub Phone_LostFocus(sender As Object, e As EventArgs)
+    Private Sub Phone_LostFocus(sender As Object, e As EventArgs) Handles Phone.LostFocus
 
         If lastValue <> sender.text Then
             lastPone = sender.text
@@ -449,7 +449,7 @@ Partial Public Class TargetRequest
         Button1.Enabled = checkForButton1()
     End Sub
 
-    Private Sub contact_LostFocus(sender As Object, e As EventArgs)
+    Private Sub contact_LostFocus(sender As Object, e As EventArgs) Handles Contact.LostFocus
 
         If lastValue <> sender.text Then
             lastContact = sender.text
@@ -457,7 +457,7 @@ Partial Public Class TargetRequest
         Button1.Enabled = checkForButton1()
     End Sub
 
-    Private Sub email_LostFocus(sender As Object, e As EventArgs)
+    Private Sub email_LostFocus(sender As Object, e As EventArgs) Handles eMail.LostFocus
 
         If lastValue <> sender.text Then
             lastEmail = sender.text
@@ -466,7 +466,7 @@ Partial Public Class TargetRequest
     End Sub
 
 
-    Private Sub Priority_LostFocus(sender As Object, e As EventArgs)
+    Private Sub Priority_LostFocus(sender As Object, e As EventArgs) Handles Priority.LostFocus
 
         If lastValue <> sender.text Then
             lastPriority = sender.text
@@ -474,13 +474,13 @@ Partial Public Class TargetRequest
         Button1.Enabled = checkForButton1()
     End Sub
 
-    Private Sub ClearFormToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ClearFormToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClearFormToolStripMenuItem.Click
         clearForm()
 
 
     End Sub
 
-    Private Sub Customerselector_lostFocus(sender As Object, e As EventArgs)
+    Private Sub Customerselector_lostFocus(sender As Object, e As EventArgs) Handles Customerselector.LostFocus
         If lastValue <> sender.text Then
             lastCustomer = sender.text
         End If
@@ -491,7 +491,7 @@ Partial Public Class TargetRequest
     ''' The grid group takes the place of the coordinate group, so only one of the two is ever
     ''' visible.
     ''' </summary>
-    Private Sub SAR_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub SAR_CheckedChanged(sender As Object, e As EventArgs) Handles SAR.CheckedChanged
         If SAR.Checked Then
             GroupBox6.Visible = False
             GroupBox7.Left = GroupBox6.Left
@@ -543,7 +543,7 @@ Partial Public Class TargetRequest
         If GridNumber.SelectedIndex >= 0 And GridChart.SelectedIndex >= 0 And GridSection.SelectedIndex >= 0 Then
 
             Dim cgLocation As SystemCommon1.Lat_Long
-            cgLocation = SystemCommon1.GetCellGridLocation(GridChart.Text + GridNumber.Text)
+            cgLocation = SystemCommon1.GetGridLatLong(GridChart.Text + GridNumber.Text)
             latDegrees.Text = cgLocation.latitude
             ' This is called after each field is set. The first call sees the new latitude with
             ' the old longitude, and the second call sees both new values.
