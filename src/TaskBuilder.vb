@@ -796,6 +796,7 @@ Public Class TaskBuilder
         individualsPDf.Add(tempstr) ' the tasking Request Form (TRF))
         tempstr = targetPDFs(targetPDFs.Count - 2)
         individualsPDf.Add(tempstr) ' the overview picture
+        individualsPDf.AddRange(targetPDFs.GetRange(0, targetPDFs.Count - 2)) ' the target detail sheets
 
         Dim hh(individualsPDf.Count - 1) As String
         For dd = 0 To individualsPDf.Count - 1
@@ -1231,7 +1232,7 @@ Public Class TaskBuilder
 
         End If
     End Sub
-    Private Sub PrintTaskRequestToolStripMenuItem_Click(sender As Object, e As System.EventArgs)
+    Private Sub PrintTaskRequestToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles PrintTaskRequestToolStripMenuItem.Click
         Dim rsTemp As DataSet
         Dim r As DataRow
 
@@ -1360,7 +1361,7 @@ Public Class TaskBuilder
         End If
         If dt.ShowDialog = Windows.Forms.DialogResult.OK Then
             Dim gg As String = Format(dt.SelDate.SelectionStart, "MM/dd/yyyy") & " " & dt.SelTime.Text
-            dueDTG.Text = Format(CDate(gg), "MM/dd/yyyy HH:mm")
+            dueDTG.Text = UCase(Format(CDate(gg), "ddMMMyyyyHHmm"))
         End If
         dt.Dispose()
     End Sub
@@ -1394,7 +1395,7 @@ Public Class TaskBuilder
 
     End Sub
 
-    Private Sub DeleteSelectedTaskingToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles DeleteSelectedTaskingToolStripMenuItem.Click
+    Private Sub DeleteSelectedTaskingToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles DeleteSelectedTaskingToolStripMenuItem.Click, DeleteToolStripMenuItem.Click
         If MsgBox("This operations is not recoverable. Are you sure that you want to delete this tasking?", vbYesNo, "VERIFY OPERATION") = vbYes Then
             SQLexecute("DELETE FROM TaskRequests WHERE incident='" & fixTic(MissionNumber.Text) & "' AND shortname='" & fixTic(shortName.Text) & "'")
             SQLexecute("DELETE FROM TaskRequestNames WHERE incident='" & fixTic(MissionNumber.Text) & "' AND taskNo='" & fixTic(TaskNo.Text) & "'")

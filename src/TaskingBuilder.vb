@@ -429,9 +429,7 @@ Public Class TaskingBuilder
     End Sub
 
     Private Sub MissionNumber_SelectedIndexChanged(sender As Object, e As EventArgs) Handles MissionNumber.SelectedIndexChanged
-        For i = 0 To incident_Numbers.Count - 1
-            MissionNumber.Items.Add(incident_Numbers(i))
-        Next
+        fillAgency()
 
         If MissionNumber.Items.Count = 1 Then
             MissionNumber.SelectedIndex = 0
