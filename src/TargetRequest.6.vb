@@ -124,7 +124,6 @@ Partial Public Class TargetRequest
         Dim save As New SaveFileDialog With {.Filter = "csv|*.csv", .InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)}
         If save.ShowDialog = DialogResult.OK Then
             IO.File.WriteAllText(save.FileName, outputSheet)
-            Process.Start(save.FileName)
         End If
     End Sub
 

@@ -140,4 +140,106 @@ Public Class TargetRequestTests
         End Using
         f.Close()
     End Sub
+
+    <Fact>
+    Public Sub NewDeliveryInstructionsAreStoredAndChosenOnesFillTheForm()
+        Dim f = OpenRequests()
+        Using New FormAnswerer(Sub(d)
+                                   CType(d, newTarget).NewName.Text = "Drop box"
+                                   CType(d, newTarget).instructions.Text = "Upload to the drop box"
+                               End Sub)
+            f.deliverySelector.Text = "New ..."
+        End Using
+        Assert.Equal("Upload to the drop box", Scalar("SELECT Instructions FROM Instructions WHERE incident='" & incident & "' AND title='Drop box'"))
+        f.deliverySelector.Text = "Drop box"
+        Assert.Equal("Upload to the drop box", f.Deliveryinstructions.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AGridCellOrTypedCoordinatesLocateTheTarget()
+        SQLexecute("INSERT INTO CHARTS (ident, maxLat, minLat, maxLong, minLong) VALUES ('TQB', 40, 39, 120, 119)")
+        Dim f = OpenRequests()
+        NameTarget(f, "Grid six")
+        f.SAR.Checked = True
+        Assert.True(f.GroupBox7.Visible)
+        f.GridChart.Text = "TQB"
+        Assert.Equal(16, f.GridNumber.Items.Count)
+        f.GridSection.Text = "A"
+        f.GridNumber.Text = "006"
+        Assert.Equal("39", f.latDegrees.Text)
+        Assert.Equal("37.5000", f.latMinutes.Text)
+        Assert.True(f.Button1.Enabled)
+        f.SAR.Checked = False : f.Photo.Checked = True
+        f.latDegrees.Text = "38.75" : f.latMinutes.Text = "" : f.longDegrees.Text = "77.5" : f.longMinutes.Text = ""
+        CallPrivate(f, "latDegrees_LostFocus")
+        Assert.Equal("38.75N 77.5W", f.coordinates.Text)
+        Assert.Equal("45.0000", f.latMinutes.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ChoosingATargetLoadsItAndATemplateFillsTheObjective()
+        SQLexecute("INSERT INTO Targets (incident, targetName, type, resource, address, priority, latitude, longitude, desired) VALUES ('" & incident & "', 'Dam', 'ImpactAssessment', 'Ground', '5 Lake Rd', 'High', 39.25, 119.5, '2026-12-20 10:00:00')")
+        SQLexecute("INSERT INTO targetTemplate (resource, type, title, objective) VALUES ('Air', 'Photo', 'Dam check', 'Photograph the spillway')")
+        Dim f = OpenRequests()
+        f.TargetSelector.Text = "Dam"
+        Assert.True(f.impactAssesssment.Checked And f.GroundResource.Checked)
+        Assert.Equal("5 Lake Rd", f.Address.Text)
+        Assert.Equal("High", f.Priority.Text)
+        Assert.Equal("12/20/2026 10:00", f.Desired.Text)
+        Assert.Equal("15.0000", f.latMinutes.Text)
+        f.objectiveSelector.Text = "Dam check"
+        Assert.Equal("Photograph the spillway", f.objective.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ASpreadsheetSavedAsCsvIsImportedAndTheResultsWritten()
+        Dim sheet As String = Path.Combine(Path.GetTempPath, incident & ".xlsx")
+        Dim results As String = Path.Combine(Path.GetTempPath, incident & "-out.csv")
+        File.WriteAllText(sheet, "#!/bin/sh" & vbLf)
+        Process.Start("chmod", "+x " & sheet).WaitForExit() ' opened by Process.Start on any system
+        File.WriteAllText(Path.ChangeExtension(sheet, ".csv"), "Name,Latitude,Longitude,Priority,Expected,Notes" & vbCrLf & "Bridge #4,38.5N,77.25W,High,12/20/2026 10:00,x" & vbCrLf & "Pier,38.6N,77.3W,Low,12/20/2026 11:00,y" & vbCrLf)
+        Dim f = OpenRequests()
+        f.ShowUpdateCSVAtEndToolStripMenuItem.PerformClick()
+        Using w As New FormAnswerer(Sub(d) FormAnswerer.PickFile(d, If(d.Text.StartsWith("Save"), results, sheet)))
+            Try
+                f.CreateFromCSVListToolStripMenuItem.PerformClick()
+            Catch ex As ComponentModel.Win32Exception ' Mono here opens no document it cannot run
+            End Try
+            Assert.Contains(w.Seen, Function(t) t.StartsWith("fieldMapper"))
+        End Using
+        Assert.Equal(77.25, CDbl(Scalar("SELECT longitude FROM Targets WHERE incident='" & incident & "' AND targetName='Bridge 4' AND priority='High'")))
+        Assert.NotNull(Scalar("SELECT id FROM Targets WHERE incident='" & incident & "' AND targetName='Pier'"))
+        Dim lines = File.ReadAllLines(results)
+        Assert.Equal(3, lines.Length)
+        Assert.StartsWith("Pier,", lines(2))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub MenuJobsListClearWriteExplainAndCarryTheContact()
+        Dim sheet As String = Path.Combine(Path.GetTempPath, incident & "-current.csv")
+        SQLexecute("INSERT INTO Targets (incident, targetName) VALUES ('" & incident & "', 'Old mill')")
+        Dim f = OpenRequests()
+        Using w As New FormAnswerer(Sub(d) FormAnswerer.PickFile(d, sheet))
+            f.ShowExistingTargetsToolStripMenuItem.PerformClick()
+            f.SpreadsheetRequirementsToolStripMenuItem.PerformClick()
+            f.ClearActiveTargetListToolStripMenuItem.PerformClick()
+            f.CreateSpreadsheetFormCurrentTargetsToolStripMenuItem.PerformClick()
+            Assert.Contains(w.Seen, Function(t) t.Contains("Old mill"))
+            Assert.Contains(w.Seen, Function(t) t.Contains("NAME, AIR/GND"))
+        End Using
+        Assert.Equal({"NAME,AIR/GND,TYPE,ADDRESS,CITY,STATE,CUSTOMER,PRIORITY,LATITUDE,LONGITUDE,SECTOR,OBJECTIVE,ACCURACY,DESIRED"}, File.ReadAllLines(sheet))
+        CallPrivate(f, "Contact_GotFocus", f.Contact, EventArgs.Empty)
+        f.Contact.Text = "Kim"
+        CallPrivate(f, "contact_LostFocus", f.Contact, EventArgs.Empty)
+        f.Address.Text = "2 Elm St"
+        f.ClearFormToolStripMenuItem.PerformClick()
+        Assert.Equal("", f.Address.Text)
+        Assert.Equal("Kim", f.Contact.Text)
+        f.ExitToolStripMenuItem.PerformClick()
+        Assert.True(f.IsDisposed)
+    End Sub
 End Class
