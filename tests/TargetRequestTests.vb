@@ -242,4 +242,31 @@ Public Class TargetRequestTests
         f.ExitToolStripMenuItem.PerformClick()
         Assert.True(f.IsDisposed)
     End Sub
+
+    <Fact>
+    Public Sub TheSortieBoardListsAndShowsSortiesChecksInTheCrewAndOpensTheTaskingOrder()
+        NewMission(incident)
+        Incident_Date = #12/15/2026 06:00:00 AM# : opPeriodHours = 12
+        SQLexecute("INSERT INTO sorties (wing, mission, opPeriod, sortie, etd, asset, pilotName, pilotID, crew, departure, status) VALUES ('" & WingID & "', '" & incident & "', '12/15/2026 06:00', 'S-1', '08:30', 'N123CP', 'Smith, John A', '123456', 'Doe, Jane B (234567)', 'KCXP', 'Released')")
+        Dim f As New SortieManager
+        Try
+            f.Show()
+        Catch ex As ComponentModel.Win32Exception ' Mono here opens no web page
+        End Try
+        Assert.Equal({"S-1", "New..."}, f.sortieList.Items.Cast(Of String))
+        f.sortieList.SelectedIndex = 0
+        Assert.Equal("Doe, Jane B (234567)", f.Crew.Text)
+        Assert.Equal("Smith, John A", Scalar("SELECT name FROM ICS211 WHERE capid=123456 AND incident='" & incident & "' AND qualification LIKE 'Pilot%'"))
+        Assert.Equal("Doe, Jane B", Scalar("SELECT name FROM ICS211 WHERE capid=234567 AND incident='" & incident & "'"))
+        f.ShowLocalSortieManagerToolStripMenuItem.PerformClick()
+        Assert.False(f.Panel2.Visible)
+        Using w As New FormAnswerer()
+            f.TaskingOrderToolStripMenuItem.PerformClick()
+            Assert.Contains(w.Seen, Function(t) t.StartsWith("TargetRequest"))
+        End Using
+        f.MinimizeToolStripMenuItem.PerformClick()
+        Assert.Equal(FormWindowState.Minimized, f.WindowState)
+        f.ExitToolStripMenuItem.PerformClick()
+        Assert.True(f.IsDisposed)
+    End Sub
 End Class
