@@ -50,8 +50,10 @@ Public Class TargetRequestTests
     Private ReadOnly incident As String = "99T" & Guid.NewGuid.ToString("N").Substring(0, 5)
 
     Private Function Scalar(sql As String) As Object
-        Dim ds = SQLquery(sql)
-        Return If(dataEOF(ds), Nothing, ds.Tables(0).Rows(0)(0))
+        Using New DialogWatcher()
+            Dim ds = SQLquery(sql)
+            Return If(dataEOF(ds), Nothing, ds.Tables(0).Rows(0)(0))
+        End Using
     End Function
 
     ''' <summary>Opens the window for a new mission of this test's incident, as the program does.</summary>
