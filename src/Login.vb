@@ -48,14 +48,14 @@ Public Class Login
         Dim dox As Integer = CInt(DateDiff(DateInterval.Day, Now, CDate("6/4/2011"), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
         computerZone = computerZ
 
-        If Not System.IO.Directory.Exists(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\ICS Toolbox\App_Data") Then
+        If Not System.IO.Directory.Exists(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\ICS Toolbox\app_data") Then
             Try
                 System.IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\ICS Toolbox")
             Catch ex As Exception
 
             End Try
             Try
-                System.IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\ICS Toolbox\App_Data")
+                System.IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\ICS Toolbox\app_data")
             Catch ex As Exception
 
             End Try
@@ -75,6 +75,7 @@ Public Class Login
                 r.SaveSetting("ICS Toolbox", "Network", "wing", Trim(iName))
             End If
         Else
+            LANpath = r.GetSetting("ICS Toolbox", "Network", "LANpath", Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox")
             Dim selectDB As String = CStr(r.GetSetting("ICS Toolbox", "Network", "Wng", ""))
             If Not System.IO.Directory.Exists(LANpath + "\" + Trim(selectDB)) Then
                 System.IO.Directory.CreateDirectory(LANpath + "\" + Trim(selectDB))
@@ -238,6 +239,7 @@ Public Class Login
                        "VALUES ('" & Environment.MachineName & "', 'ICS Toolbox', '" & fixTic(yourName.Text) & "', '" & fixTic(yourEmail.Text) & "', '" &
                        fixTic(yourOrganization.Text) & "', '" & fixTic(yourState.Text) & "', '" & CStr(Now()) + "' ,'" & CStr(Now()) + "')")
             myOrganization = yourOrganization.Text
+            ownerName = yourName.Text
             DialogResult = Windows.Forms.DialogResult.Yes
         End If
     End Sub
