@@ -592,9 +592,9 @@ Partial Public Class TargetRequest
                 Dim endKML As String
                 endKML = "</kml>"
                 kmlString = kmlString & kmlOperand & geSlideString & endKML
-                geSlide.LoadXml(kmlString)
+                geSlide.LoadXml(geSlideString)
 
-                ge.Get_GE_Image(geSlide).Save(GetFolderPath(SpecialFolder.CommonApplicationData) & "\" & targetFID.Text & ".jpg", Imaging.ImageFormat.Jpeg)
+                File.WriteAllBytes(GetFolderPath(SpecialFolder.CommonApplicationData) & "\" & targetFID.Text & ".jpg", ImageBytes(ge.Get_GE_Image(geSlide), Imaging.ImageFormat.Jpeg))
                 UploadFTPFiles(GetFolderPath(SpecialFolder.CommonApplicationData) & "\" & targetFID.Text & ".jpg", targetFID.Text, True)
 
                 TargetSelector.Focus()

@@ -249,7 +249,7 @@ Public Class TargetRequestTests
     Public Sub TheSortieBoardListsAndShowsSortiesChecksInTheCrewAndOpensTheTaskingOrder()
         NewMission(incident)
         Incident_Date = #12/15/2026 06:00:00 AM# : opPeriodHours = 12
-        SQLexecute("INSERT INTO sorties (wing, mission, opPeriod, sortie, etd, asset, pilotName, pilotID, crew, departure, status) VALUES ('" & WingID & "', '" & incident & "', '12/15/2026 06:00', 'S-1', '08:30', 'N123CP', 'Smith, John A', '123456', 'Doe, Jane B (234567)', 'KCXP', 'Released')")
+        SQLexecute("INSERT INTO sorties (wing, mission, opPeriod, sortie, etd, asset, pilotName, pilotID, crew, departure, status) VALUES ('" & WingID & "', '" & incident & "', '" & CStr(Incident_Date) & "', 'S-1', '08:30', 'N123CP', 'Smith, John A', '123456', 'Doe, Jane B (234567)', 'KCXP', 'Released')")
         Dim f As New SortieManager
         Try
             f.Show()
