@@ -1023,7 +1023,7 @@ Public Class TaskBuilder
                             KMLworkspace = KMLworkspace.Replace("Latitude", latitude)
                             KMLworkspace = KMLworkspace.Replace("Objective", "Customer: " & r("agency") & vbCrLf & vbCrLf & r("tasking"))
                             KMLworkspace = KMLworkspace.Replace("kmlIcon", "camera.png")
-                            Dim sw As New System.IO.StreamWriter(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox\cap\" & MissionNumber.Text & "\mission common\googleEarth\" & "Photo - " & objV00 & ".kml", False)
+                            Dim sw As New System.IO.StreamWriter(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox\cap\" & myMissionName & "\Mission Common\GoogleEarth\" & "Photo - " & objV00 & ".kml", False)
                             sw.Write(KMLworkspace)
                             sw.Close()
                             ' load the due date time into the Tasking form.
@@ -1116,8 +1116,8 @@ Public Class TaskBuilder
                             Application.DoEvents()
                             Dim sw As New System.IO.StreamWriter(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & _
                                                                  "\ICS Toolbox\cap\" & _
-                                                                 MissionNumber.Text & _
-                                                                 "\mission common\googleEarth\" & "Grid - " & _
+                                                                 myMissionName & _
+                                                                 "\Mission Common\GoogleEarth\" & "Grid - " & _
                                                                  Grid(0, Grid.Rows.Count - 1).Value & ".kml", False)
                             sw.Write(KMLworkspace)
                             sw.Close()

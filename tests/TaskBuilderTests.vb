@@ -72,7 +72,7 @@ Public Class TaskBuilderTests
     <Fact>
     Public Sub ATaskRequestIsBuiltFromItsTargetsAndItsPdfMerged()
         Dim f = OpenBuilder()
-        myDocumentFolder = Path.GetTempPath & incident
+        myDocumentFolder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath, incident)).FullName
         f.Agency.Text = "Red Cross"
         f.shortName.Text = "New ..."
         Assert.True(f.newShortName.Visible)
