@@ -1023,7 +1023,7 @@ Public Class TaskBuilder
                             KMLworkspace = KMLworkspace.Replace("Latitude", latitude)
                             KMLworkspace = KMLworkspace.Replace("Objective", "Customer: " & r("agency") & vbCrLf & vbCrLf & r("tasking"))
                             KMLworkspace = KMLworkspace.Replace("kmlIcon", "camera.png")
-                            Dim sw As New System.IO.StreamWriter(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox\cap\" & myMissionName & "\Mission Common\GoogleEarth\" & "Photo - " & objV00 & ".kml", False)
+                            Dim sw As New System.IO.StreamWriter(BuildTargetPDFfolder("common") & "\GoogleEarth\" & "Photo - " & objV00 & ".kml", False)
                             sw.Write(KMLworkspace)
                             sw.Close()
                             ' load the due date time into the Tasking form.
@@ -1114,10 +1114,8 @@ Public Class TaskBuilder
                             KMLworkspace = KMLworkspace.Replace("RouteVal05", "")
 
                             Application.DoEvents()
-                            Dim sw As New System.IO.StreamWriter(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & _
-                                                                 "\ICS Toolbox\cap\" & _
-                                                                 myMissionName & _
-                                                                 "\Mission Common\GoogleEarth\" & "Grid - " & _
+                            Dim sw As New System.IO.StreamWriter(BuildTargetPDFfolder("common") & _
+                                                                 "\GoogleEarth\" & "Grid - " & _
                                                                  Grid(0, Grid.Rows.Count - 1).Value & ".kml", False)
                             sw.Write(KMLworkspace)
                             sw.Close()
@@ -1295,8 +1293,8 @@ Public Class TaskBuilder
 
 
         Try
-            If Not System.IO.Directory.Exists(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\ICS Toolbox") Then
-                System.IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\ICS Toolbox")
+            If Not System.IO.Directory.Exists(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox\cap\" & MissionNumber.Text & "\Mission Common") Then
+                System.IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox\cap\" & MissionNumber.Text & "\Mission Common")
             End If
 
         Catch ex As Exception

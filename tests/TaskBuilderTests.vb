@@ -100,4 +100,87 @@ Public Class TaskBuilderTests
         Assert.Equal(3, New PdfReader(myDocumentFolder & "\Tasking _LEVEE RUN.pdf").NumberOfPages)
         f.Close()
     End Sub
+
+    Private Sub StoreTask(shortName As String, taskNo As Integer, target As String)
+        SQLexecute("INSERT INTO TaskRequests (incident, shortName, taskNo, reqType, agency, reqstDTG, dueDTG) VALUES ('" & incident & "', '" & shortName & "', " & taskNo & ", 'Photo', 'Red Cross', '15DEC20260800', '20DEC20261000')")
+        SQLexecute("INSERT INTO TaskRequestNames (incident, targetName, taskNo, agency) VALUES ('" & incident & "', '" & target & "', " & taskNo & ", 'Red Cross')")
+    End Sub
+
+    <Fact>
+    Public Sub AnExistingTaskOpensWithItsTargetFilesPrintsAndIsDeleted()
+        Dim f = OpenBuilder()
+        StoreTask("OLD RUN", 7, "Levee")
+        f.Agency.Text = "Red Cross"
+        f.shortName.Text = "OLD RUN"
+        Assert.Equal("7", f.TaskNo.Text)
+        Assert.Equal({"Levee"}, f.Grid.Rows.Cast(Of DataGridViewRow).Select(Function(g) CStr(g.Cells(0).Value)))
+        Assert.Contains("Levee", File.ReadAllText(BuildTargetPDFfolder("common") & "\GoogleEarth\Photo - Levee.kml"))
+        Try
+            f.PrintTaskRequestToolStripMenuItem.PerformClick()
+        Catch ex As ComponentModel.Win32Exception ' Mono here opens no document
+        End Try
+        Assert.True(File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox\cap\" & UCase(incident) & "\Mission Common\Task7_OLD RUN.pdf"))
+        Using New DialogWatcher(DialogResult.Yes)
+            f.DeleteToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Null(Scalar("SELECT id FROM TaskRequests WHERE incident='" & incident & "' AND shortName='OLD RUN'"))
+        Assert.Null(Scalar("SELECT taskNo FROM TaskRequestNames WHERE incident='" & incident & "' AND taskNo=7"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TheSummaryListsEachTaskWithItsTimesAndSortieStatus()
+        Dim f = OpenBuilder()
+        StoreTask("SUMMARY RUN", 8, "School")
+        Dim rows As String() = Nothing
+        Using New FormAnswerer(Sub(d) rows = CType(d, Taskingsummary).Grid.Rows.Cast(Of DataGridViewRow).Select(Function(g) String.Join("|", g.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)))).ToArray)
+            f.TaskingstatusSummaryToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Equal("8|SUMMARY RUN|Red Cross|" & Format(#12/15/2026 08:00:00 AM#.ToLocalTime, "MM/dd/yyy HH:mm") & "||" & Format(#12/20/2026 10:00:00 AM#.ToLocalTime, "MM/dd/yyy HH:mm") & "|Not Assigned", rows.Single)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ClosingPutsTargetsLeftInATaskBackInTheQueue()
+        Dim f = OpenBuilder()
+        f.Agency.Text = "Red Cross"
+        f.targetList.SelectedIndex = 0
+        Assert.Equal("Purple", Scalar("SELECT v02 FROM SituationObjects WHERE incident='" & incident & "' AND v00='Levee'"))
+        f.SyncToolStripMenuItem.PerformClick()
+        f.ExitToolStripMenuItem.PerformClick()
+        Assert.Equal("Queued", Scalar("SELECT v02 FROM SituationObjects WHERE incident='" & incident & "' AND v00='Levee'"))
+        Assert.True(EnableSync)
+    End Sub
+
+    <Fact>
+    Public Sub TheBasicTaskingBuilderSavesAndPrintsARequest()
+        NewMission(incident)
+        Dim f As New TaskingBuilder
+        f.Show()
+        Assert.Equal({UCase(incident)}, f.MissionNumber.Items.Cast(Of String).Select(Function(i) UCase(i)))
+        Using w As New DialogWatcher()
+            w.Inputs.Enqueue("bridge run")
+            w.Inputs.Enqueue("county em")
+            f.RequestNames.Text = "New ..."
+            f.AgencyName.Text = "New ..."
+        End Using
+        Assert.NotNull(Scalar("SELECT id FROM Customers WHERE incident='" & incident & "' AND title='COUNTY EM'"))
+        Using New FormAnswerer(AddressOf PickDate)
+            CallPrivate(f, "durDTG_Click")
+        End Using
+        f.taskDescription.Text = "Photograph the bridge"
+        Using New FormAnswerer()
+            f.btnEnterUpdate.PerformClick()
+        End Using
+        Assert.Equal("20Dec20261300", Scalar("SELECT dueDTG FROM TaskRequests WHERE incident='" & incident & "' AND shortName='BRIDGE RUN' AND reqType='Basic' AND agency='COUNTY EM'"))
+        Try
+            f.PrintToolStripMenuItem.PerformClick()
+        Catch ex As ComponentModel.Win32Exception ' Mono here opens no document
+        End Try
+        Dim pdf As New PdfReader(BuildTargetPDFfolder("common") & "\Tasking _BRIDGE RUN.pdf")
+        Assert.Equal("Photograph the bridge", pdf.AcroFields.GetField("9 Task Description"))
+        Assert.Equal("20Dec20261300", pdf.AcroFields.GetField("3 DUE DTG"))
+        f.ExitToolStripMenuItem.PerformClick()
+        Assert.True(f.IsDisposed)
+    End Sub
 End Class
