@@ -20,6 +20,7 @@ Public Class TaskBuilder
         EnableSync = False
 
         Dim rsTemp As DataSet = SQLquery("SELECT incident FROM IncidentComplex WHERE name='" & fixTic(myMissionName) & "' order by incident")
+        MissionNumber.Items.Clear()
         If Not dataEOF(rsTemp) Then
             For Each r As DataRow In rsTemp.Tables(0).Rows
                 MissionNumber.Items.Add(UCase(r("incident")))
@@ -1302,7 +1303,6 @@ Public Class TaskBuilder
         pdfStuffer.Main1(pdfFrmFlds, Application.StartupPath & "\task request form.pdf", Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox\cap\" & MissionNumber.Text & "\Mission Common\Task" & TaskNo.Text & CStr(count2) & ".pdf")
 
 
-        pdfStuffer.Main1(pdfFrmFlds, Application.StartupPath & "\TargetTemplate.pdf", Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox\cap\" & MissionNumber.Text & "\Mission Common\Task" & TaskNo.Text & CStr(count2) & ".pdf")
 
         ReDim Preserve afileNames(1 + count2)
         afileNames(0) = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox\cap\" & MissionNumber.Text & "\Mission Common\Task" & TaskNo.Text & CStr(count2) & ".pdf"

@@ -88,6 +88,7 @@ Public Class TaskBuilderTests
         End Using
         Assert.Equal("20DEC20261300", f.dueDTG.Text)
         f.sortieType.Text = "Photo"
+        Dim incidents As Integer = f.MissionNumber.Items.Count
         Using New DialogWatcher()
             f.Button1.PerformClick()
         End Using
@@ -98,6 +99,7 @@ Public Class TaskBuilderTests
         Assert.Equal("LEVEE RUN", form.AcroFields.GetField("5 Short Name"))
         Assert.Contains("Levee - Photograph Levee", form.AcroFields.GetField("9 Task Description"))
         Assert.Equal(3, New PdfReader(myDocumentFolder & "\Tasking _LEVEE RUN.pdf").NumberOfPages)
+        Assert.Equal(incidents, f.MissionNumber.Items.Count)
         f.Close()
     End Sub
 
@@ -119,7 +121,9 @@ Public Class TaskBuilderTests
             f.PrintTaskRequestToolStripMenuItem.PerformClick()
         Catch ex As ComponentModel.Win32Exception ' Mono here opens no document
         End Try
-        Assert.True(File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox\cap\" & UCase(incident) & "\Mission Common\Task7_OLD RUN.pdf"))
+        Dim folder As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox\cap\" & UCase(incident) & "\Mission Common\Task7"
+        Assert.Equal(1, New PdfReader(folder & "_OLD RUN.pdf").NumberOfPages)
+        Assert.Equal("OLD RUN", New PdfReader(folder & "2.pdf").AcroFields.GetField("5 Short Name"))
         Using New DialogWatcher(DialogResult.Yes)
             f.DeleteToolStripMenuItem.PerformClick()
         End Using
