@@ -335,7 +335,7 @@ Partial Module SystemCommon1
             BuildTargetPDFfolder = DefaultMissionReportFolder & "\" & myMissionName & "\" & GetOperationalPeriod(opPeriod).currentPeriod
         ElseIf LCase(opPeriod) = "common" Then
             BuildTargetPDFfolder = DefaultMissionReportFolder & "\" & myMissionName & "\Mission Common"
-            If Not Directory.Exists(BuildTargetPDFfolder) Then Directory.CreateDirectory(BuildTargetPDFfolder & "\GoogleEarth")
+            If Not Directory.Exists(BuildTargetPDFfolder) Then Directory.CreateDirectory(BuildTargetPDFfolder) : Directory.CreateDirectory(BuildTargetPDFfolder & "\GoogleEarth")
         Else
             ' Clearing the value sends the creation step below down the Mission Common branch
             ' instead of the period branch.
