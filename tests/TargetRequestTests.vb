@@ -250,10 +250,20 @@ Public Class TargetRequestTests
         NewMission(incident)
         Incident_Date = #12/15/2026 06:00:00 AM# : opPeriodHours = 12
         SQLexecute("INSERT INTO sorties (wing, mission, opPeriod, sortie, etd, asset, pilotName, pilotID, crew, departure, status) VALUES ('" & WingID & "', '" & incident & "', '" & CStr(Incident_Date) & "', 'S-1', '08:30', 'N123CP', 'Smith, John A', '123456', 'Doe, Jane B (234567)', 'KCXP', 'Released')")
+        SQLexecute("INSERT INTO Assets (organization, assetCallSign, assetID) VALUES ('" & myOrganization & "', 'CAP" & incident & "', 'N" & incident & "')")
+        Dim report As New AssetLocationTool
+        report.AssetID.Text = "CAP" & incident
+        Using w As New FormAnswerer()
+            Try
+                CallPrivate(report, "AssetID_LostFocus")
+            Catch ex As TargetInvocationException When TypeOf ex.InnerException Is ComponentModel.Win32Exception ' Mono here opens no web page
+            End Try
+            Assert.Contains(w.Seen, Function(t) t.StartsWith("SortieManager"))
+        End Using
         Dim f As New SortieManager
         Try
             f.Show()
-        Catch ex As ComponentModel.Win32Exception ' Mono here opens no web page
+        Catch ex As ComponentModel.Win32Exception
         End Try
         Assert.Equal({"S-1", "New..."}, f.sortieList.Items.Cast(Of String))
         f.sortieList.SelectedIndex = 0
