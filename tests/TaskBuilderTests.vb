@@ -18,10 +18,7 @@ Public Class TaskBuilderTests
         SQLexecute("INSERT INTO SituationObjects (incident, wing, objType, objName, v00, v01, v02, v03, v04, v05, v06, agency, priority, tasking, fid) VALUES ('" & incident & "', '" & WingID & "', 'Photo', '" & name & "', '" & name & "', '1.0', 'Queued', '38', '30', '77', '15', 'Red Cross', '" & priority & "', 'Photograph', '" & fid & "')")
         Dim jpg As String = Path.Combine(Path.GetTempPath, fid & ".jpg")
         Call New Bitmap(64, 48).Save(jpg, Imaging.ImageFormat.Jpeg)
-        Try
-            UploadFTPFiles(jpg, fid)
-        Catch ex As Exception ' the file server's stand-in is not running
-        End Try
+        UploadFTPFiles(jpg, fid)
     End Sub
 
     Private Function OpenBuilder() As TaskBuilder
