@@ -6,7 +6,7 @@ Public Class DeleteAsset
         Dim rs As DataRow
         checkList.Items.Clear()
         ' Quotes are doubled before concatenation; rows come sorted by aircraft flag, then number.
-        SQL = "SELECT number, aircraft FROM ICS218 WHERE wing='" & Replace(Trim(WingID), "'", "''") & "' AND incident='" & Replace(incident_Numbers(0), "'", "''") & "' AND incidentDate='" & MYSQLdate(Incident_Date) & "' ORDER BY aircraft, number"
+        SQL = "SELECT number, aircraft FROM ICS218 WHERE wing='" & Replace(Trim(WingID), "'", "''") & "' AND incident='" & Replace(myMissionName, "'", "''") & "' AND incidentDate='" & MYSQLdate(Incident_Date) & "' ORDER BY aircraft, number"
         rsTemp = SQLquery(SQL)
         If Not dataEOF(rsTemp) Then
             For Each rs In rsTemp.Tables(0).Rows

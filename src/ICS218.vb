@@ -48,6 +48,7 @@ Public Class ICS218
         'I need to set the radio button for aircraft to be checked...
         RadioButton3.Checked = True
 
+        FillPeriodSelector(PeriodSelector)
         ' This is called directly to fill the checked-in list once the aircraft radio button is
         ' set.
         PeriodSelector_SelectedIndexChanged(Nothing, Nothing)
@@ -101,6 +102,7 @@ Public Class ICS218
         localCombo.Sorted = True
         Application.DoEvents()
         localCombo.Sorted = False
+        localCombo.Items.Add("New ...")
 
         ' A value the combo already held survives the reload. Only an empty combo falls back to
         ' thisBaseName.
@@ -739,7 +741,7 @@ Public Class ICS218
                 vehType.Text = thisData("type").ToString
                 vehModel.Text = thisData("model").ToString
                 vehSeats.Text = thisData("seats").ToString
-                vehState.Text = thisData("vehState").ToString
+                vehState.Text = thisData("wing").ToString
                 vehType.Text = thisData("Type").ToString
 
                 vehMedical.Checked = False
@@ -824,7 +826,7 @@ Public Class ICS218
                 vehCall.Text = thisData("CALLSIGN").ToString
             End If
             vehCheckInTime.Text = Format(Now(), "HH:mm MM/dd/yy")
-            sqlcommand = "SELECT * FROM ICS218 WHERE asset='" & fixTic(leach) & "' AND incident='" & fixTic(incident_Number) & "' AND incidentDate='" & MYSQLdate(Incident_Date) & "'"
+            sqlcommand = "SELECT * FROM ICS218 WHERE asset='" & fixTic(leach) & "' AND incident='" & fixTic(myMissionName) & "' AND incidentDate='" & MYSQLdate(Incident_Date) & "'"
             vehInfo = SQLquery(sqlcommand)
             If Not dataEOF(vehInfo) Then
                 thisData = vehInfo.Tables(0).Rows(0)
@@ -974,18 +976,18 @@ Public Class ICS218
 
                 SQLexecute("INSERT INTO ICS218 (" & SQLcommand & ") VALUES (" & SQLcommand2 & ")")
 
-                If dataEOF(SQLquery("SELECT assetID FROM Assets WHERE assetID='" & fixTic(TailNumber.Text) & "'")) Then
+                If dataEOF(SQLquery("SELECT assetID FROM Assets WHERE assetID='" & fixTic(vehLicense.Text) & "'")) Then
                     SQLcommand = "assetID"
-                    SQLcommand2 = "'" & fixTic(TailNumber.Text) & "'"
+                    SQLcommand2 = "'" & fixTic(vehLicense.Text) & "'"
 
                     SQLcommand &= ", assetType"
-                    SQLcommand2 &= ", 'aircraft, Fixed Wing'"
+                    SQLcommand2 &= ", 'Vehicle'"
 
                     SQLcommand &= ", model"
-                    SQLcommand2 &= ", '" & fixTic(ACtype.Text) & "'"
+                    SQLcommand2 &= ", '" & fixTic(vehModel.Text) & "'"
 
                     SQLcommand &= ", assetCallSign"
-                    SQLcommand2 &= ", '" & fixTic(CAPflight.Text) & "'"
+                    SQLcommand2 &= ", '" & fixTic(vehCall.Text) & "'"
 
                     SQLcommand &= ", Assetstatus"
                     SQLcommand2 &= ", 'Staging'"
@@ -1058,7 +1060,7 @@ Public Class ICS218
             SQLcommand2 = "'" & fixTic(leach) & "'"
 
             SQLcommand &= ", type"
-            SQLcommand2 &= ", '" & fixTic(ACtype.Text) & "'"
+            SQLcommand2 &= ", '" & fixTic(vehType.Text) & "'"
 
             SQLcommand &= ", corporate"
             SQLcommand2 &= ", " & 0
@@ -1106,8 +1108,8 @@ Public Class ICS218
                 SQLupdateC &= ", seats=Null"
             End If
 
-            SQLupdateC &= ", state='" & fixTic(vehState.Text) & "'"
-            SQLcommand &= ", state"
+            SQLupdateC &= ", wing='" & fixTic(vehState.Text) & "'"
+            SQLcommand &= ", wing"
             SQLcommand2 &= ", '" & fixTic(vehState.Text) & "'"
 
             ' The SET list always begins with ", ", which is removed here. For example, ",
@@ -1167,7 +1169,7 @@ Public Class ICS218
                 testIndex = InStr(newValue, " - ")
                 If testIndex > 0 Then ' We have a selected Asset to remove
                     newValue = Trim(Mid(newValue, 1, testIndex - 1))
-                    executeOnOpenMissions("DELETE FROM ICS218 WHERE number='" & fixTic(newValue) & "' AND wing='" & fixTic(Trim(WingID)) & "' AND incident='" & fixTic(incident_Numbers(0)) & "' AND incidentDate='" & MYSQLdate(Incident_Date) & "'")
+                    executeOnOpenMissions("DELETE FROM ICS218 WHERE number='" & fixTic(newValue) & "' AND wing='" & fixTic(Trim(WingID)) & "' AND incident='" & fixTic(myMissionName) & "' AND incidentDate='" & MYSQLdate(Incident_Date) & "'")
                 End If
             Next Iteration
         End If
@@ -1175,8 +1177,8 @@ Public Class ICS218
 
     Private Sub VehicleInfoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VehicleInfoToolStripMenuItem.Click
         Dim VehicleSelector As New vehicleselect
-        VehicleSelector.Text = "Vehicle Selector"
-        VehicleSelector.Label1.Text = "Select a Vehicle License"
+        VehicleSelector.Text = If(RadioButton4.Checked, "Vehicle License Selector", "Aircraft Selector")
+        VehicleSelector.Label1.Text = If(RadioButton4.Checked, "Select a Vehicle License", "Select an Aircraft Tail")
         VehicleSelector.ShowDialog()
     End Sub
     Public Sub checkVehButtons()
@@ -1235,7 +1237,7 @@ Public Class ICS218
         If vehLocation.Text = "New ..." Then
             Dim newName As String = InputBox("Enter the name of the new facility")
             If newName <> "" Then
-                SQLexecute("INSERT INTO Facilities (incident, wing,facilityName) VALUES ('" & fixTic(incident_Numbers(0)) & "', '" & fixTic(WingID) & "','" & fixTic(UCase(newName)) & "')")
+                SQLexecute("INSERT INTO Facilities (incident, wing,facilityName, facilityType) VALUES ('" & fixTic(myMissionName) & "', '" & fixTic(WingID) & "','" & fixTic(UCase(newName)) & "', 'SA')")
                 vehLocation.Items.Add(UCase(newName))
                 vehLocation.Text = UCase(newName)
             End If
@@ -1249,7 +1251,7 @@ Public Class ICS218
         ' facilityCloudName and facilityCloudUserName are where this staging area's latitude and
         ' longitude are kept, as written below. The prompt appears only when the facility row
         ' exists and has no latitude yet.
-        Dim thisBase As DataSet = SQLquery("SELECT facilityCloudName, facilityCloudUserName FROM Facilities WHERE incident='" & fixTic(incident_Numbers(0)) & "' AND facilityName='" & fixTic(vehLocation.Text) & "'")
+        Dim thisBase As DataSet = SQLquery("SELECT facilityCloudName, facilityCloudUserName FROM Facilities WHERE incident='" & fixTic(myMissionName) & "' AND facilityName='" & fixTic(vehLocation.Text) & "'")
         If Not dataEOF(thisBase) AndAlso thisBase.Tables(0).Rows(0)("FacilityCloudName").ToString = "" Then
             bLatitude = InputBox("Please enter the latitude of this staging area in the form of DD.dddddd (i.e., 42.12345).", "0")
             bLongitude = InputBox("Please enter the longitude of this staging area in the form of DDD.dddddd (i.e., 113.12345).", "0")
@@ -1260,7 +1262,7 @@ Public Class ICS218
                 vehCancel_Click(Nothing, Nothing)
                 Exit Sub
             Else
-                SQLexecute("UPDATE Facilities SET facilityCloudName='" & fixTic(bLatitude) & "', facilityCloudUserName='" & fixTic(bLongitude) & "' WHERE incident='" & fixTic(incident_Numbers(0)) & "' AND facilityName='" & fixTic(vehLocation.Text) & "'")
+                SQLexecute("UPDATE Facilities SET facilityCloudName='" & fixTic(bLatitude) & "', facilityCloudUserName='" & fixTic(bLongitude) & "' WHERE incident='" & fixTic(myMissionName) & "' AND facilityName='" & fixTic(vehLocation.Text) & "'")
             End If
         End If
 
@@ -1288,7 +1290,7 @@ Public Class ICS218
                 leach2 = InStr(PeriodSelector.Text, " to ")
                 ' The end of the period is read from the text that follows " to ". Mid stops at
                 ' the end of the string, so the length argument only needs to be large enough.
-                cREnd = CDate(Mid(PeriodSelector.Text, leach2 + 5, Len(PeriodSelector.Text) - 5))
+                cREnd = CDate(Mid(PeriodSelector.Text, leach2 + 4, Len(PeriodSelector.Text) - 4))
 
                 If RadioButton3.Checked = True Then
                     ' aircraft=1 matches every aircraft row this form inserts, because the insert

@@ -24,7 +24,7 @@ Public Class MissionAssetManager
                 Grid.Item(1, Grid.RowCount - 1).Value = rw("assettype").ToString
                 Grid.Item(2, Grid.RowCount - 1).Value = rw("model").ToString
                 Grid.Item(3, Grid.RowCount - 1).Value = rw("assetCallsign").ToString
-                Grid.Item(4, Grid.RowCount - 1).Value = rw("assetBase").ToString
+                Grid.Item(4, Grid.RowCount - 1).Value = rw("assetHomeBase").ToString
                 Grid.Item(5, Grid.RowCount - 1).Value = rw("latitude").ToString
                 Grid.Item(6, Grid.RowCount - 1).Value = rw("longitude").ToString
                 Grid.Item(7, Grid.RowCount - 1).Value = rw("id").ToString
@@ -104,10 +104,10 @@ Public Class MissionAssetManager
                     F = F & ", AssetType"
                     V = V & ", '" & fixTic(Assettype.Text) & "'"
 
-                    F = F & ", HomeBase"
+                    F = F & ", assetHomeBase"
                     V = V & ", '" & fixTic(AssetHomeBase.Text) & "'"
 
-                    F = F & ", assetModel"
+                    F = F & ", Model"
                     V = V & ", '" & fixTic(AssetModel.Text) & "'"
 
                     F = F & ", organization"
@@ -122,10 +122,10 @@ Public Class MissionAssetManager
                     End If
 
                     If IsNumeric(latitude.Text) Then
-                        F = F & ", assetBaseLat"
+                        F = F & ", latitude"
                         V = V & ", " & pubLat
 
-                        F = F & ", assetBaseLong"
+                        F = F & ", longitude"
                         V = V & ", " & pubLon
                     End If
 
@@ -181,7 +181,7 @@ ICS218ASSET:
             F = F & ", model"
             V = V & ", '" & fixTic(Assettype.Text) & "'"
 
-            If Assettype.Text = "Aircraft, Fixed Wing" Then
+            If Assettype.Text = "Aircraft" Then
                 F = F & ", aircraft"
                 V = V & ", 1"
             Else
@@ -202,6 +202,7 @@ ICS218ASSET:
             V = V & ", '" & Now.ToFileTimeUtc.ToString() & "'"
 
             Dim SQL As String = "INSERT INTO ics218 (" & F & ") VALUES (" & V & ")"
+            SQLexecute(SQL)
         End If
 
         refreshAssets()

@@ -313,9 +313,9 @@ Partial Module SystemCommon1
                     End If
                 End If
             Next
-            If Not notDone Then
-                SQLexecute(sqlString)
-            End If
+        End If
+        If Not notDone Then
+            SQLexecute(sqlString)
         End If
     End Sub
     Public Sub missionInsert(SQLstring As String, assocMission As String)
