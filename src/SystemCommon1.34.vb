@@ -32,7 +32,8 @@ Partial Module SystemCommon1
 
     ''' <summary>
     ''' Makes the named mission of the database the current one: the globals that the windows read
-    ''' are set from its rows in IncidentComplex, and the name is kept in the settings.
+    ''' are set from its rows in IncidentComplex, mission_info and the settings (paths, period
+    ''' length and offset), and the name is kept in the settings.
     ''' </summary>
     Public Sub OpenMission(ByVal missionName As String)
         myMissionName = missionName
@@ -45,6 +46,20 @@ Partial Module SystemCommon1
         End If
         incident_Number = If(incident_Numbers.Count > 0, incident_Numbers(0), "")
         user_name = ownerName
+        LANpath = r.GetSetting("ICS Toolbox", "Network", "LANpath", Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox")
+        IMUdbPath = LANpath & "\"
+        myDocumentFolder = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+        opPeriodHours = CInt(r.GetSetting("ICS Toolbox", "Parameters", "opPeriodHours", "12"))
+        ICPoffset = CInt(r.GetSetting("ICS Toolbox", "Parameters", "ICPoffset", "0"))
+        ' The periods start at the mission's perstart time of day (midnight when mission_info has
+        ' none); the current one is the period that holds the present time.
+        Try
+            Incident_Date = getPeriodStart(Now)
+        Catch ex As Exception
+            Incident_Date = Today
+        End Try
+        Incident_Date = getIncidentDate(Now)
+        opsPeriodStart = Incident_Date
         r.SaveSetting("Settings", "Initial", "missionName", missionName)
     End Sub
 
