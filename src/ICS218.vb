@@ -48,7 +48,7 @@ Public Class ICS218
         'I need to set the radio button for aircraft to be checked...
         RadioButton3.Checked = True
 
-        FillPeriodSelector(PeriodSelector)
+        FillPeriodSelector(PeriodSelector, "MM/dd/yyyy HH:mm")
         ' This is called directly to fill the checked-in list once the aircraft radio button is
         ' set.
         PeriodSelector_SelectedIndexChanged(Nothing, Nothing)

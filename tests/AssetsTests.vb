@@ -20,7 +20,7 @@ Public Class AssetsTests
     Private Shared Function OpenICS218() As ICS218
         Dim f As New ICS218
         f.Show()
-        Dim period As String = Format(Incident_Date, "MM/dd/yy HH:mm") & " to " & Format(DateAdd(DateInterval.Hour, opPeriodHours, Incident_Date), "MM/dd/yy HH:mm")
+        Dim period As String = Format(Incident_Date, "MM/dd/yyyy HH:mm") & " to " & Format(DateAdd(DateInterval.Hour, opPeriodHours, Incident_Date), "MM/dd/yyyy HH:mm")
         f.PeriodSelector.SelectedItem = period
         Assert.Equal(period, f.PeriodSelector.Text)
         f.vehLocation.Text = "RENO STAGING"
