@@ -1152,23 +1152,23 @@ CREATE TABLE IF NOT EXISTS toolBoxSync (
   `userName` TEXT
 );
 CREATE TABLE IF NOT EXISTS vehicles (
-  `approved` INT,
+  `approved` INT DEFAULT 0,
   `callsign` TEXT,
-  `cap` INT,
+  `cap` INT DEFAULT 0,
   `cap_id` TEXT,
   `color` TEXT,
-  `corporate` INT,
-  `df` INT,
+  `corporate` INT DEFAULT 0,
+  `df` INT DEFAULT 0,
   `expiration` VARCHAR(40),
-  `fa` INT,
-  `fExt` INT,
+  `fa` INT DEFAULT 0,
+  `fExt` INT DEFAULT 0,
   `fid` VARCHAR(30),
   `license` TEXT,
   `make` TEXT,
   `model` TEXT,
   `recordNumber` INT AUTO_INCREMENT PRIMARY KEY,
   `roof` TEXT,
-  `sar` INT,
+  `sar` INT DEFAULT 0,
   `seats` INT,
   `state` TEXT,
   `type` TEXT,
@@ -1180,7 +1180,7 @@ CREATE TABLE IF NOT EXISTS vehicles (
   `vehRepeater` INT,
   `vehScanner` INT,
   `vehState` TEXT,
-  `vhf` INT,
+  `vhf` INT DEFAULT 0,
   `wing` TEXT
 );
 CREATE TABLE IF NOT EXISTS waypoints (

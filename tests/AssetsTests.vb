@@ -11,7 +11,7 @@ Public Class AssetsTests
         WingID = "NV" : myWing = "NV" : myOrganization = "CAP"
         opPeriodHours = 12 : ICPoffset = 0 : Incident_Date = Today
         Dim name As String = NewMission("99M" & Guid.NewGuid.ToString("N").Substring(0, 4))
-        SQLexecute("INSERT INTO Facilities (incident, facilityName, facilityType) VALUES ('" & name & "', 'RENO STAGING', 'SA')")
+        SQLexecute("INSERT INTO Facilities (incident, facilityName, facilityType, facilityCloudName, facilityCloudUserName) VALUES ('" & name & "', 'RENO STAGING', 'SA', '39.5', '-119.8')")
         If dataEOF(SQLquery("SELECT aircraftType FROM acfGrp WHERE aircraftType='C182'")) Then SQLexecute("INSERT INTO acfGrp (aircraftType) VALUES ('C182')")
         Return name
     End Function
@@ -74,7 +74,7 @@ Public Class AssetsTests
         Dim mission = OpenAssetsMission()
         Dim f = OpenICS218()
         f.RadioButton4.Checked = True
-        f.vehLicense.Text = "TST" & Mid(mission, 4, 4)
+        f.vehLicense.Text = "TST" & Right(mission, 4)
         f.vehMake.Text = "Ford"
         f.vehModel.Text = "E350"
         f.vehType.Text = "Cargo Van"
@@ -83,7 +83,7 @@ Public Class AssetsTests
         f.vehLocation.Text = "RENO STAGING"
         f.availableSelector.SelectedIndex = 0
         CallPrivate(f, "vehEnter_Click")
-        Dim license = "TST" & Mid(mission, 4, 4)
+        Dim license = "TST" & Right(mission, 4)
         Assert.Equal(0, CInt(Scalar("SELECT aircraft FROM ICS218 WHERE incident='" & mission & "' AND number='" & license & "'")))
         Assert.Equal("Vehicle", Scalar("SELECT assetType FROM Assets WHERE assetID='" & license & "'"))
         Assert.Equal("Cargo Van", Scalar("SELECT type FROM vehicles WHERE license='" & license & "' AND wing='NV'"))
@@ -140,7 +140,11 @@ Public Class AssetsTests
         Using w As New DialogWatcher(DialogResult.No)
             CheckInAircraft(f, "N5432C")
         End Using
-        Dim pdf As String = PrintICS218(f.vehLocation.Text, mission, True, Incident_Date)
+        Dim pdf As String
+        Using w As New DialogWatcher()
+            pdf = PrintICS218(f.vehLocation.Text, mission, True, Incident_Date)
+            Assert.Empty(w.Messages)
+        End Using
         Dim reader As New PdfReader(pdf)
         Assert.Equal("N5432C", reader.AcroFields.GetField("Vehicle License or ID NoRow1"))
         Assert.Equal("C182", reader.AcroFields.GetField("Vehicle or Equipment MakeRow1"))
@@ -158,7 +162,7 @@ Public Class AssetsTests
     Public Sub MissionAssetManagerAddsUpdatesChecksInAndRemovesAnAsset()
         Dim mission = OpenAssetsMission()
         If dataEOF(SQLquery("SELECT ident FROM PUBARPTS WHERE ident='ZZT'")) Then SQLexecute("INSERT INTO PUBARPTS (ident, latitude, longitude) VALUES ('ZZT', 39.5, -119.75)")
-        Dim tail As String = "N" & Mid(mission, 4, 4) & "T"
+        Dim tail As String = "N" & Right(mission, 4) & "T"
         Dim f As New MissionAssetManager
         f.Show()
         CallPrivate(f, "Grid_CellClick", f.Grid, New DataGridViewCellEventArgs(0, 0))
@@ -193,7 +197,7 @@ Public Class AssetsTests
     <Fact>
     Public Sub ToolboxAssetsChecksInTickedAssetsAndRemovesUnticked()
         Dim mission = OpenAssetsMission()
-        myOrganization = "CAP" & Mid(mission, 4, 4)
+        myOrganization = "CAP" & Right(mission, 4)
         SQLexecute("INSERT INTO iToolBoxAssets (organization, state, assetType, assetID, assetModel) VALUES ('" & myOrganization & "', 'NV', 'aircraft', 'N7001C', 'C172'), ('" & myOrganization & "', 'NV', 'Vehicle', 'VAN7', 'E350')")
         Dim f As New ICS_ToolboxAssets
         f.Show()
