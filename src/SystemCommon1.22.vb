@@ -19,7 +19,7 @@ Partial Module SystemCommon1
         Dim ICS302Location As String
         Dim IncidentFolder As String
         Dim sPath As String = ""
-        Dim F1 As String = Application.StartupPath & "\ics302l.pdf"
+        Dim F1 As String = Application.StartupPath & "\ICS302L.pdf"
         ' Keys are the template's field names, and values are the text to write or "On" to tick a
         ' checkbox. Hashtable.Add throws on a repeated key, so each field name may be added only
         ' once per call.

@@ -1300,7 +1300,7 @@ Public Class TaskBuilder
 
         Catch ex As Exception
         End Try
-        pdfStuffer.Main1(pdfFrmFlds, Application.StartupPath & "\task request form.pdf", Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox\cap\" & MissionNumber.Text & "\Mission Common\Task" & TaskNo.Text & CStr(count2) & ".pdf")
+        pdfStuffer.Main1(pdfFrmFlds, Application.StartupPath & "\Task Request Form.pdf", Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox\cap\" & MissionNumber.Text & "\Mission Common\Task" & TaskNo.Text & CStr(count2) & ".pdf")
 
 
         pdfStuffer.Main1(pdfFrmFlds, Application.StartupPath & "\TargetTemplate.pdf", Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox\cap\" & MissionNumber.Text & "\Mission Common\Task" & TaskNo.Text & CStr(count2) & ".pdf")

@@ -366,7 +366,7 @@ Public Class TaskingBuilder
 
 
         Dim fill_form As New FillinForm
-        PDFform = "task request form.pdf"
+        PDFform = "Task Request Form.pdf"
 
         fill_form.Main1(itextFieldNames, Application.StartupPath & "\" & PDFform, BuildTargetPDFfolder("common") & "\Tasking _" & RequestNames.Text & ".pdf")
         Process.Start(BuildTargetPDFfolder("common") & "\Tasking _" & RequestNames.Text & ".pdf")
