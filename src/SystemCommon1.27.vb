@@ -311,7 +311,8 @@ Partial Module SystemCommon1
 
                 document = New iTextSharp.text.Document(reader.GetPageSizeWithRotation(1))
 
-                writer = New iTextSharp.text.pdf.PdfCopy(document, New System.IO.FileStream(outPutPDF, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Write))
+                Dim outStream As New System.IO.FileStream(outPutPDF, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Write)
+                writer = New iTextSharp.text.pdf.PdfCopy(document, outStream)
                 pageCount = reader.NumberOfPages
                 Do While fileInUse < fileArray.Length
                     If fileArray(fileInUse) <> Nothing Then
@@ -345,6 +346,7 @@ Partial Module SystemCommon1
                 Loop
                 document.Close()
                 document.Dispose()
+                outStream.Close()
             Else
                 System.Windows.Forms.MessageBox.Show("The input file array is empty.  Processing terminated.", "INVALID FILE LIST", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
                 Return
