@@ -166,13 +166,13 @@ Partial Public Class SituationUnitManager
 
         ge = New GE_Interaction.GE_Interaction
 
-        DropBoxPath = "c:\users\public\publicDocuments\iTooICS Toolboxlbox\"
+        DropBoxPath = r.GetSetting("SituationUnit", "Values", "Cloud", "") & "\" & myMissionName
 
 
         Dim index As Integer = 1
 
         ' CHARTS.csv is read from the application folder. Every line is kept whole for
-        ' GetGridLatLong, and the combo box gets its third field.
+        ' GetGridLatLong, and the combo box gets its first field (the chart ident).
         Using reader As New StreamReader(Application.StartupPath + "\CHARTS.csv")
             While True
                 Try
@@ -193,7 +193,7 @@ Partial Public Class SituationUnitManager
                     Dim comma1 As Integer = InStr(gridLine, ",")
                     Dim comma2 As Integer = InStr(comma1 + 1, gridLine, ",")
                     Dim comma3 As Integer = InStr(comma2 + 1, gridLine, ",")
-                    Dim gridChartId As String = Mid(gridLine, comma2 + 1, comma3 - comma2 - 1)
+                    Dim gridChartId As String = Mid(gridLine, 1, comma1 - 1)
 
                     GridChart.Items.Add(gridChartId)
 

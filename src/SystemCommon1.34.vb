@@ -48,7 +48,119 @@ Partial Module SystemCommon1
         r.SaveSetting("Settings", "Initial", "missionName", missionName)
     End Sub
 
+    ''' <summary>
+    ''' Writes the situation files that Google Earth shows: one KML file per SituationObjects row
+    ''' of the mission that the filter (a WHERE fragment, with or without its trailing AND; "" for
+    ''' all) and the display flags select, from the templates beside the program, into DropBoxPath.
+    ''' A full rebuild ("") first removes the old files, viewpoint.kml excepted.
+    ''' </summary>
     Public Sub buildSituationFiles(ByVal filter As String)
+        Try
+            IO.Directory.CreateDirectory(DropBoxPath)
+        Catch ex As Exception
+            Exit Sub
+        End Try
+        If Not IO.File.Exists(DropBoxPath & "\viewpoint.kml") Then IO.File.Copy(Application.StartupPath & "\viewpoint.kml", DropBoxPath & "\viewpoint.kml")
+        filter = Trim(filter)
+        If filter = "" Then
+            For Each oldFile As String In IO.Directory.GetFiles(DropBoxPath, "*.kml")
+                If InStr(LCase(IO.Path.GetFileName(oldFile)), "viewpoint") = 0 Then IO.File.Delete(oldFile)
+            Next
+        ElseIf Not UCase(filter).EndsWith(" AND") Then
+            filter &= " AND"
+        End If
+        Dim cmd As New MySql.Data.MySqlClient.MySqlCommand("SELECT * FROM SituationObjects WHERE " & filter & " (incidentName=@m OR incident=@m OR FIND_IN_SET(incident, @i))", New MySql.Data.MySqlClient.MySqlConnection(DatabaseConnection))
+        cmd.Parameters.AddWithValue("@m", myMissionName)
+        cmd.Parameters.AddWithValue("@i", String.Join(",", incident_Numbers))
+        Dim objects As New DataTable
+        Try
+            Call New MySql.Data.MySqlClient.MySqlDataAdapter(cmd).Fill(objects)
+        Catch ex As Exception
+            Exit Sub
+        End Try
+        For Each row As DataRow In objects.Rows
+            Dim objType As String = LCase(row("objType").ToString)
+            Dim group As String = LCase(row("group").ToString)
+            Dim show As Boolean = displaySituation
+            If group = "master" Then show = displayMaster
+            If group = "private" Then show = displayPrivate
+            If group = "resource" Then show = If(objType = "aircraft", displayResourceaircraft, displayResourceVehicle)
+            If Not show Then Continue For
+            Dim name As String = row("V00").ToString
+            Dim color As String = "ffffffff"
+            Select Case row("V02").ToString
+                Case "Active" : color = "ff0000ff"
+                Case "Scheduled" : color = "ff00ffff"
+                Case "Completed", "Base" : color = "ff00ff00"
+            End Select
+            ' Positions are in V03 to V06, V04 to V07 for leads, V05 to V08 for aircraft and vehicles.
+            Dim template As String = "Photo-Template.kml"
+            Dim at As Integer = 3
+            Select Case objType
+                Case "aircraft" : template = "Aircraft -Template.kml" : at = 5
+                Case "vehicle" : template = "Vehicle-Template.kml" : at = 5
+                Case "lead" : at = 4
+                Case "grid", "route" : template = "Box-Template.kml"
+            End Select
+            Using reader As New IO.StreamReader(Application.StartupPath & "\" & template)
+                KMLworkspace = reader.ReadToEnd()
+            End Using
+            Dim lat As String = situationDegrees(row, at)
+            Dim lon As String = situationDegrees(row, at + 2)
+            KMLworkspace = KMLworkspace.Replace("TailInfo", name).Replace("ACstatus", color).Replace("V00", name).Replace("V03", color).Replace("V20", "00ffffff")
+            KMLworkspace = KMLworkspace.Replace("ACdescription", row("tasking").ToString).Replace("AClongitude", lon).Replace("AClatitude", lat)
+            KMLworkspace = KMLworkspace.Replace("PhotoID", name).Replace("DisplayName", name).Replace("PhotoStatus", color).Replace("labelColor", color)
+            KMLworkspace = KMLworkspace.Replace("kmlIcon", If(objType = "photo", "camera.png", "flag.png")).Replace("PhotoScale", "1.0").Replace("Objective", row("tasking").ToString)
+            If objType = "grid" Then
+                ' The sections are in v11 (one letter) or V02 ("All", "A", "A and B" ...).
+                Dim sections As String = row("v11").ToString
+                If sections = "" Then sections = row("V02").ToString
+                If sections = "" Or sections = "All" Then sections = "ABCD"
+                Dim center As Lat_Long = GetGridLatLong(row("V00").ToString & row("V01").ToString)
+                Dim box As String = KMLworkspace
+                For Each section As Char In "ABCD"
+                    If InStr(sections, section) = 0 Then Continue For
+                    ' A and B are the north half, A and C the west half (longitudes count west).
+                    Dim north As Double = center.latitude + If(section < "C", 0.125, 0)
+                    Dim west As Double = center.longitude + If(section = "A" Or section = "C", 0.125, 0)
+                    name = row("V00").ToString & "-" & row("V01").ToString & " (" & section & ")"
+                    KMLworkspace = box.Replace("RouteName", name).Replace("RouteDescription", row("tasking").ToString).Replace("RouteStatus", color)
+                    KMLworkspace = KMLworkspace.Replace("Point1", situationPoint(west, north)).Replace("Point2", situationPoint(west, north - 0.125))
+                    KMLworkspace = KMLworkspace.Replace("Point3", situationPoint(west - 0.125, north - 0.125)).Replace("Point4", situationPoint(west - 0.125, north))
+                    KMLworkspace = KMLworkspace.Replace("RouteVal01", row("V00").ToString).Replace("RouteVal02", row("V01").ToString).Replace("RouteVal03", row("V02").ToString).Replace("RouteVal04", row("V04").ToString).Replace("RouteVal05", section)
+                    writeSituationFile("Grid - " & name, KMLworkspace)
+                Next
+                Continue For
+            ElseIf objType = "route" Then
+                Dim startPoint As String = situationDegrees(row, 5) & "," & lat
+                Dim endPoint As String = situationDegrees(row, 9) & "," & situationDegrees(row, 7)
+                KMLworkspace = KMLworkspace.Replace("RouteName", name).Replace("RouteDescription", row("tasking").ToString).Replace("RouteStatus", color)
+                KMLworkspace = KMLworkspace.Replace("Point1", startPoint).Replace("Point2", endPoint).Replace("Point3", endPoint).Replace("Point4", startPoint)
+                KMLworkspace = KMLworkspace.Replace("RouteVal01", row("V01").ToString).Replace("RouteVal02", row("V02").ToString).Replace("RouteVal03", "").Replace("RouteVal04", row("v11").ToString).Replace("RouteVal05", "")
+            End If
+            KMLworkspace = KMLworkspace.Replace("Longitude", lon).Replace("Latitude", lat)
+            writeSituationFile(row("objType").ToString & " - " & name, KMLworkspace)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The degrees of SituationObjects columns Vnn (degrees) and Vnn+1 (minutes) as the templates
+    ''' take them: positive, longitudes counted west.
+    ''' </summary>
+    Private Function situationDegrees(ByVal row As DataRow, ByVal column As Integer) As String
+        Dim value As Double = Math.Abs(Val(row(column.ToString("V00")).ToString)) + Math.Abs(Val(row((column + 1).ToString("V00")).ToString)) / 60
+        Return value.ToString("0.000000", Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+    Private Function situationPoint(ByVal westLongitude As Double, ByVal latitude As Double) As String
+        Return westLongitude.ToString(Globalization.CultureInfo.InvariantCulture) & "," & latitude.ToString(Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+    Private Sub writeSituationFile(ByVal name As String, ByVal text As String)
+        For Each c As Char In IO.Path.GetInvalidFileNameChars
+            name = name.Replace(c, "_")
+        Next
+        IO.File.WriteAllText(DropBoxPath & "\" & name & ".kml", text)
     End Sub
 
     ''' <summary>
