@@ -760,6 +760,19 @@ CREATE TABLE IF NOT EXISTS linkADSB (
   `key` TEXT,
   `wing` TEXT
 );
+CREATE TABLE IF NOT EXISTS LocalCommLog (
+  `callSign` TEXT,
+  `channelReference` TEXT,
+  `entryType` TEXT,
+  `id` INT AUTO_INCREMENT PRIMARY KEY,
+  `incidentNumber` TEXT,
+  `latitudeString` TEXT,
+  `logTimeString` TEXT,
+  `longitudeString` TEXT,
+  `messageType` TEXT,
+  `sortieNumber` TEXT,
+  `wing` TEXT
+);
 CREATE TABLE IF NOT EXISTS mbrAch (
   `achvid` INT,
   `capid` INT,

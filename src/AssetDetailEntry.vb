@@ -34,7 +34,7 @@ Public Class AssetDetailEntry
                 wing.Text = d("wing").ToString
                 assetType.Text = d("assetType").ToString
                 model.Text = d("model").ToString
-                homeBase.Text = d("homeBase").ToString
+                homeBase.Text = d("assetHomeBase").ToString
                 latitude.Text = d("latitude").ToString
                 longitude.Text = d("longitude").ToString
 

@@ -232,7 +232,7 @@ Done:
         sqlA = "wing"
         sqlB = "'" & fixTic(WingID) & "'"
         sqlA = sqlA & ", incident"
-        sqlB = sqlB & ", '" & fixTic(ds.Tables(0).Rows(0).Item(0).ToString()) & "'"
+        sqlB = sqlB & ", '" & fixTic(incident_Numbers(0)) & "'"
         sqlA = sqlA & ", sortieNumber"
         sqlB = sqlB & ", '" & fixTic(WMIRSsortie.Text) & "'"
         sqlA = sqlA & ", sortieDate"

@@ -173,7 +173,7 @@ Partial Public Class SituationUnitManager
             Next
         End If
 
-        curAC = SQLquery("SELECT * FROM SituationObjects WHERE incident='" & Trim(fixTic(myMissionName)) & "' ORDER BY objType, objLabel")
+        curAC = SQLquery("SELECT * FROM SituationObjects WHERE incidentName='" & Trim(fixTic(myMissionName)) & "' ORDER BY objType, objLabel")
         If Not dataEOF(curAC) Then
             For Each Row In curAC.Tables(0).Rows
                 If Row.Item("objType") <> "Aircraft" Then
@@ -191,7 +191,7 @@ Partial Public Class SituationUnitManager
                                                                         "N " & Row.Item("V09").ToString & Chr(176) & " " & Row.Item("V10").ToString & "'E "
                             Case "grid"
                                 grid.Item(1, grid.RowCount - 1).Value = Row.Item("V00").ToString & Row.Item("V01")
-                                grid.Item(2, grid.RowCount - 1).Value = "Sections: " & Row.Item("V02").ToString
+                                grid.Item(2, grid.RowCount - 1).Value = "Sections: " & Row.Item("v11").ToString
                             Case "photo"
                                 grid.Item(1, grid.RowCount - 1).Value = Row.Item("V00")
                                 grid.Item(2, grid.RowCount - 1).Value = "Coordinates: " & Row.Item("V03").ToString & Chr(176) & " " & Row.Item("V04").ToString &
@@ -296,8 +296,8 @@ Partial Public Class SituationUnitManager
                     Application.DoEvents()
                     GridChart.Text = Row.Item("V00").ToString
                     GridNumber.Text = Row.Item("V01").ToString
-                    GridSubs.Text = Row.Item("V02").ToString
-                    GridStatus.Text = Row.Item("V03").ToString
+                    GridSubs.Text = Row.Item("v11").ToString
+                    GridStatus.Text = Row.Item("V02").ToString
                     GridPOD.Text = Row.Item("V04").ToString
             End Select
         End If
@@ -340,7 +340,7 @@ Partial Public Class SituationUnitManager
             SQLcommand1 &= ", incidentName"
             SQLcommand2 &= ", '" & fixTic(myMissionName) & "'"
             SQLcommand1 &= ", objType"
-            SQLcommand2 &= ", 'flag'"
+            SQLcommand2 &= ", 'Pin'"
             SQLcommand1 &= ", modified"
             SQLcommand2 &= ", '" & Now.ToFileTimeUtc & "'"
             SQLcommand1 &= ", fid"

@@ -60,7 +60,7 @@ Partial Public Class SituationUnitManager
 
         ' The vehicle's map object is keyed by incident plus V00 (the licence value); an existing
         ' object is updated, else a new one is inserted.
-        tempData = SQLquery("SELECT ID, agency FROM SituationObjects WHERE incident='" & fixTic(myMissionName) & "' AND v00='" & fixTic(vehLIcense.Text) & "'")
+        tempData = SQLquery("SELECT ID, agency FROM SituationObjects WHERE incidentName='" & fixTic(myMissionName) & "' AND v00='" & fixTic(vehLIcense.Text) & "'")
         If Not dataEOF(tempData) Then
             Try
                 ' The object's previous agency is dropped from commAlias before the new alias is

@@ -518,6 +518,7 @@ Partial Public Class SituationUnitManager
 
 
             Dim SQLq As String = "INSERT INTO LocalCommLog (" & CommLogITEM & ") VALUES (" & CommLogVALUE & ")"
+            SQLexecute(SQLq)
 
             '**************************************************************************
             '  If Aircraft Exists in SituationUnit, then update.  If not create it.
@@ -552,7 +553,7 @@ Partial Public Class SituationUnitManager
                               & "',  modified='" & Now().ToFileTimeUtc.ToString _
                               & "', V05=" & degree2degMin(AcLat, False) & ",  V06=" & degree2degMin(AcLat, True) _
                               & ",  V07=" & degree2degMin(-AcLong, False) & ",  V08=" & degree2degMin(AcLong, True) _
-                              & " WHERE `group`='Master' AND V00='" & ds.Tables(0).Rows(0).Item(0) & "'")
+                              & " WHERE `group`='Situation' AND V00='" & incidentNumber & "'")
 
                 Else
                     ' The comm log column and value lists are reused to build the SituationObjects

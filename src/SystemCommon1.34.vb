@@ -69,12 +69,9 @@ Partial Module SystemCommon1
         ElseIf Not UCase(filter).EndsWith(" AND") Then
             filter &= " AND"
         End If
-        Dim cmd As New MySql.Data.MySqlClient.MySqlCommand("SELECT * FROM SituationObjects WHERE " & filter & " (incidentName=@m OR incident=@m OR FIND_IN_SET(incident, @i))", New MySql.Data.MySqlClient.MySqlConnection(DatabaseConnection))
-        cmd.Parameters.AddWithValue("@m", myMissionName)
-        cmd.Parameters.AddWithValue("@i", String.Join(",", incident_Numbers))
-        Dim objects As New DataTable
+        Dim objects As DataTable
         Try
-            Call New MySql.Data.MySqlClient.MySqlDataAdapter(cmd).Fill(objects)
+            objects = situationQuery("SELECT * FROM SituationObjects WHERE " & filter & " (incidentName=@p0 OR incident=@p0 OR FIND_IN_SET(incident, @p1))", myMissionName, String.Join(",", incident_Numbers))
         Catch ex As Exception
             Exit Sub
         End Try
@@ -142,6 +139,19 @@ Partial Module SystemCommon1
             writeSituationFile(row("objType").ToString & " - " & name, KMLworkspace)
         Next
     End Sub
+
+    ''' <summary>
+    ''' Runs a statement whose values are the parameters @p0, @p1 ... (Nothing is NULL) and returns
+    ''' the rows it reads.
+    ''' </summary>
+    Friend Function situationQuery(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
+        Dim cmd As New MySql.Data.MySqlClient.MySqlCommand(sql, New MySql.Data.MySqlClient.MySqlConnection(DatabaseConnection))
+        For x As Integer = 0 To values.Length - 1
+            cmd.Parameters.AddWithValue("@p" & x, If(values(x), DBNull.Value))
+        Next
+        situationQuery = New DataTable
+        Call New MySql.Data.MySqlClient.MySqlDataAdapter(cmd).Fill(situationQuery)
+    End Function
 
     ''' <summary>
     ''' The degrees of SituationObjects columns Vnn (degrees) and Vnn+1 (minutes) as the templates

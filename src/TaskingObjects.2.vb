@@ -155,6 +155,15 @@ Partial Public Class TaskingObjects
                         GridSubs.Text = myRow("V02").ToString
                         GridStatus.Text = myRow("V03").ToString
                         GridPOD.Text = myRow("V04").ToString
+                    Case "Photo"
+                        ObjectPhotoSelect.Checked = True
+                        PhotoTasking.Text = myRow("V00").ToString
+                        PhotoSize.Text = myRow("V01").ToString
+                        PhotoStatus.Text = myRow("V02").ToString
+                        PhotoLatDeg.Text = myRow("V03").ToString
+                        PhotoLatMin.Text = myRow("V04").ToString
+                        PhotoLongDeg.Text = myRow("V05").ToString
+                        PhotoLongMin.Text = myRow("V06").ToString
                     Case "Lead"
                         ObjectLeadSelect.Checked = True
                         LeadID.Text = myRow("V00").ToString
@@ -292,14 +301,14 @@ Partial Public Class TaskingObjects
         Next a
         grid.RowCount -= 1
     End Sub
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        removeRow()
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        saveObject("Lead", LeadID.Text, LeadType.Text, LeadTime.Text, LeadStatus.Text, LeadLatDeg.Text, LeadLatMin.Text, LeadLongDeg.Text, LeadLongMin.Text)
     End Sub
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        removeRow()
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        saveObject("Photo", PhotoTasking.Text, PhotoSize.Text, PhotoStatus.Text, PhotoLatDeg.Text, PhotoLatMin.Text, PhotoLongDeg.Text, PhotoLongMin.Text)
     End Sub
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        removeRow()
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        saveObject("ELT", ELTfreq.Text, ELTalt.Text, ELTtime.Text, ELTlatDeg.Text, ELTlatMin.Text, ELTlongDeg.Text, ELTlongMin.Text)
     End Sub
 
 End Class

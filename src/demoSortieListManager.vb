@@ -184,27 +184,27 @@ Public Class demoSortieListManager
 
     Private Sub Sortie_TextChanged(sender As Object, e As EventArgs) Handles Sortie.TextChanged
         If lockform Then Exit Sub
-        Grid(0, selRow).Value = Sortie.Text
+        Grid(1, selRow).Value = Sortie.Text
     End Sub
 
     Private Sub Tracking_TextChanged(sender As Object, e As EventArgs) Handles Tracking.TextChanged
         If lockform Then Exit Sub
-        Grid(2, selRow).Value = sender.Text
+        Grid(3, selRow).Value = sender.Text
     End Sub
 
     Private Sub ETD_TextChanged(sender As Object, e As EventArgs) Handles ETD.TextChanged
         If lockform Then Exit Sub
-        Grid(3, selRow).Value = sender.Text
+        Grid(4, selRow).Value = sender.Text
     End Sub
 
     Private Sub ETA_TextChanged(sender As Object, e As EventArgs) Handles ETA.TextChanged
         If lockform Then Exit Sub
-        Grid(4, selRow).Value = sender.Text
+        Grid(5, selRow).Value = sender.Text
     End Sub
 
     Private Sub status_TextChanged(sender As Object, e As EventArgs) Handles status.TextChanged
         If lockform Then Exit Sub
-        Grid(5, selRow).Value = sender.Text
+        Grid(8, selRow).Value = sender.Text
     End Sub
 
     Private Sub demoSortieListManager_Closed(sender As Object, e As EventArgs) Handles Me.Closed
@@ -213,7 +213,7 @@ Public Class demoSortieListManager
 
     Private Sub Tail_TextChanged(sender As Object, e As EventArgs) Handles Tail.TextChanged
         If lockform Then Exit Sub
-        Grid(1, selRow).Value = sender.Text
+        Grid(2, selRow).Value = sender.Text
     End Sub
 
     ''' <summary>

@@ -106,7 +106,7 @@ Public Class inputSortiePOD
 
         data = SQLquery("SELECT sortieDate FROM sortieList WHERE incident='" & incident_Numbers(0) &
                         "' AND sortieNumber='" & sortieSelecttor.Text & "'")
-        incDate = Format(CDate(data.Tables(0).Rows(0)("sortieDate")), "MM/dd/yyyy")
+        incDate = MYSQLdate(data.Tables(0).Rows(0)("sortieDate"))
 
         secNum = 0
         If sectionSelector.Text = "_ALL" Then
@@ -137,7 +137,7 @@ Public Class inputSortiePOD
         For i As Integer = 0 To secNum - 1
 
             fields = "incident"
-            values = "'" & incident_Numbers(0) & "'"
+            values = "'" & fixTic(myMissionName) & "'"
 
             fields = fields & ", incidentDate"
             values = values & ", '" & incDate & "'"
