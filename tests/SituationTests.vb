@@ -1,0 +1,36 @@
+Imports System.IO
+
+Public Class SituationTests
+    ''' <summary>Opens the situation console for a new mission whose cloud folder is under /tmp.</summary>
+    Friend Shared Function OpenConsole() As SituationUnitManager
+        r.SaveSetting("SituationUnit", "Values", "Cloud", Path.Combine(Path.GetTempPath(), "cloud-sit"))
+        NewMission("99M0001")
+        Dim console As New SituationUnitManager
+        console.Show()
+        Return console
+    End Function
+
+    <Fact>
+    Public Sub ConsoleOpensAsMasterWithTheChartsAndReleasesMasterOnClose()
+        Dim console = OpenConsole()
+        Assert.Contains("SEA", console.GridChart.Items.Cast(Of String))
+        Dim master = "SELECT pvalue FROM IMUparameters WHERE pname='sitMaster' AND incident='" & myMissionName & "'"
+        Assert.Equal(Environment.MachineName, SQLquery(master).Tables(0).Rows(0)(0))
+        console.Close()
+        Assert.True(IsDBNull(SQLquery(master).Tables(0).Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub RouteIsSavedListedAndDrawnWhenSituationObjectsAreShown()
+        Dim console = OpenConsole()
+        console.RouteName.Text = "Valley"
+        console.RouteStartLatDeg.Text = "39" : console.RouteStartLatMin.Text = "30" : console.RouteStartLongDeg.Text = "119" : console.RouteStartLongMin.Text = "45"
+        console.RouteEndLatDeg.Text = "39" : console.RouteEndLatMin.Text = "45" : console.RouteEndLongDeg.Text = "119" : console.RouteEndLongMin.Text = "15"
+        CallPrivate(console, "Button6_Click")
+        console.showSituation.Checked = True
+        CallPrivate(console, "fillGrid")
+        Assert.Contains("Valley", console.grid.Rows.Cast(Of DataGridViewRow).Select(Function(g) CStr(g.Cells(1).Value)))
+        Assert.Contains("-119.250000,39.750000", File.ReadAllText(DropBoxPath & "/Route - Valley.kml"))
+        console.Close()
+    End Sub
+End Class
