@@ -158,7 +158,7 @@ Partial Module SystemCommon1
     ''' take them: positive, longitudes counted west.
     ''' </summary>
     Private Function situationDegrees(ByVal row As DataRow, ByVal column As Integer) As String
-        Dim value As Double = Math.Abs(Val(row(column.ToString("V00")).ToString)) + Math.Abs(Val(row((column + 1).ToString("V00")).ToString)) / 60
+        Dim value As Double = Math.Abs(Val(row("V" & column.ToString("00")).ToString)) + Math.Abs(Val(row("V" & (column + 1).ToString("00")).ToString)) / 60
         Return value.ToString("0.000000", Globalization.CultureInfo.InvariantCulture)
     End Function
 

@@ -7,8 +7,8 @@ Partial Public Class TaskingObjects
         grid.Rows.Clear()
         For Each row As DataRow In situationQuery("SELECT * FROM SituationObjects WHERE (incidentName=@p0 OR incident=@p0 OR FIND_IN_SET(incident, @p1)) AND objType IN ('Route','Grid','Photo','Lead','ELT','Pin','Circle','Flag') ORDER BY objType, V00", myMissionName, String.Join(",", incident_Numbers)).Rows
             Dim at As Integer = If(row("objType").ToString = "Lead", 4, 3)
-            Dim location As String = row(at.ToString("V00")).ToString & Chr(176) & " " & row((at + 1).ToString("V00")).ToString & "'N " &
-                                     row((at + 2).ToString("V00")).ToString & Chr(176) & " " & row((at + 3).ToString("V00")).ToString & "'W"
+            Dim location As String = row("V" & at.ToString("00")).ToString & Chr(176) & " " & row("V" & (at + 1).ToString("00")).ToString & "'N " &
+                                     row("V" & (at + 2).ToString("00")).ToString & Chr(176) & " " & row("V" & (at + 3).ToString("00")).ToString & "'W"
             If row("objType").ToString = "Grid" Then location = "Sections: " & row("V02").ToString & row("v11").ToString
             grid.Rows.Add(row("objType").ToString, row("V00").ToString & If(row("objType").ToString = "Grid", " " & row("V01").ToString, ""), location, row("fid").ToString)
         Next
@@ -29,7 +29,7 @@ Partial Public Class TaskingObjects
         Dim sql As String = "UPDATE SituationObjects SET objType=@p0, modified=@p1"
         Dim args As New List(Of Object) From {objType, Now.ToFileTimeUtc}
         For x As Integer = 0 To values.Length - 1
-            sql &= ", " & x.ToString("V00") & "=@p" & args.Count
+            sql &= ", V" & x.ToString("00") & "=@p" & args.Count
             args.Add(If(values(x) = "", Nothing, values(x)))
         Next
         sql &= " WHERE fid=@p" & args.Count
