@@ -33,6 +33,104 @@ Public Class SituationTests
         Assert.Contains("-119.250000,39.750000", File.ReadAllText(DropBoxPath & "/Route - Valley.kml"))
         console.Close()
     End Sub
+
+    <Fact>
+    Public Sub SituationFilesFollowTheLayersAndDrawGridSections()
+        Dim console = OpenConsole()
+        SQLexecute("INSERT INTO SituationObjects (incidentName, objType, `group`, V00, V01, v11, V02, fid) VALUES ('" & myMissionName & "', 'Grid', 'Situation', 'SLC', '10', 'D', 'Active', '1')")
+        SQLexecute("INSERT INTO SituationObjects (incidentName, objType, `group`, V00, V05, V06, V07, V08, fid) VALUES ('" & myMissionName & "', 'aircraft', 'Resource', 'N123CP', '40', '30', '-111', '15', '2')")
+        console.showSituation.Checked = True
+        Assert.Contains("-114.625,44.375,0 -114.625,44.25,0 -114.5,44.25,0 -114.5,44.375", File.ReadAllText(DropBoxPath & "/Grid - SLC-10 (D).kml"))
+        Assert.False(File.Exists(DropBoxPath & "/aircraft - N123CP.kml"))
+        console.showResource.Checked = True
+        Assert.Contains("-111.250000,40.500000", File.ReadAllText(DropBoxPath & "/aircraft - N123CP.kml"))
+        console.showResource.Checked = False
+        Assert.False(File.Exists(DropBoxPath & "/aircraft - N123CP.kml"))
+        console.Close()
+    End Sub
+
+    <Fact>
+    Public Sub GridPodAndSortiePodAreStoredUnderTheMission()
+        Dim console = OpenConsole()
+        console.GridChart.Text = "SLC" : console.GridNumber.Text = "10" : console.GridSubs.SelectedIndex = 1 : console.GridStatus.Text = "Completed" : console.GridPOD.Text = "40"
+        CallPrivate(console, "Button7_Click")
+        CallPrivate(console, "fillGrid")
+        CallPrivate(console, "grid_CellClick", console.grid, New DataGridViewCellEventArgs(0, RowOf(console.grid, "Grid")))
+        Assert.Equal("A", console.GridSubs.Text)
+        Assert.Equal("Completed", console.GridStatus.Text)
+        SQLexecute("INSERT INTO SortieList (wing, incident, sortieNumber, sortieDate) VALUES ('" & WingID & "', '99M0001', 'S1', '2026-12-14')")
+        Dim pod As New inputSortiePOD
+        pod.Show()
+        pod.POD.Text = "60" : pod.chartSelector.Text = "SLC" : pod.gridSelector.Text = "010" : pod.sectionSelector.Text = "B" : pod.sortieSelecttor.Text = "S1"
+        Using w As New DialogWatcher()
+            CallPrivate(pod, "Button1_Click")
+        End Using
+        Dim rows = SQLquery("SELECT sectionID, pod FROM Grid WHERE incident='" & myMissionName & "' ORDER BY sectionID").Tables(0).Rows
+        Assert.Equal({"A40", "B60"}, rows.Cast(Of DataRow).Select(Function(g) g(0) & g(1)))
+        pod.Close()
+        console.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PinIsSavedListedAndOpensAgain()
+        Dim console = OpenConsole()
+        CallPrivate(console, "grid_CellClick", console.grid, New DataGridViewCellEventArgs(0, console.grid.RowCount - 1))
+        console.FlagName.Text = "Base camp" : console.FlagLatitudeDeg.Text = "40" : console.FlagLongitudeDeg.Text = "111"
+        CallPrivate(console, "Button2_Click_1")
+        CallPrivate(console, "grid_CellClick", console.grid, New DataGridViewCellEventArgs(0, RowOf(console.grid, "Pin")))
+        Assert.Equal("Base camp", console.FlagName.Text)
+        console.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PositionReportIsCheckedThenStoredWithItsCommLog()
+        Dim console = OpenConsole()
+        SQLexecute("INSERT INTO Assets (organization, assetCallSign, assetID, assetType, wing) VALUES ('" & myOrganization & "', 'CAP 4521', 'N9876C', 'Aircraft', '" & WingID & "')")
+        Dim report = Sub(lat As String) AnswerDialog(Of AssetLocationTool)(Sub(t)
+                                                                                 t.AssetID.Text = "CAP 4521" : t.WMIRSsortie.Text = "S1" : t.eventDate.Text = "12/14/2026" : t.EventTime.Text = "10:30"
+                                                                                 t.LatDegrees.Text = lat : t.LatMinutes.Text = "30" : t.LongDegrees.Text = "111" : t.LongMinutes.Text = "15"
+                                                                             End Sub, Sub() CallPrivate(console, "Button5_Click"))
+        Using w As New DialogWatcher()
+            report("north")
+            Assert.Contains("You did not enter a valid Latitude!", w.Messages.Last)
+            report("40")
+        End Using
+        Dim row = SQLquery("SELECT V00, V05, V06 FROM SituationObjects WHERE '" & myMissionName & "' IN (incident, incidentName) AND `group`='Situation'").Tables(0).Rows(0)
+        Assert.Equal("N9876C 40 30", row(0) & " " & row(1) & " " & row(2))
+        Assert.False(dataEOF(SQLquery("SELECT id FROM LocalCommLog WHERE callSign='CAP 4521' AND sortieNumber='S1'")))
+        console.Close()
+    End Sub
+
+    <Fact>
+    Public Sub UnknownCallSignIsRegisteredAsAnAsset()
+        SituationData()
+        NewMission("99M0001")
+        Dim tool As New AssetLocationTool
+        Dim callSign = "HAWK " & Guid.NewGuid.ToString("N").Substring(0, 6).ToUpper
+        tool.AssetID.Text = callSign
+        Using w As New DialogWatcher()
+            AnswerDialog(Of AssetDetailEntry)(Sub(d)
+                                                  d.assetID.Text = "N55" : d.wing.Text = "NV" : d.assetType.Text = "Aircraft" : d.model.Text = "C182" : d.homeBase.Text = "RNO"
+                                              End Sub, Sub() CallPrivate(tool, "AssetID_LostFocus"))
+        End Using
+        Assert.False(dataEOF(SQLquery("SELECT id FROM Assets WHERE assetCallSign='" & callSign & "' AND assetID='N55' AND assetHomeBase='RNO'")))
+        tool.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub AirOperationsListsTheSortiesAndEditsTheChosenOne()
+        SituationData()
+        NewMission("99M0001")
+        SQLexecute("INSERT INTO SortieList (incident, sortieNumber, tailNo, trackingNo, estDeparture, estArrival, status) VALUES ('99M0001', 'S7', 'N1', 'T1', '2026-12-14 10:00', '2026-12-14 12:00', 'Active')")
+        Dim ops As New demoSortieListManager
+        ops.Show()
+        Dim row = ops.Grid.Rows.Cast(Of DataGridViewRow).First(Function(g) CStr(g.Cells(1).Value) = "S7").Index
+        CallPrivate(ops, "Grid_CellClick", ops.Grid, New DataGridViewCellEventArgs(0, row))
+        ops.Tail.Text = "N2"
+        ops.ETD.Text = "11:00 12/14/2026"
+        Assert.Equal({"S7", "N2", "T1", "11:00 12/14/2026"}, {ops.Grid(1, row).Value, ops.Grid(2, row).Value, ops.Grid(3, row).Value, ops.Grid(4, row).Value})
+        ops.Close()
+    End Sub
 End Class
 
 Friend Module SituationSupport
@@ -46,5 +144,26 @@ Friend Module SituationSupport
         Next
         SQLexecute("INSERT INTO CHARTS (chart, ident, maxLat, maxLong, minLat, minLong) SELECT 'Salt Lake City', 'SLC', 44.5, 117, 40, 109 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM CHARTS WHERE ident='SLC')")
         r.SaveSetting("SituationUnit", "Values", "Cloud", Path.Combine(Path.GetTempPath(), "cloud-sit"))
+    End Sub
+
+    ''' <summary>The index of the first row of the given object type in a situation list.</summary>
+    Function RowOf(grid As DataGridView, objType As String) As Integer
+        Return grid.Rows.Cast(Of DataGridViewRow).First(Function(g) CStr(g.Cells(0).Value) = objType).Index
+    End Function
+
+    ''' <summary>Runs action while a timer fills the dialog of type T that it opens and closes it with OK.</summary>
+    Sub AnswerDialog(Of T As Form)(fill As Action(Of T), action As Action)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault
+                                   If f IsNot Nothing AndAlso f.Visible Then
+                                       timer.Stop()
+                                       fill(f)
+                                       f.DialogResult = DialogResult.OK
+                                   End If
+                               End Sub
+        timer.Start()
+        action()
+        timer.Dispose()
     End Sub
 End Module
