@@ -447,7 +447,7 @@ Partial Public Class SituationUnitManager
                 'If we are here, we know that there has been no entry for a sitMaster or the sitMaster that was there did not meet the criteria for "earlier." This will ensure that the program selects a new sitMaster.
                 SQLexecute("DELETE FROM IMUparameters WHERE incident='" & fixTic(myMissionName) & "' AND pname='sitMaster'")
                 situationMaster = True
-                SQLexecute("INSERT INTO IMUparameters (incident, pname, pvalue, misc) VALUES ('" & fixTic(myMissionName) & "', 'sitMaster', '" & fixTic(Environment.MachineName) & "', " & Now.ToFileTimeUtc.ToString & ")")
+                SQLexecute("INSERT INTO IMUparameters (incident, pname, pvalue, misc, wing) VALUES ('" & fixTic(myMissionName) & "', 'sitMaster', '" & fixTic(Environment.MachineName) & "', " & Now.ToFileTimeUtc.ToString & ", '" & fixTic(WingID) & "')")
             Else
                 situationMaster = False
             End If

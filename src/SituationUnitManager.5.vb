@@ -38,6 +38,7 @@ Partial Public Class SituationUnitManager
         currentValue = Mid(fullKML, leftLocation, rightLocation - leftLocation + 1)
         newValue = alt & CLng(CDbl(viewMiles.Text) * 1609.34) & "<"
         fullKML = fullKML.Replace(currentValue, newValue)
+        File.WriteAllText(DropBoxPath & "\viewpoint.kml", fullKML)
 
         ViewPoint.Visible = False
     End Sub

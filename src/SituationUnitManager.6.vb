@@ -202,6 +202,7 @@ Partial Public Class SituationUnitManager
                         KMLworkspace = KMLworkspace.Replace("V01", tempDesc)
                         KMLworkspace = KMLworkspace.Replace("V03", tempRow("longitude"))
                         KMLworkspace = KMLworkspace.Replace("V02", tempRow("latitude"))
+                        IO.File.WriteAllText(DropBoxPath & "\Crash - " & tempRow("id") & ".kml", KMLworkspace)
                         ' This waits GoogleDelayTime seconds per crash site and keeps the form
                         ' responsive during the wait.
                         Dim NOW1 As Date = DateAdd(DateInterval.Second, GoogleDelayTime, Now)

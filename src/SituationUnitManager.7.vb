@@ -344,6 +344,7 @@ Partial Public Class SituationUnitManager
                         KMLworkspace = KMLworkspace.Replace("RouteVal03", GridStatus.Text)
                         KMLworkspace = KMLworkspace.Replace("RouteVal04", GridPOD.Text)
                         KMLworkspace = KMLworkspace.Replace("RouteVal05", GridSubs.Text)
+                        File.WriteAllText(DropBoxPath & "\POD - " & Rchart & "-" & Rgrid & " (" & Rsection & ").kml", KMLworkspace)
 
                         GridObject.Visible = False
                         Dim kmlwaitTime As DateTime

@@ -53,14 +53,14 @@ Partial Public Class SituationUnitManager
         Dim dr4 As DataRow
 
         'check to make sure no other computer in the wing is runing the screen
-        ds4 = SQLquery("SELECT id, pvalue FROM imuParameters WHERE pvalue IS NOT NULL AND wing='" & WingID & "' AND incident='" & incident_Numbers(0) & "' AND pname='sitMaster'")
+        ds4 = SQLquery("SELECT id, pvalue FROM imuParameters WHERE pvalue IS NOT NULL AND wing='" & WingID & "' AND incident='" & fixTic(myMissionName) & "' AND pname='sitMaster'")
         dr4 = Nothing
         If dataEOF(ds4) = False Then
             dr4 = ds4.Tables(0).Rows(0)
             If System.Environment.MachineName <> dr4("pvalue") Then
                 If MsgBox("Your are not currently the MASTER computer. The current MASTER computer name is " & dr4("pvalue") & "." & vbNewLine & vbNewLine & "Do you want to take over as the MASTER?", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "MASTER computer selector") = MsgBoxResult.Yes Then
                     situationMaster = True
-                    SQLexecute("UPDATE IMUparameters SET pvalue='" & fixTic(System.Environment.MachineName) & "', misc='" & Now.ToFileTimeUtc.ToString & "' WHERE wing='" & WingID & "' AND incident='" & incident_Numbers(0) & "' AND pname='sitMaster'")
+                    SQLexecute("UPDATE IMUparameters SET pvalue='" & fixTic(System.Environment.MachineName) & "', misc='" & Now.ToFileTimeUtc.ToString & "' WHERE wing='" & WingID & "' AND incident='" & fixTic(myMissionName) & "' AND pname='sitMaster'")
                 End If
             End If
         End If

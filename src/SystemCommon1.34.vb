@@ -52,7 +52,7 @@ Partial Module SystemCommon1
     ''' Writes the situation files that Google Earth shows: one KML file per SituationObjects row
     ''' of the mission that the filter (a WHERE fragment, with or without its trailing AND; "" for
     ''' all) and the display flags select, from the templates beside the program, into DropBoxPath.
-    ''' A full rebuild ("") first removes the old files, viewpoint.kml excepted.
+    ''' A full rebuild ("") first removes the old object files.
     ''' </summary>
     Public Sub buildSituationFiles(ByVal filter As String)
         Try
@@ -64,7 +64,9 @@ Partial Module SystemCommon1
         filter = Trim(filter)
         If filter = "" Then
             For Each oldFile As String In IO.Directory.GetFiles(DropBoxPath, "*.kml")
-                If InStr(LCase(IO.Path.GetFileName(oldFile)), "viewpoint") = 0 Then IO.File.Delete(oldFile)
+                ' The crash sites and POD boxes are written by their own menus.
+                Dim name As String = IO.Path.GetFileName(oldFile)
+                If InStr(LCase(name), "viewpoint") = 0 And Not name.StartsWith("Crash - ") And Not name.StartsWith("POD - ") Then IO.File.Delete(oldFile)
             Next
         ElseIf Not UCase(filter).EndsWith(" AND") Then
             filter &= " AND"

@@ -131,6 +131,33 @@ Public Class SituationTests
         Assert.Equal({"S7", "N2", "T1", "11:00 12/14/2026"}, {ops.Grid(1, row).Value, ops.Grid(2, row).Value, ops.Grid(3, row).Value, ops.Grid(4, row).Value})
         ops.Close()
     End Sub
+    <Fact>
+    Public Sub MakeMeAMasterTakesOverFromAnotherStation()
+        Dim console = OpenConsole()
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "/ICS Toolbox/cap")
+        Dim master = "IMUparameters WHERE pname='sitMaster' AND incident='" & myMissionName & "'"
+        SQLexecute("UPDATE " & master.Replace("WHERE", "SET pvalue='OTHER' WHERE"))
+        Using w As New DialogWatcher(DialogResult.Yes)
+            CallPrivate(console, "Button9_Click")
+            Assert.Contains("OTHER", w.Messages.Single)
+        End Using
+        Assert.Equal(Environment.MachineName, SQLquery("SELECT pvalue FROM " & master).Tables(0).Rows(0)(0).ToString)
+        console.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AdsbPullMovesTheSortieAircraft()
+        Dim console = OpenConsole()
+        SQLexecute("INSERT INTO SortieList (wing, incident, sortieNumber, tailNo, trackingNo, status, estDeparture) VALUES ('" & WingID & "', '99M0001', 'S9', 'N9876C', 'T9', 'Active', '" & MYSQLdate(Now) & "')")
+        Using w As New DialogWatcher()
+            CallPrivate(console, "ADSBToolStripMenuItem_Click")
+            Assert.Empty(w.Messages)
+        End Using
+        Dim row = SQLquery("SELECT V05, V07 FROM SituationObjects WHERE `group`='Master' AND V00='N9876C'").Tables(0).Rows(0)
+        Assert.Equal("38 77", row(0) & " " & row(1))
+        Assert.Contains("-77.040200,38.851200", File.ReadAllText(DropBoxPath & "/Aircraft - N9876C.kml"))
+        console.Close()
+    End Sub
 End Class
 
 Friend Module SituationSupport
