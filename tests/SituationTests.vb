@@ -86,14 +86,16 @@ Public Class SituationTests
     Public Sub PositionReportIsCheckedThenStoredWithItsCommLog()
         Dim console = OpenConsole()
         SQLexecute("INSERT INTO Assets (organization, assetCallSign, assetID, assetType, wing) VALUES ('" & myOrganization & "', 'CAP 4521', 'N9876C', 'Aircraft', '" & WingID & "')")
-        Dim report = Sub(lat As String) AnswerDialog(Of AssetLocationTool)(Sub(t)
-                                                                                 t.AssetID.Text = "CAP 4521" : t.WMIRSsortie.Text = "S1" : t.eventDate.Text = "12/14/2026" : t.EventTime.Text = "10:30"
+        Dim report = Sub(lat As String, day As String) AnswerDialog(Of AssetLocationTool)(Sub(t)
+                                                                                 t.AssetID.Text = "CAP 4521" : t.WMIRSsortie.Text = "S1" : t.eventDate.Text = day : t.EventTime.Text = "10:30"
                                                                                  t.LatDegrees.Text = lat : t.LatMinutes.Text = "30" : t.LongDegrees.Text = "111" : t.LongMinutes.Text = "15"
                                                                              End Sub, Sub() CallPrivate(console, "Button5_Click"))
         Using w As New DialogWatcher()
-            report("north")
+            report("40", "14/14/2026")
+            Assert.Contains("You did not enter a valid timestamp!", w.Messages.Last)
+            report("north", "12/14/2026")
             Assert.Contains("You did not enter a valid Latitude!", w.Messages.Last)
-            report("40")
+            report("40", "12/14/2026")
         End Using
         Dim row = SQLquery("SELECT V00, V05, V06 FROM SituationObjects WHERE '" & myMissionName & "' IN (incident, incidentName) AND `group`='Situation'").Tables(0).Rows(0)
         Assert.Equal("N9876C 40 30", row(0) & " " & row(1) & " " & row(2))
@@ -156,6 +158,33 @@ Public Class SituationTests
         Dim row = SQLquery("SELECT V05, V07 FROM SituationObjects WHERE `group`='Master' AND V00='N9876C'").Tables(0).Rows(0)
         Assert.Equal("38 77", row(0) & " " & row(1))
         Assert.Contains("-77.040200,38.851200", File.ReadAllText(DropBoxPath & "/Aircraft - N9876C.kml"))
+        console.Close()
+    End Sub
+    <Fact>
+    Public Sub VehicleIsSavedAsAnAssetAndListed()
+        Dim console = OpenConsole()
+        console.vehLIcense.Text = "NV 123" : console.vehType.Text = "Ground Team" : console.VehCallSign.Text = "GT 1" : console.VehStatus.Text = "Available"
+        console.VehLatDeg.Text = "39" : console.VehLatMin.Text = "30" : console.VehLongDeg.Text = "119" : console.VehLongMin.Text = "45"
+        CallPrivate(console, "Button3_Click")
+        CallPrivate(console, "fillGrid")
+        Assert.Equal("NV 123 -  Not Tasked", console.grid(1, RowOf(console.grid, "Vehicle")).Value)
+        Assert.False(dataEOF(SQLquery("SELECT id FROM Assets WHERE assetID='NV 123' AND assetCallSign='GT 1' AND latitude=39.5")))
+        console.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ViewpointIsReadEditedAndWrittenAndCrashSitesAreWritten()
+        Dim console = OpenConsole()
+        CallPrivate(console, "ViewpointToolStripMenuItem_Click")
+        Assert.Equal("39", console.viewLatDeg.Text)
+        console.viewMiles.Text = "100"
+        CallPrivate(console, "Button8_Click")
+        Assert.Contains("<altitude>160934<", File.ReadAllText(DropBoxPath & "/viewpoint.kml"))
+        Dim remarks = Guid.NewGuid.ToString("N")
+        SQLexecute("INSERT INTO CrashLocator (wing, latitude, longitude, remarks) VALUES ('" & WingID & "', 39.5, -119.75, '" & remarks & "')")
+        GoogleDelayTime = 0
+        CallPrivate(console, "ShowCrashLocatorToolStripMenuItem_Click")
+        Assert.Contains(Directory.GetFiles(DropBoxPath, "Crash - *.kml"), Function(f) File.ReadAllText(f).Contains(remarks))
         console.Close()
     End Sub
 End Class
