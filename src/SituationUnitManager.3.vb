@@ -167,6 +167,7 @@ Partial Public Class SituationUnitManager
         ge = New GE_Interaction.GE_Interaction
 
         DropBoxPath = r.GetSetting("SituationUnit", "Values", "Cloud", "") & "\" & myMissionName
+        GoogleDelayTime = r.GetSetting("SituationUnit", "Values", "GoogleDelay", GoogleDelayTime)
 
 
         Dim index As Integer = 1
