@@ -110,7 +110,6 @@ Public Class CAPF122Tests
 
     <Fact>
     Public Sub PrintFillsTheCAPF122Template()
-        PdfTests.ShipTemplates()
         opPeriodHours = 12
         Dim f = Open122(DialogResult.Yes)
         Edit(f, "C2", "North ridge")

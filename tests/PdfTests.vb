@@ -2,15 +2,7 @@ Imports System.IO
 Imports iTextSharp.text.pdf
 
 Public Class PdfTests
-    ''' <summary>Puts the templates built beside the tests beside the test host, where the program looks (Application.StartupPath).</summary>
-    Public Shared Sub ShipTemplates()
-        For Each f In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory, "*.pdf")
-            File.Copy(f, Path.Combine(Application.StartupPath, Path.GetFileName(f)), True)
-        Next
-    End Sub
-
     Private Shared Function Filled(name As String, fields As Hashtable) As String
-        ShipTemplates()
         Dim target As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".pdf")
         Call New FillinForm().Main1(fields, Application.StartupPath & "\" & name, target)
         Return target

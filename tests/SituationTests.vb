@@ -191,13 +191,9 @@ End Class
 
 Friend Module SituationSupport
     ''' <summary>
-    ''' Puts the data files built beside the tests beside the test host, where the program reads
-    ''' them (Application.StartupPath); adds the Salt Lake City chart to CHARTS; sets the cloud folder.
+    ''' Adds the Salt Lake City chart to CHARTS; sets the cloud folder.
     ''' </summary>
     Sub SituationData()
-        For Each f In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory).Where(Function(n) n.EndsWith(".kml") Or n.EndsWith(".csv"))
-            File.Copy(f, Path.Combine(Application.StartupPath, Path.GetFileName(f)), True)
-        Next
         SQLexecute("INSERT INTO CHARTS (chart, ident, maxLat, maxLong, minLat, minLong) SELECT 'Salt Lake City', 'SLC', 44.5, 117, 40, 109 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM CHARTS WHERE ident='SLC')")
         r.SaveSetting("SituationUnit", "Values", "Cloud", Path.Combine(Path.GetTempPath(), "cloud-sit"))
     End Sub

@@ -4,7 +4,8 @@ Imports Xunit.Runners
 ''' <summary>
 ''' Runs this assembly's tests in this process, so that Application.StartupPath is the tests'
 ''' output folder, where the program's data files are copied (the templates and data files the
-''' program opens beside itself). An argument limits the run to the tests whose class.method name holds it.
+''' program opens beside itself). An argument limits the run to the tests whose class.method name holds it;
+''' TEST_TRACE=1 prints each test's name as it starts.
 ''' </summary>
 Public Module TestRunner
     Public Function Main(args() As String) As Integer
@@ -12,6 +13,7 @@ Public Module TestRunner
         Dim finished As New ManualResetEvent(False)
         Using runner = AssemblyRunner.WithoutAppDomain(GetType(TestRunner).Assembly.Location)
             If args.Length > 0 Then runner.TestCaseFilter = Function(t) (t.TestMethod.TestClass.Class.Name & "." & t.TestMethod.Method.Name).Contains(args(0))
+            If Environment.GetEnvironmentVariable("TEST_TRACE") <> "" Then runner.OnTestStarting = Sub(info) Console.WriteLine("START " & info.TestDisplayName)
             runner.OnTestPassed = Sub(info) Interlocked.Increment(passed)
             runner.OnTestSkipped = Sub(info) Interlocked.Increment(skipped)
             runner.OnTestFailed = Sub(info)
