@@ -122,7 +122,7 @@ Partial Public Class IAP
         Button1.Enabled = ItemIsChecked()
     End Sub
 
-    Private Sub IncludeDebriefs_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub IncludeDebriefs_CheckedChanged(sender As Object, e As EventArgs) Handles IncludeDebriefs.CheckedChanged
         Dim ds As DataSet, dr As DataRow
         Dim sorties() As sortieResults
         Dim flightStatusPDF() As String
