@@ -12,7 +12,10 @@ Partial Public Class AssignmentList
     ''' The one shared pList is moved over the clicked box. lastObject records that box so LostFocus
     ''' knows where to write the choice.
     ''' </summary>
-    Private Sub TextBox3_Click(sender As Object, e As EventArgs) Handles IC.Click, UC2.Click, UC1.Click, LO.Click, PIO.Click, SO.Click, ICD.Click
+    Private Sub TextBox3_Click(sender As Object, e As EventArgs) Handles IC.Click, UC2.Click, UC1.Click, LO.Click, PIO.Click, SO.Click, ICD.Click, _
+        AOBD.Click, AOBD1.Click, AODB2.Click, AR1.Click, AR2.Click, AR3.Click, AR4.Click, AR5.Click, AR6.Click, CCU.Click, CU.Click, DFASC.Click, DG1.Click, DG10.Click, DG11.Click, DG12.Click, DG13.Click, DG14.Click, DG15.Click, DG2.Click, DG3.Click, DG4.Click, DG5.Click, DG6.Click, DG7.Click, DG8.Click, DG9.Click, DLSC.Click, DMU.Click, DOBD2.Click, DOBD3.Click, DODB1.Click, DOSC.Click, DPSC.Click, DU.Click, FASC.Click, LSC.Click, OBD1.Click, OBD3.Click, ODB2.Click, OSC.Click, OSCP1.Click, PSC.Click, PU.Click, RU.Click, SB1DIR.Click, SB1FU.Click, SB1GU.Click, SB1SU.Click, SB2COM.Click, SB2DIR.Click, SB2FU.Click, SB2MU.Click, STGM.Click, SU.Click, TS1.Click, TS2.Click, TS3.Click, TS4.Click, TU.Click
+        ' Each tab has its own pick list; the one on the clicked box's tab is used.
+        Dim pList As ComboBox = CType(sender, Control).Parent.Controls.OfType(Of ComboBox)().First()
         lastObject = sender
         pList.Top = sender.top
         pList.Left = sender.left
@@ -27,7 +30,7 @@ Partial Public Class AssignmentList
             ' A name typed by hand that is not on the roster is added to all six lists. This makes
             ' it pickable for other positions too.
             If Not found Then
-                pList.Items.Add(sender.text)
+                Me.pList.Items.Add(sender.text)
                 pList1.Items.Add(sender.text)
                 pList2.Items.Add(sender.text)
                 pList3.Items.Add(sender.text)
@@ -42,7 +45,8 @@ Partial Public Class AssignmentList
         pList.Focus()
     End Sub
 
-    Private Sub pList_LostFocus(sender As Object, e As EventArgs) Handles pList.LostFocus
+    Private Sub pList_LostFocus(sender As Object, e As EventArgs) Handles pList.LostFocus, pList1.LostFocus, pList2.LostFocus, pList3.LostFocus, pList4.LostFocus, pList5.LostFocus
+        Dim pList As ComboBox = sender
         ' This only works after a click has set lastObject to the box being edited.
         lastObject.Text = pList.Text
         If pList.Text <> "" And False Then
@@ -66,7 +70,7 @@ Partial Public Class AssignmentList
         ICD.Text = ""
         SO.Text = ""
         PIO.Text = ""
-        ICD.Text = ""
+        LO.Text = ""
         AR1.Text = ""
         AR2.Text = ""
         AR3.Text = ""
@@ -81,6 +85,7 @@ Partial Public Class AssignmentList
         DMU.Text = ""
         TS1.Text = ""
         TS2.Text = ""
+        TS3.Text = ""
         TS4.Text = ""
         LSC.Text = ""
         DLSC.Text = ""
@@ -108,6 +113,7 @@ Partial Public Class AssignmentList
         DG5.Text = ""
         OPB2label.Text = ""
         ODB2.Text = ""
+        DOBD2.Text = ""
         DG6.Text = ""
         DG7.Text = ""
         DG8.Text = ""
@@ -171,7 +177,8 @@ Partial Public Class AssignmentList
                 End Try
             Next
         End If
-        PeriodSelector.SelectedIndex = 2
+        FillPeriodSelector(PeriodSelector)
+        PeriodSelector.SelectedIndex = 1
         Application.DoEvents()
         ' The period start is the text before " to". For "A to B", x is 2 and Mid returns "A". If
         ' " to" is missing, x is 0 and Mid is given a length of -1, which throws. The Catch then
@@ -204,10 +211,10 @@ Partial Public Class AssignmentList
             Next
         End If
         FillFacilities(ICPname)
-        ' Setting the index to -1 first makes the change back to 2 raise SelectedIndexChanged.
-        ' Setting it to 2 again while it is already 2 would raise no event.
+        ' Setting the index to -1 first makes the change back to 1 raise SelectedIndexChanged.
+        ' Setting it to 1 again while it is already 1 would raise no event.
         PeriodSelector.SelectedIndex = -1
-        PeriodSelector.SelectedIndex = 2
+        PeriodSelector.SelectedIndex = 1
 
         w.Dispose()
 

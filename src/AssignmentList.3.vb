@@ -239,6 +239,51 @@ Partial Public Class AssignmentList
         ' ArgumentException. CDate parses the start with the current culture's date format.
         printICS203(ICPname.Text, CDate(Mid(Me.PeriodSelector.Text, 1, tic - 1)), myMissionName, True)
     End Sub
+
+    Private Sub PeriodSelector_SelectedIndexChanged(sender As Object, e As EventArgs) Handles PeriodSelector.SelectedIndexChanged
+        Dim x As Integer = InStr(PeriodSelector.Text, " to")
+        If x = 0 Then Exit Sub
+        getDuties(Mid(PeriodSelector.Text, 1, x - 1))
+        currentOperiod = Mid(PeriodSelector.Text, 1, x - 1)
+    End Sub
+
+    ''' <summary>
+    ''' Stores the assignments on screen as the period's ICS203 rows, in the codes getDuties reads:
+    ''' each box's name (its "label" box gives the branch), a heading box alone under its own name.
+    ''' </summary>
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Using con As New MySql.Data.MySqlClient.MySqlConnection(DatabaseConnection())
+            con.Open()
+            Dim cmd As New MySql.Data.MySqlClient.MySqlCommand("DELETE FROM ICS203 WHERE facility=@f AND incident=@i AND incidentDate=@d AND unitType='ICS203'", con)
+            cmd.Parameters.AddWithValue("@f", ICPname.Text)
+            cmd.Parameters.AddWithValue("@i", myMissionName)
+            cmd.Parameters.AddWithValue("@d", CDate(currentOperiod))
+            cmd.Parameters.AddWithValue("@w", WingID)
+            cmd.Parameters.Add("@l", MySql.Data.MySqlClient.MySqlDbType.Text)
+            cmd.Parameters.Add("@c", MySql.Data.MySqlClient.MySqlDbType.Int32)
+            cmd.Parameters.Add("@s", MySql.Data.MySqlClient.MySqlDbType.Text)
+            cmd.Parameters.Add("@b", MySql.Data.MySqlClient.MySqlDbType.Text)
+            cmd.ExecuteNonQuery()
+            cmd.CommandText = "INSERT INTO ICS203 (facility, incident, incidentDate, unitType, wing, leader, leaderCAPID, mySection, branch) VALUES (@f, @i, @d, 'ICS203', @w, @l, @c, @s, @b)"
+            For Each page As TabPage In TabControl1.TabPages
+                For Each box As TextBox In page.Controls.OfType(Of TextBox)()
+                    Dim code As String = Replace(box.Name, "label", "", Compare:=CompareMethod.Text)
+                    If box.Text <> "" AndAlso (code = box.Name OrElse page.Controls(code) Is Nothing) Then
+                        cmd.Parameters("@l").Value = box.Text
+                        cmd.Parameters("@c").Value = mbrCAPIDs(UCase(box.Text))
+                        cmd.Parameters("@s").Value = If(code = "AODB2", "AOBD2", code)
+                        cmd.Parameters("@b").Value = If(page.Controls(box.Name & "label")?.Text, "")
+                        cmd.ExecuteNonQuery()
+                    End If
+                Next
+            Next
+        End Using
+        Me.Close()
+    End Sub
+
+    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click, Button2.Click
+        Me.Close()
+    End Sub
 #End Region
 
 

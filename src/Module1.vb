@@ -20,7 +20,7 @@ Module Module1
     ''' The database connection, from the settings (section Database: Server, Database, User,
     ''' Password); unset, it is the wing_info database on this machine.
     ''' </summary>
-    Private Function DatabaseConnection() As String
+    Friend Function DatabaseConnection() As String
         Return "server=" & r.GetSetting("ICS Toolbox", "Database", "Server", "localhost") & ";database=" & r.GetSetting("ICS Toolbox", "Database", "Database", "wing_info") &
             ";uid=" & r.GetSetting("ICS Toolbox", "Database", "User", "toolbox") & ";pwd=" & r.GetSetting("ICS Toolbox", "Database", "Password", "toolbox")
     End Function

@@ -457,7 +457,7 @@ Partial Module SystemCommon1
                         Catch ex As Exception
 
                         End Try
-                    Case "DODB2"
+                    Case "DOBD2"
                         Try
                             pp.Add("DOBD2", dr.Item("leader"))
                         Catch ex As Exception
@@ -526,13 +526,13 @@ Partial Module SystemCommon1
                         Catch ex As Exception
 
                         End Try
-                    Case "ODB3"
+                    Case "OBD3"
                         Try
                             pp.Add("ODB3", dr.Item("leader"))
                         Catch ex As Exception
 
                         End Try
-                    Case "DODB3"
+                    Case "DOBD3"
                         Try
                             pp.Add("DOBD3", dr.Item("leader"))
                         Catch ex As Exception
