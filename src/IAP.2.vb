@@ -421,7 +421,7 @@ Partial Public Class IAP
             MyTest = SQLquery("SELECT fid, value1 FROM ICS201 WHERE facility='" & fixTic(ICPName.Text) & "' AND incident='" & fixTic(myMissionName) & "' and eventTime='" & MYSQLdate(CDate(Mid(PeriodSelector.Text, 1, 14))) & "'")
             If Not dataEOF(MyTest) Then
                 myrow = MyTest.Tables(0).Rows(0)
-                printICS201(myMissionName, CDate(Mid(PeriodSelector.Text, 1, 14)), False)
+                printICS201(ICPName.Text, CDate(Mid(PeriodSelector.Text, 1, 14)), False)
             Else
                 If MsgBox("The is no ICS 201 document in the archive for the operational period. Would you like to open the ICS 201 tool so you can build/archive it?", MsgBoxStyle.Information + MsgBoxStyle.OkCancel, "ICS 201") = 1 Then
                     NewDocument = New ICS201

@@ -22,7 +22,7 @@ Partial Public Class IAP
 
     Private Sub IncludeICS207_CheckedChanged(sender As Object, e As EventArgs) Handles IncludeICS207.CheckedChanged
         If sender.checked = True Then
-            PrintICS207(ICPName.Text, opperiodStart, myMissionName, opsPeriodEnd, True)
+            PrintICS207(ICPName.Text, opperiodStart, myMissionName, opPeriodEnd, True)
         End If
         Button1.Enabled = ItemIsChecked()
     End Sub
@@ -67,10 +67,10 @@ Partial Public Class IAP
                         End If
                     End If
                 Next
+                MsgBox(numDocs & " Tasking Orders have been added to the IAP.", vbInformation, "IAP Builder")
+            Else
+                MsgBox("There are no outstanding Tasking Orders to include in the IAP.", vbInformation, "IAP Builder")
             End If
-            MsgBox(numDocs & " Tasking Orders have been added to the IAP.", vbInformation, "IAP Builder")
-        Else
-            MsgBox("There are no outstanding Tasking Orders to include in the IAP.", vbInformation, "IAP Builder")
         End If
         Button1.Enabled = ItemIsChecked()
     End Sub
@@ -370,7 +370,7 @@ Partial Public Class IAP
             ItemIsChecked = True
         ElseIf Leads.Checked = True Then
             ItemIsChecked = True
-        ElseIf Bases.Checked = True Then
+        ElseIf IncludeDebriefs.Checked = True Then
             ItemIsChecked = True
         ElseIf IncludeICS209.Checked = True Then
             ItemIsChecked = True

@@ -10,7 +10,7 @@ Partial Public Class IAP
 
     Private Sub Leads_CheckedChanged(sender As Object, e As EventArgs) Handles Leads.CheckedChanged
         If sender.checked = True Then
-            Dim subFolder As IO.DirectoryInfo = New IO.DirectoryInfo(BuildTargetPDFfolder(CDate(Mid(PeriodSelector.Text, 1, 14))) & "\")
+            Dim subFolder As IO.DirectoryInfo = New IO.DirectoryInfo(BuildTargetPDFfolder("") & "\")
             For Each fileInSub As IO.FileInfo In subFolder.GetFiles
                 If InStr(fileInSub.FullName, "ICS302L") > 0 Then
                     IO.File.Delete(fileInSub.FullName)

@@ -411,6 +411,12 @@ Partial Public Class IAP
             hash.Add("Planned", "X")
         End If
 
+        If IncludeDebriefs.Checked Then
+            resultscnt += 1
+            ReDim Preserve results(resultscnt)
+            results(resultscnt) = BuildTargetPDFfolder(opperiodStart) + "\" + "SortieResults.pdf"
+        End If
+
         If Leads.Checked Then
             Dim d As New IO.DirectoryInfo(BuildTargetPDFfolder(""))
             Dim aryFi As IO.FileInfo() = d.GetFiles()

@@ -38,10 +38,9 @@ Partial Public Class IAP
     ''' </summary>
     Private Sub IncludeICS209_Click(sender As Object, e As EventArgs) Handles IncludeICS209.Click
         If sender.checked = True Then
-            ' The ICS 209 lookup matches the period's end column against the same 14-character
-            ' date.
+            ' The ICS 209 lookup matches the period's end column against the period's end.
             Dim ICSdata = SQLquery("SELECT id FROM ICS209 WHERE facility='" & fixTic(ICPName.Text) & "' AND incident='" &
-                                   fixTic(myMissionName) & "' AND opperiodEnd='" & MYSQLdate(CDate(Mid(PeriodSelector.Text, 1, 14))) & "'")
+                                   fixTic(myMissionName) & "' AND opperiodEnd='" & MYSQLdate(opPeriodEnd) & "'")
             If dataEOF(ICSdata) Then
                 If MsgBox("The is no ICS 209 document in the archive for the operational period. ", MsgBoxStyle.OkCancel + MsgBoxStyle.Information, "ICS 208") <> MsgBoxResult.Ok Then IncludeICS209.Checked = False
             Else
