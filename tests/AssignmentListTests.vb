@@ -72,7 +72,11 @@ Public Class AssignmentListTests
         Next
         Dim f As New AssignmentList
         f.Show()
-        CallPrivate(f, "PrintICS203ToolStripMenuItem_Click")
+        Try
+            CallPrivate(f, "PrintICS203ToolStripMenuItem_Click")
+        Catch ex As Reflection.TargetInvocationException When TypeOf ex.InnerException Is ComponentModel.Win32Exception
+            ' Mono opens no viewer here (README); the PDF is written before.
+        End Try
         f.Close()
         Dim pdf As New PdfReader(BuildTargetPDFfolder(#12/14/2026 06:00#) & "\ICS203.pdf")
         Dim fields = pdf.AcroFields
