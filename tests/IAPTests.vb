@@ -47,6 +47,7 @@ Public Class IAPTests
     <Fact>
     Public Sub FormsArePrintedOrTheirWindowsOffered()
         Dim f = OpenIAP()
+        internetAvailable = False
         SQLexecute("INSERT INTO ICS206Alias (incident, facility, MedName) VALUES ('" & myMissionName & "', 'NORTH ICP', 'ST MARY')")
         Using w As New DialogWatcher(DialogResult.Cancel, DialogResult.Cancel, DialogResult.Cancel, DialogResult.OK)
             f.IncludeICS203.Checked = True
