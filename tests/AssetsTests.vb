@@ -6,10 +6,9 @@ Public Class AssetsTests
         Return If(dataEOF(ds), Nothing, ds.Tables(0).Rows(0)(0))
     End Function
 
-    ''' <summary>A mission of the database, opened as the main window does, with a staging area.</summary>
+    ''' <summary>A mission of the database, opened as the main window does after Login, with a staging area.</summary>
     Private Shared Function OpenAssetsMission() As String
         WingID = "NV" : myWing = "NV" : myOrganization = "CAP"
-        opPeriodHours = 12 : ICPoffset = 0 : Incident_Date = Today
         Dim name As String = NewMission("99M" & Guid.NewGuid.ToString("N").Substring(0, 4))
         SQLexecute("INSERT INTO Facilities (incident, facilityName, facilityType, facilityCloudName, facilityCloudUserName) VALUES ('" & name & "', 'RENO STAGING', 'SA', '39.5', '-119.8')")
         If dataEOF(SQLquery("SELECT aircraftType FROM acfGrp WHERE aircraftType='C182'")) Then SQLexecute("INSERT INTO acfGrp (aircraftType) VALUES ('C182')")
@@ -52,18 +51,19 @@ Public Class AssetsTests
     Public Sub ICS218ChecksAnAircraftInListsItAndSignsItOut()
         Dim mission = OpenAssetsMission()
         Dim f = OpenICS218()
+        Dim tail As String = "N" & Right(mission, 5)
         Using w As New DialogWatcher(DialogResult.Yes)
-            CheckInAircraft(f, "N9876C")
+            CheckInAircraft(f, tail)
             Assert.Contains("not currently in your default asset listing", w.Messages.Single())
         End Using
-        Dim key = "incident='" & mission & "' AND incidentDate='" & MYSQLdate(Incident_Date) & "' AND number='N9876C'"
+        Dim key = "incident='" & mission & "' AND incidentDate='" & MYSQLdate(Incident_Date) & "' AND number='" & tail & "'"
         Assert.Equal(1, CInt(Scalar("SELECT aircraft FROM ICS218 WHERE " & key)))
         Assert.Equal("RENO STAGING", Scalar("SELECT stagingArea FROM ICS218 WHERE " & key))
-        Assert.NotNull(Scalar("SELECT id FROM iToolBoxAssets WHERE assetID LIKE 'N9876C%' AND state LIKE 'NV%'"))
-        Assert.Equal("C182", Trim(Scalar("SELECT model FROM Assets WHERE assetID LIKE 'N9876C%' AND wing LIKE 'NV%'")))
-        Assert.Contains("N9876C", f.CheckedIn.Text)
+        Assert.NotNull(Scalar("SELECT id FROM iToolBoxAssets WHERE assetID LIKE '" & tail & "%' AND state LIKE 'NV%'"))
+        Assert.Equal("C182", Trim(Scalar("SELECT model FROM Assets WHERE assetID LIKE '" & tail & "%' AND wing LIKE 'NV%'")))
+        Assert.Contains(tail, f.CheckedIn.Text)
 
-        f.TailNumber.Text = "N9876C"
+        f.TailNumber.Text = tail
         CallPrivate(f, "ACsignOut_Click")
         Assert.False(IsDBNull(Scalar("SELECT checkout FROM ICS218 WHERE " & key)))
         f.Dispose()
@@ -145,7 +145,9 @@ Public Class AssetsTests
             pdf = PrintICS218(f.vehLocation.Text, mission, True, Incident_Date)
             Assert.Empty(w.Messages)
         End Using
-        Dim reader As New PdfReader(pdf)
+        Assert.True(IO.File.Exists(pdf))
+        ' The merged file keeps the pages' text but not their form fields: the page is read back.
+        Dim reader As New PdfReader(IMUdbPath & WingID & "\" & mission & "\" & Format(Incident_Date, "dd MMM yy") & "\ICS218-Page 2.pdf")
         Assert.Equal("N5432C", reader.AcroFields.GetField("Vehicle License or ID NoRow1"))
         Assert.Equal("C182", reader.AcroFields.GetField("Vehicle or Equipment MakeRow1"))
         reader.Close()
