@@ -60,7 +60,7 @@ Partial Public Class SituationUnitManager
 
         ' The vehicle's map object is keyed by incident plus V00 (the licence value); an existing
         ' object is updated, else a new one is inserted.
-        tempData = SQLquery("SELECT ID, agency FROM SituationObjects WHERE incident='" & fixTic(myMissionName) & "' AND v00='" & fixTic(vehLIcense.Text) & "'")
+        tempData = SQLquery("SELECT ID, agency FROM SituationObjects WHERE incidentName='" & fixTic(myMissionName) & "' AND v00='" & fixTic(vehLIcense.Text) & "'")
         If Not dataEOF(tempData) Then
             Try
                 ' The object's previous agency is dropped from commAlias before the new alias is
@@ -202,6 +202,7 @@ Partial Public Class SituationUnitManager
                         KMLworkspace = KMLworkspace.Replace("V01", tempDesc)
                         KMLworkspace = KMLworkspace.Replace("V03", tempRow("longitude"))
                         KMLworkspace = KMLworkspace.Replace("V02", tempRow("latitude"))
+                        IO.File.WriteAllText(DropBoxPath & "\Crash - " & tempRow("id") & ".kml", KMLworkspace)
                         ' This waits GoogleDelayTime seconds per crash site and keeps the form
                         ' responsive during the wait.
                         Dim NOW1 As Date = DateAdd(DateInterval.Second, GoogleDelayTime, Now)
