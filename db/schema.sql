@@ -759,14 +759,43 @@ CREATE TABLE IF NOT EXISTS iToolBoxAssets (
 CREATE TABLE IF NOT EXISTS leads (
   `closed` INT,
   `contactAddr` TEXT,
+  `contactAge` TEXT,
+  `contactAlt` TEXT,
+  `contactCell` TEXT,
+  `contactCity` TEXT,
   `contactPhone` TEXT,
+  `contactQual` TEXT,
+  `contactState` TEXT,
+  `contactWork` TEXT,
+  `contactZIP` TEXT,
+  `description` TEXT,
   `facility` TEXT,
   `fid` VARCHAR(30),
+  `gndAlt` TEXT,
+  `gndColor` TEXT,
   `id` INT AUTO_INCREMENT PRIMARY KEY,
   `incident` TEXT,
   `incidentDate` DATETIME,
+  `infLat` TEXT,
+  `infLong` TEXT,
+  `informAlt` TEXT,
+  `intAddr` TEXT,
+  `intAlt` TEXT,
+  `intCell` TEXT,
+  `intCity` TEXT,
   `intDate` DATETIME,
+  `inteMail` TEXT,
+  `intHome` TEXT,
   `intName` TEXT,
+  `intNameFirst` TEXT,
+  `intRec` TEXT,
+  `intWork` TEXT,
+  `invAlt` TEXT,
+  `invCell` TEXT,
+  `invHome` TEXT,
+  `invMail` TEXT,
+  `invWork` TEXT,
+  `lastName` TEXT,
   `latitude` DOUBLE,
   `leadclosed` DATETIME,
   `leadName` TEXT,
@@ -775,10 +804,27 @@ CREATE TABLE IF NOT EXISTS leads (
   `longitude` DOUBLE,
   `reportedBy` TEXT,
   `resolution` TEXT,
+  `sightAlt` TEXT,
+  `sightCity` TEXT,
+  `sightColor` TEXT,
+  `sightDist` TEXT,
+  `sightEng` TEXT,
   `sightEvent` TEXT,
+  `sightGear` TEXT,
+  `sightHdng` TEXT,
+  `sighting` TEXT,
   `sightLoc` TEXT,
+  `sightMark` TEXT,
+  `sightRemarks` TEXT,
+  `sightSound` TEXT,
+  `sightSpeed` TEXT,
+  `sightState` TEXT,
+  `sightTime` TEXT,
+  `sightWing` TEXT,
   `type` TEXT,
-  `wing` TEXT
+  `wing` TEXT,
+  `wxDesc` TEXT,
+  `wxVis` TEXT
 );
 CREATE TABLE IF NOT EXISTS ledger (
   `incident` TEXT
@@ -790,6 +836,19 @@ CREATE TABLE IF NOT EXISTS linkADSB (
   `deltaLong` DOUBLE,
   `incident` TEXT,
   `key` TEXT,
+  `wing` TEXT
+);
+CREATE TABLE IF NOT EXISTS LocalCommLog (
+  `callSign` TEXT,
+  `channelReference` TEXT,
+  `entryType` TEXT,
+  `id` INT AUTO_INCREMENT PRIMARY KEY,
+  `incidentNumber` TEXT,
+  `latitudeString` TEXT,
+  `logTimeString` TEXT,
+  `longitudeString` TEXT,
+  `messageType` TEXT,
+  `sortieNumber` TEXT,
   `wing` TEXT
 );
 CREATE TABLE IF NOT EXISTS mbrAch (
@@ -1104,6 +1163,7 @@ CREATE TABLE IF NOT EXISTS Targets (
   `zip` TEXT
 );
 CREATE TABLE IF NOT EXISTS targetTemplate (
+  `objective` MEDIUMTEXT,
   `resource` TEXT,
   `title` TEXT,
   `type` TEXT
@@ -1184,23 +1244,23 @@ CREATE TABLE IF NOT EXISTS toolBoxSync (
   `userName` TEXT
 );
 CREATE TABLE IF NOT EXISTS vehicles (
-  `approved` INT,
+  `approved` INT DEFAULT 0,
   `callsign` TEXT,
-  `cap` INT,
+  `cap` INT DEFAULT 0,
   `cap_id` TEXT,
   `color` TEXT,
-  `corporate` INT,
-  `df` INT,
+  `corporate` INT DEFAULT 0,
+  `df` INT DEFAULT 0,
   `expiration` VARCHAR(40),
-  `fa` INT,
-  `fExt` INT,
+  `fa` INT DEFAULT 0,
+  `fExt` INT DEFAULT 0,
   `fid` VARCHAR(30),
   `license` TEXT,
   `make` TEXT,
   `model` TEXT,
   `recordNumber` INT AUTO_INCREMENT PRIMARY KEY,
   `roof` TEXT,
-  `sar` INT,
+  `sar` INT DEFAULT 0,
   `seats` INT,
   `state` TEXT,
   `type` TEXT,
@@ -1212,7 +1272,7 @@ CREATE TABLE IF NOT EXISTS vehicles (
   `vehRepeater` INT,
   `vehScanner` INT,
   `vehState` TEXT,
-  `vhf` INT,
+  `vhf` INT DEFAULT 0,
   `wing` TEXT
 );
 CREATE TABLE IF NOT EXISTS waypoints (

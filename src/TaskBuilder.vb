@@ -20,6 +20,7 @@ Public Class TaskBuilder
         EnableSync = False
 
         Dim rsTemp As DataSet = SQLquery("SELECT incident FROM IncidentComplex WHERE name='" & fixTic(myMissionName) & "' order by incident")
+        MissionNumber.Items.Clear()
         If Not dataEOF(rsTemp) Then
             For Each r As DataRow In rsTemp.Tables(0).Rows
                 MissionNumber.Items.Add(UCase(r("incident")))
@@ -796,6 +797,7 @@ Public Class TaskBuilder
         individualsPDf.Add(tempstr) ' the tasking Request Form (TRF))
         tempstr = targetPDFs(targetPDFs.Count - 2)
         individualsPDf.Add(tempstr) ' the overview picture
+        individualsPDf.AddRange(targetPDFs.GetRange(0, targetPDFs.Count - 2)) ' the target detail sheets
 
         Dim hh(individualsPDf.Count - 1) As String
         For dd = 0 To individualsPDf.Count - 1
@@ -1022,7 +1024,7 @@ Public Class TaskBuilder
                             KMLworkspace = KMLworkspace.Replace("Latitude", latitude)
                             KMLworkspace = KMLworkspace.Replace("Objective", "Customer: " & r("agency") & vbCrLf & vbCrLf & r("tasking"))
                             KMLworkspace = KMLworkspace.Replace("kmlIcon", "camera.png")
-                            Dim sw As New System.IO.StreamWriter(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox\cap\" & MissionNumber.Text & "\mission common\googleEarth\" & "Photo - " & objV00 & ".kml", False)
+                            Dim sw As New System.IO.StreamWriter(BuildTargetPDFfolder("common") & "\GoogleEarth\" & "Photo - " & objV00 & ".kml", False)
                             sw.Write(KMLworkspace)
                             sw.Close()
                             ' load the due date time into the Tasking form.
@@ -1113,10 +1115,8 @@ Public Class TaskBuilder
                             KMLworkspace = KMLworkspace.Replace("RouteVal05", "")
 
                             Application.DoEvents()
-                            Dim sw As New System.IO.StreamWriter(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & _
-                                                                 "\ICS Toolbox\cap\" & _
-                                                                 MissionNumber.Text & _
-                                                                 "\mission common\googleEarth\" & "Grid - " & _
+                            Dim sw As New System.IO.StreamWriter(BuildTargetPDFfolder("common") & _
+                                                                 "\GoogleEarth\" & "Grid - " & _
                                                                  Grid(0, Grid.Rows.Count - 1).Value & ".kml", False)
                             sw.Write(KMLworkspace)
                             sw.Close()
@@ -1231,7 +1231,7 @@ Public Class TaskBuilder
 
         End If
     End Sub
-    Private Sub PrintTaskRequestToolStripMenuItem_Click(sender As Object, e As System.EventArgs)
+    Private Sub PrintTaskRequestToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles PrintTaskRequestToolStripMenuItem.Click
         Dim rsTemp As DataSet
         Dim r As DataRow
 
@@ -1294,16 +1294,15 @@ Public Class TaskBuilder
 
 
         Try
-            If Not System.IO.Directory.Exists(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\ICS Toolbox") Then
-                System.IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\ICS Toolbox")
+            If Not System.IO.Directory.Exists(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox\cap\" & MissionNumber.Text & "\Mission Common") Then
+                System.IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox\cap\" & MissionNumber.Text & "\Mission Common")
             End If
 
         Catch ex As Exception
         End Try
-        pdfStuffer.Main1(pdfFrmFlds, Application.StartupPath & "\task request form.pdf", Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox\cap\" & MissionNumber.Text & "\Mission Common\Task" & TaskNo.Text & CStr(count2) & ".pdf")
+        pdfStuffer.Main1(pdfFrmFlds, Application.StartupPath & "\Task Request Form.pdf", Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox\cap\" & MissionNumber.Text & "\Mission Common\Task" & TaskNo.Text & CStr(count2) & ".pdf")
 
 
-        pdfStuffer.Main1(pdfFrmFlds, Application.StartupPath & "\TargetTemplate.pdf", Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox\cap\" & MissionNumber.Text & "\Mission Common\Task" & TaskNo.Text & CStr(count2) & ".pdf")
 
         ReDim Preserve afileNames(1 + count2)
         afileNames(0) = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ICS Toolbox\cap\" & MissionNumber.Text & "\Mission Common\Task" & TaskNo.Text & CStr(count2) & ".pdf"
@@ -1360,7 +1359,7 @@ Public Class TaskBuilder
         End If
         If dt.ShowDialog = Windows.Forms.DialogResult.OK Then
             Dim gg As String = Format(dt.SelDate.SelectionStart, "MM/dd/yyyy") & " " & dt.SelTime.Text
-            dueDTG.Text = Format(CDate(gg), "MM/dd/yyyy HH:mm")
+            dueDTG.Text = UCase(Format(CDate(gg), "ddMMMyyyyHHmm"))
         End If
         dt.Dispose()
     End Sub
@@ -1394,7 +1393,7 @@ Public Class TaskBuilder
 
     End Sub
 
-    Private Sub DeleteSelectedTaskingToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles DeleteSelectedTaskingToolStripMenuItem.Click
+    Private Sub DeleteSelectedTaskingToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles DeleteSelectedTaskingToolStripMenuItem.Click, DeleteToolStripMenuItem.Click
         If MsgBox("This operations is not recoverable. Are you sure that you want to delete this tasking?", vbYesNo, "VERIFY OPERATION") = vbYes Then
             SQLexecute("DELETE FROM TaskRequests WHERE incident='" & fixTic(MissionNumber.Text) & "' AND shortname='" & fixTic(shortName.Text) & "'")
             SQLexecute("DELETE FROM TaskRequestNames WHERE incident='" & fixTic(MissionNumber.Text) & "' AND taskNo='" & fixTic(TaskNo.Text) & "'")

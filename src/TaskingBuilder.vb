@@ -366,7 +366,7 @@ Public Class TaskingBuilder
 
 
         Dim fill_form As New FillinForm
-        PDFform = "task request form.pdf"
+        PDFform = "Task Request Form.pdf"
 
         fill_form.Main1(itextFieldNames, Application.StartupPath & "\" & PDFform, BuildTargetPDFfolder("common") & "\Tasking _" & RequestNames.Text & ".pdf")
         Process.Start(BuildTargetPDFfolder("common") & "\Tasking _" & RequestNames.Text & ".pdf")
@@ -429,9 +429,7 @@ Public Class TaskingBuilder
     End Sub
 
     Private Sub MissionNumber_SelectedIndexChanged(sender As Object, e As EventArgs) Handles MissionNumber.SelectedIndexChanged
-        For i = 0 To incident_Numbers.Count - 1
-            MissionNumber.Items.Add(incident_Numbers(i))
-        Next
+        fillAgency()
 
         If MissionNumber.Items.Count = 1 Then
             MissionNumber.SelectedIndex = 0
