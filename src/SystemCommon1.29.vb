@@ -195,8 +195,8 @@ Partial Module SystemCommon1
         If ht("HosName4") = "" Then
             ht.Remove("HosBurn4")
             ht.Remove("HosHelo4")
-            ht.Remove("HosBurnNo4")
-            ht.Remove("HosHeloNo4")
+            ht.Remove("HosBurn4No")
+            ht.Remove("HosHelo4No")
         End If
 
         ht.Add("DateTimePrepared", Now())

@@ -291,6 +291,7 @@ Public Class ICSFormsTests
         Dim pdf As String = BuildTargetPDFfolder("Generic") & "\ICS206 - " & medical & ".pdf"
         Assert.Equal("ST MARY", PdfField(pdf, "HosName1"))
         Assert.Equal("FIRST AID TENT", PdfField(pdf, "AidName1"))
+        Assert.Equal("X", PdfField(pdf, "HosBurn1"))
     End Sub
 
     <Fact>
