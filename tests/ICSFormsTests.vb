@@ -7,8 +7,8 @@ Imports iTextSharp.text.pdf
 Public Class ICSFormsTests
     Const Period As String = "12/14/26 06:00 to 12/14/26 18:00"
 
-    Private Function OpenTestMission() As String
-        Dim name As String = NewMission("99M0001")
+    Private Function OpenTestMission(Optional incident As String = "99M0001") As String
+        Dim name As String = NewMission(incident)
         Incident_Date = #12/14/2026 6:00:00 AM#
         opPeriodHours = 12
         ICPoffset = 0
@@ -357,15 +357,16 @@ Public Class ICSFormsTests
 
     <Fact>
     Public Sub ICS302_NewLeadIsStoredAndPrintedThenClosedAndListed()
-        Dim mission = OpenTestMission()
+        Dim incident As String = "98M" & (Now.Ticks Mod 100000)
+        OpenTestMission(incident)
         Dim f As New ICS302 With {.callButton = New Button}
         f.Show()
         Assert.Equal("ICS302_1_Smoke.pdf", SaveLead(f, "Smoke"))
-        Assert.Equal("99M0001", PdfField(BuildTargetPDFfolder("common") & "\ICS302_1_Smoke.pdf", "V001"))
+        Assert.Equal(incident, PdfField(BuildTargetPDFfolder("common") & "\ICS302_1_Smoke.pdf", "V001"))
         Assert.Equal("1", f.LeadNum.Text)
         Answering("GetDate", Sub(d) d.DialogResult = DialogResult.OK, Sub() CallPrivate(f, "Label6_Click"))
         CallPrivate(f, "Button1_Click")
-        Assert.NotNull(Scalar("SELECT leadclosed FROM leads WHERE incident='99M0001' AND leadName='ICS302_1_Smoke.pdf' AND leadclosed IS NOT NULL"))
+        Assert.True(IsDate(Scalar("SELECT leadclosed FROM leads WHERE incident='" & incident & "' AND leadName='ICS302_1_Smoke.pdf'")))
         SaveLead(f, "Sound")
         f.showClosed.Checked = True
         Assert.Equal({"ICS302_1_Smoke.pdf", "New ..."}, f.leads.Items.Cast(Of String))
