@@ -1,11 +1,6 @@
 Imports iTextSharp.text.pdf
 
 Public Class AssetsTests
-    Private Shared Function Scalar(sql As String) As Object
-        Dim ds As DataSet = SQLquery(sql)
-        Return If(dataEOF(ds), Nothing, ds.Tables(0).Rows(0)(0))
-    End Function
-
     ''' <summary>A mission of the database, opened as the main window does after Login, with a staging area.</summary>
     Private Shared Function OpenAssetsMission() As String
         WingID = "NV" : myWing = "NV" : myOrganization = "CAP"
@@ -33,18 +28,6 @@ Public Class AssetsTests
         f.CAPflight.Text = "4521"
         f.ACbase.Text = "RTS"
         CallPrivate(f, "ACenter_Click")
-    End Sub
-
-    ''' <summary>Runs a modal form of the program: the action opens it, handle answers it.</summary>
-    Private Shared Sub WhenShown(Of T As Form)(handle As Action(Of T), action As Action)
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Modal)
-                                   If f IsNot Nothing Then timer.Stop() : handle(f)
-                               End Sub
-        timer.Start()
-        action()
-        timer.Dispose()
     End Sub
 
     <Fact>
@@ -95,9 +78,9 @@ Public Class AssetsTests
 
         ' File > Vehicle Info lists the wing's vehicles; the detail dialog's Update stores the edit.
         Dim listed As Boolean
-        WhenShown(Of vehicleselect)(Sub(sel)
+        AnswerDialog(Of vehicleselect)(Sub(sel)
                                         listed = sel.Licenses.Items.Contains(license)
-                                        WhenShown(Of vehicleDetail)(Sub(d)
+                                        AnswerDialog(Of vehicleDetail)(Sub(d)
                                                                         d.colors.Text = "WHITE"
                                                                         d.DialogResult = DialogResult.OK
                                                                     End Sub, Sub() sel.Licenses.SelectedItem = license)
@@ -152,7 +135,7 @@ Public Class AssetsTests
         Assert.Equal("C182", reader.AcroFields.GetField("Vehicle or Equipment MakeRow1"))
         reader.Close()
 
-        WhenShown(Of DeleteAsset)(Sub(d)
+        AnswerDialog(Of DeleteAsset)(Sub(d)
                                       d.checkList.SetItemChecked(d.checkList.Items.IndexOf("N5432C - AC"), True)
                                       d.Button1.PerformClick()
                                   End Sub, Sub() CallPrivate(f, "SelectedVehicleaircraftToolStripMenuItem_Click"))

@@ -21,11 +21,7 @@ Public Class DemoTests
         Using w As New DialogWatcher(), f As New ICS202
             f.Show()
             f.ICPname.Text = "ICP"
-            SharedPiecesTests.AnswerDialog(Of ICS202Selector)(Sub(d)
-                                                d.ListBox1.SelectedIndex = 0
-                                                d.DialogResult = DialogResult.OK
-                                            End Sub)
-            CallPrivate(f, "MenuItem3_Click")
+            AnswerDialog(Of ICS202Selector)(Sub(d) d.ListBox1.SelectedIndex = 0, Sub() CallPrivate(f, "MenuItem3_Click"))
             Assert.StartsWith("Demonstrate the capabilities", f.ICS202Objective.Text)
         End Using
         Using w As New DialogWatcher(), f As New ICS205

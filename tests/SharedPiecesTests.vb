@@ -1,14 +1,4 @@
 Public Class SharedPiecesTests
-    ''' <summary>Sets up and closes the next modal form of the given type from a timer.</summary>
-    Friend Shared Sub AnswerDialog(Of T As Form)(setUp As Action(Of T))
-        Dim tm As New Timer With {.Interval = 100}
-        AddHandler tm.Tick, Sub()
-                                Dim d = Application.OpenForms.OfType(Of T).FirstOrDefault()
-                                If d IsNot Nothing AndAlso d.Modal Then tm.Stop() : setUp(d)
-                            End Sub
-        tm.Start()
-    End Sub
-
     <Fact>
     Public Sub SettingSavedIsReadBackInEitherCasing()
         Dim value As String = Guid.NewGuid.ToString("N")
@@ -35,9 +25,7 @@ Public Class SharedPiecesTests
             AnswerDialog(Of newTarget)(Sub(d)
                                            d.NewName.Text = title
                                            d.instructions.Text = "Leave at the gate"
-                                           d.DialogResult = DialogResult.OK
-                                       End Sub)
-            f.deliverySelector.SelectedItem = "New ..."
+                                       End Sub, Sub() f.deliverySelector.SelectedItem = "New ...")
         End Using
         Assert.False(dataEOF(SQLquery("SELECT * FROM Instructions WHERE incident='96M0001' AND title='" & title & "' AND Instructions='Leave at the gate'")))
     End Sub
@@ -51,8 +39,7 @@ Public Class SharedPiecesTests
             AnswerDialog(Of myMessageBox)(Sub(d)
                                               said = d.Label1.Text
                                               d.Button1.PerformClick()
-                                          End Sub)
-            CallPrivate(f, "btnEnterUpdate_Click")
+                                          End Sub, Sub() CallPrivate(f, "btnEnterUpdate_Click"))
         End Using
         Assert.Equal("Request has been saved.", said)
     End Sub

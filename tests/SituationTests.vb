@@ -202,20 +202,4 @@ Friend Module SituationSupport
     Function RowOf(grid As DataGridView, objType As String) As Integer
         Return grid.Rows.Cast(Of DataGridViewRow).First(Function(g) CStr(g.Cells(0).Value) = objType).Index
     End Function
-
-    ''' <summary>Runs action while a timer fills the dialog of type T that it opens and closes it with OK.</summary>
-    Sub AnswerDialog(Of T As Form)(fill As Action(Of T), action As Action)
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault
-                                   If f IsNot Nothing AndAlso f.Visible Then
-                                       timer.Stop()
-                                       fill(f)
-                                       f.DialogResult = DialogResult.OK
-                                   End If
-                               End Sub
-        timer.Start()
-        action()
-        timer.Dispose()
-    End Sub
 End Module

@@ -1,61 +1,7 @@
 Imports System.IO
-Imports System.Reflection
-
-''' <summary>
-''' Answers every modal window of the program during a test (its own dialogs, message boxes, file
-''' dialogs): the window is handed to the answer given, then closed with OK unless the answer
-''' closed it; its title and label texts are recorded in Seen.
-''' </summary>
-Public Class FormAnswerer
-    Implements IDisposable
-
-    Public ReadOnly Seen As New List(Of String)
-    Private ReadOnly answer As Action(Of Form)
-    Private WithEvents timer As New Timer With {.Interval = 50}
-
-    Public Sub New(Optional answer As Action(Of Form) = Nothing)
-        Me.answer = answer
-        timer.Start()
-    End Sub
-
-    Private Sub timer_Tick(sender As Object, e As EventArgs) Handles timer.Tick
-        ' Only the innermost modal window is answered, so a window whose Load shows a dialog is
-        ' closed after that dialog.
-        Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso Not x.IsDisposed)
-        If f Is Nothing OrElse f.DialogResult <> DialogResult.None OrElse Not f.Visible Then Return
-        Dim text As String = f.GetType.Name & ": " & f.Text
-        For Each fi In f.GetType.GetFields(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
-            Dim v = fi.GetValue(f)
-            If TypeOf v Is String Then text &= " | " & CStr(v)
-            If TypeOf v Is Label Then text &= " | " & CType(v, Label).Text
-        Next
-        Seen.Add(text)
-        If answer IsNot Nothing Then answer(f)
-        If f.DialogResult = DialogResult.None Then f.DialogResult = DialogResult.OK
-    End Sub
-
-    ''' <summary>Chooses the file in a file dialog, as a user typing its name and clicking Open/Save.</summary>
-    Public Shared Sub PickFile(f As Form, path As String)
-        If f.GetType.Name <> "DialogForm" Then Return
-        f.Controls.OfType(Of ComboBox).Where(Function(c) c.GetType Is GetType(ComboBox)).OrderBy(Function(c) c.Top).First.Text = path
-        f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" Or b.Text = "Save").PerformClick()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        timer.Stop()
-        timer.Dispose()
-    End Sub
-End Class
 
 Public Class TargetRequestTests
     Private ReadOnly incident As String = "99T" & Guid.NewGuid.ToString("N").Substring(0, 5)
-
-    Private Function Scalar(sql As String) As Object
-        Using New DialogWatcher()
-            Dim ds = SQLquery(sql)
-            Return If(dataEOF(ds), Nothing, ds.Tables(0).Rows(0)(0))
-        End Using
-    End Function
 
     ''' <summary>Opens the window for a new mission of this test's incident, as the program does.</summary>
     Private Function OpenRequests() As TargetRequest

@@ -4,13 +4,6 @@ Imports iTextSharp.text.pdf
 Public Class TaskBuilderTests
     Private ReadOnly incident As String = "99K" & Guid.NewGuid.ToString("N").Substring(0, 5)
 
-    Private Function Scalar(sql As String) As Object
-        Using New DialogWatcher()
-            Dim ds = SQLquery(sql)
-            Return If(dataEOF(ds), Nothing, ds.Tables(0).Rows(0)(0))
-        End Using
-    End Function
-
     ''' <summary>A queued photo target of the customer, as the target request window stores it, with its image on the file server.</summary>
     Private Sub StoreTarget(name As String, priority As String)
         Dim fid As String = Now.ToFileTimeUtc.ToString
