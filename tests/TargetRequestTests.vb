@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 
 Public Class TargetRequestTests
     Private ReadOnly incident As String = "99T" & Guid.NewGuid.ToString("N").Substring(0, 5)
