@@ -26,28 +26,6 @@ Public Class ICSFormsTests
         End Try
     End Function
 
-    Private Shared Function Scalar(sql As String) As Object
-        Dim ds As DataSet = SQLquery(sql)
-        Return If(dataEOF(ds), Nothing, ds.Tables(0).Rows(0)(0))
-    End Function
-
-
-    ''' <summary>Runs the action while a timer answers each modal form whose type name contains typeName.</summary>
-    Private Shared Sub Answering(typeName As String, answer As Action(Of Form), action As Action)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.Modal AndAlso f.Visible AndAlso f.GetType.Name.Contains(typeName) Then answer(f)
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            action()
-        Finally
-            t.Dispose()
-        End Try
-    End Sub
-
     ''' <summary>Runs a handler that ends by opening its PDF, which Process.Start refuses here (README).</summary>
     Private Shared Sub Opening(action As Action)
         Try
@@ -149,11 +127,8 @@ Public Class ICSFormsTests
                 f.Show()
                 f.ICPname.Text = "TEST ICP"
                 f.PeriodSelector.Text = Period
-                Answering("TaskingObjects", Sub(d) d.DialogResult = DialogResult.Cancel,
-                          Sub() Answering("instructions", Sub(d)
-                                                              shown = CType(d, instructions).Label1.Text
-                                                              d.Close()
-                                                          End Sub, Sub() CallPrivate(f, "MenuItem2_Click")))
+                AnswerDialog(Of TaskingObjects)(Sub(d) d.DialogResult = DialogResult.Cancel,
+                    Sub() AnswerDialog(Of instructions)(Sub(d) shown = d.Label1.Text, Sub() CallPrivate(f, "MenuItem2_Click")))
             End Using
         Finally
             r.SaveSetting("SituationUnit", "Values", "Cloud", "")
@@ -170,10 +145,7 @@ Public Class ICSFormsTests
         Dim caption As String = ""
         Using f As New ICS201
             f.Show()
-            Answering("TaskingObjects", Sub(d)
-                                            caption = CType(d, TaskingObjects).tasking.Text
-                                            d.DialogResult = DialogResult.OK
-                                        End Sub, Sub() CallPrivate(f, "CreateSituationObjectsToolStripMenuItem_Click"))
+            AnswerDialog(Of TaskingObjects)(Sub(d) caption = d.tasking.Text, Sub() CallPrivate(f, "CreateSituationObjectsToolStripMenuItem_Click"))
         End Using
         Assert.Equal("SITUATION OBJECTS", caption)
     End Sub
@@ -241,10 +213,7 @@ Public Class ICSFormsTests
         Using f As New ICS202
             f.Show()
             f.ICPname.Text = "TEST ICP"
-            Answering("ICS202Selector", Sub(d)
-                                            CType(d, ICS202Selector).ListBox1.SelectedIndex = 0
-                                            d.DialogResult = DialogResult.OK
-                                        End Sub, Sub() CallPrivate(f, "MenuItem3_Click"))
+            AnswerDialog(Of ICS202Selector)(Sub(d) d.ListBox1.SelectedIndex = 0, Sub() CallPrivate(f, "MenuItem3_Click"))
             Assert.Equal("LOCATE THE AIRCRAFT", f.ICS202Objective.Text)
         End Using
     End Sub
@@ -261,10 +230,12 @@ Public Class ICSFormsTests
     Public Sub ICS206_NewMedicalFacilityIsAddedForTheBase()
         Dim mission = OpenTestMission()
         Using f = NewICS206("New ...")
-            Answering("Form", Sub(d)
-                                  d.Controls.OfType(Of TextBox).First.Text = "Aid tent " & mission
-                                  d.AcceptButton.PerformClick()
-                              End Sub, Sub() CallPrivate(f, "medFacilityName_Click"))
+            Using New FormAnswerer(Sub(d)
+                                       d.Controls.OfType(Of TextBox).First.Text = "Aid tent " & mission
+                                       d.AcceptButton.PerformClick()
+                                   End Sub)
+                CallPrivate(f, "medFacilityName_Click")
+            End Using
             Assert.Equal(UCase("Aid tent " & mission), f.medFacilityName.Text)
         End Using
         Assert.Equal(UCase("Aid tent " & mission), Scalar("SELECT MedName FROM ICS206Alias WHERE incident='" & mission & "' AND facility='TEST ICP'"))
@@ -364,7 +335,7 @@ Public Class ICSFormsTests
         Assert.Equal("ICS302_1_Smoke.pdf", SaveLead(f, "Smoke"))
         Assert.Equal(incident, PdfField(BuildTargetPDFfolder("common") & "\ICS302_1_Smoke.pdf", "V001"))
         Assert.Equal("1", f.LeadNum.Text)
-        Answering("GetDate", Sub(d) d.DialogResult = DialogResult.OK, Sub() CallPrivate(f, "Label6_Click"))
+        AnswerDialog(Of GetDate)(Sub(d) d.SelTime.Text = "07:00", Sub() CallPrivate(f, "Label6_Click"))
         CallPrivate(f, "Button1_Click")
         Assert.True(IsDate(Scalar("SELECT leadclosed FROM leads WHERE incident='" & incident & "' AND leadName='ICS302_1_Smoke.pdf'")))
         SaveLead(f, "Sound")
@@ -398,11 +369,9 @@ Public Class ICSFormsTests
             f.Show()
             f.ICPname.Text = "TEST ICP"
             f.PeriodSelector.Text = Period
-            Dim field = Function(name As String) GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f.OpenFileDialog1)
-            Answering("DialogForm", Sub(d)
-                                        CType(field("fileNameComboBox"), ComboBox).Text = sketch
-                                        CType(field("openSaveButton"), Button).PerformClick()
-                                    End Sub, Sub() CallPrivate(f, "ImageURL_Click"))
+            Using New FormAnswerer(Sub(d) FormAnswerer.PickFile(d, sketch))
+                CallPrivate(f, "ImageURL_Click")
+            End Using
             Assert.Equal(IO.Path.GetFileName(sketch), f.ImageURL.Text)
             Opening(Sub() CallPrivate(f, "MenuItem3_Click"))
         End Using
