@@ -1,6 +1,7 @@
 ''' <summary>
 ''' The main window: the missions of the database, and a menu that opens each window for the
-''' chosen mission. A window with an *_Active flag is opened only while its flag is clear.
+''' chosen mission. A window with an *_Active flag is opened only while its flag is clear; the
+''' windows written as dialogs (ICS 207, ICS 209) are shown as dialogs.
 ''' </summary>
 Public Class MainWindow
     Private Sub MainWindow_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -29,10 +30,10 @@ Public Class MainWindow
             Case "ICS202Item" : If Not ICS202_Active Then ICS202_Active = True : Call New ICS202().Show()
             Case "ICS205Item" : If Not ICS205_Active Then ICS205_Active = True : Call New ICS205().Show()
             Case "ICS206Item" : If Not ICS206_Active Then ICS206_Active = True : Call New ICS206().Show()
-            Case "ICS207Item" : Call New ICS207().Show()
-            Case "ICS209Item" : Call New ICS209().Show()
+            Case "ICS207Item" : Call New ICS207().ShowDialog()
+            Case "ICS209Item" : Call New ICS209().ShowDialog()
             Case "ICS218Item" : Call New ICS218().Show()
-            Case "ICS302Item" : Call New ICS302().Show()
+            Case "ICS302Item" : Dim leadsLog As New ICS302 With {.callButton = sender} : leadsLog.Show()
             Case "CAPF122Item" : If Not CAPF122_Active Then CAPF122_Active = True : Call New CAPF122().Show()
             Case "AssignmentListItem" : Call New AssignmentList().Show()
             Case "documentSimulatorItem" : Call New documentSimulator().Show()

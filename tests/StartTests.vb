@@ -53,13 +53,14 @@ Public Class StartTests
     <Fact>
     Public Sub EachMenuEntryOpensItsWindowOnce()
         Dim name As String = NewMission("98M0004")
-        Using w As New DialogWatcher(), f As New MainWindow
+        Using answerer As New FormAnswerer(), f As New MainWindow
             f.Show()
             f.MissionList.SelectedItem = name
             For Each item As ToolStripMenuItem In f.WindowsMenu.DropDownItems
                 item.PerformClick()
                 If item Is f.ICS202Item Then item.PerformClick()
-                Assert.True(Application.OpenForms.Cast(Of Form).Count(Function(x) x.GetType.Name = item.Text) = 1, item.Text)
+                Dim shownAsDialog As Boolean = answerer.Seen.Any(Function(s) s.StartsWith(item.Text & ":"))
+                Assert.True(shownAsDialog OrElse Application.OpenForms.Cast(Of Form).Count(Function(x) x.GetType.Name = item.Text) = 1, item.Text)
                 For Each x In Application.OpenForms.Cast(Of Form).Where(Function(o) o IsNot f).ToList()
                     x.Dispose()
                 Next
