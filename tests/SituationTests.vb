@@ -167,7 +167,7 @@ Public Class SituationTests
         console.VehLatDeg.Text = "39" : console.VehLatMin.Text = "30" : console.VehLongDeg.Text = "119" : console.VehLongMin.Text = "45"
         CallPrivate(console, "Button3_Click")
         CallPrivate(console, "fillGrid")
-        Assert.Equal("NV 123 -  Not Tasked", console.grid(1, RowOf(console.grid, "Vehicle")).Value)
+        Assert.Contains(console.grid.Rows.Cast(Of DataGridViewRow), Function(g) CStr(g.Cells(0).Value) = "Vehicle" AndAlso CStr(g.Cells(1).Value) = "NV 123 -  Not Tasked")
         Assert.False(dataEOF(SQLquery("SELECT id FROM Assets WHERE assetID='NV 123' AND assetCallSign='GT 1' AND latitude=39.5")))
         console.Close()
     End Sub
