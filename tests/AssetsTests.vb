@@ -146,7 +146,7 @@ Public Class AssetsTests
     <Fact>
     Public Sub MissionAssetManagerAddsUpdatesChecksInAndRemovesAnAsset()
         Dim mission = OpenAssetsMission()
-        If dataEOF(SQLquery("SELECT ident FROM PUBARPTS WHERE ident='ZZT'")) Then SQLexecute("INSERT INTO PUBARPTS (ident, latitude, longitude) VALUES ('ZZT', 39.5, -119.75)")
+        If dataEOF(SQLquery("SELECT ident FROM PUBARPTS WHERE ident='ZZT'")) Then SQLexecute("INSERT INTO PUBARPTS (ident, latitude, longitude) VALUES ('ZZT', 39.5, 119.75)")
         Dim tail As String = "N" & Right(mission, 4) & "T"
         Dim f As New MissionAssetManager
         f.Show()

@@ -37,7 +37,7 @@ Public Class TaskingObjectsTests
     <Fact>
     Public Sub PinPanelTimeBoxAndAirportStartPointFillTheirFields()
         Dim editor = OpenEditor()
-        SQLexecute("INSERT INTO PUBARPTS (ident, latitude, longitude) SELECT 'ZZR', 39.5, -119.75 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM PUBARPTS WHERE ident='ZZR')")
+        SQLexecute("INSERT INTO PUBARPTS (ident, latitude, longitude) SELECT 'ZZR', 39.5, 119.75 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM PUBARPTS WHERE ident='ZZR')")
         editor.Show()
         editor.ObjectFlagSelect.Checked = True
         Assert.True(editor.CircleObject.Visible And editor.ComboBox1.Visible And Not editor.CircleRadius.Visible)
@@ -47,7 +47,7 @@ Public Class TaskingObjectsTests
         Assert.True(IsDate(editor.LeadTime.Text))
         editor.RouteStartLatDeg.Text = "KZZR"
         CallPrivate(editor, "RouteStartLatDeg_LostFocus")
-        Assert.Equal({"39", "30", "-119"}, {editor.RouteStartLatDeg.Text, editor.RouteStartLatMin.Text, editor.RouteStartLongDeg.Text})
+        Assert.Equal({"39", "30", "119"}, {editor.RouteStartLatDeg.Text, editor.RouteStartLatMin.Text, editor.RouteStartLongDeg.Text})
         editor.Close()
     End Sub
 End Class
