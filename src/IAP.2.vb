@@ -15,7 +15,6 @@ Partial Public Class IAP
     Private Sub IAP_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim testSQL As DataSet
         Dim testRow As DataRow
-        Dim IAP As Integer = 0
         ' Each item added here pairs with the radarsites entry at the same index. Any insert,
         ' removal or reorder must move both lines together, or the list and the site codes fall
         ' out of step.
