@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Xml.Linq
 
 ''' <summary>
 ''' The program's settings store: GetSetting and SaveSetting in the shape of Visual Basic's own,

@@ -1,7 +1,6 @@
 ' Stand-in for the Google Earth interaction library (GE_Interaction), which drives the desktop
 ' program Google Earth. Google Earth is a host program and a renderer and is not rebuilt here:
 ' this plain stand-in has only the members the program calls and returns blank images.
-Imports System.Drawing
 Imports System.Xml
 
 Namespace Global.GE_Interaction
