@@ -144,7 +144,7 @@ Partial Public Class SituationUnitManager
     End Sub
     Private Sub ClearAllObjectsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClearAllObjectsToolStripMenuItem.Click
         ' All map objects of the current incident are removed before its files are deleted.
-        SQLexecute("Delete FROM SituationObjects WHERE incident='" & fixTic(myMissionName) & "'")
+        SQLexecute("Delete FROM SituationObjects WHERE incidentName='" & fixTic(myMissionName) & "'")
         Dim di As New IO.DirectoryInfo(DropBoxPath)
         Dim aryFi As IO.FileInfo() = di.GetFiles("*.kml")
         Dim fi As IO.FileInfo
@@ -161,8 +161,8 @@ Partial Public Class SituationUnitManager
         kmlPath = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Google\Google Earth Plus", "KMLPath", Nothing)
         If kmlPath = Nothing Then
             MsgBox("Google Earth does not seem to be installed. This module cannot be used until Google Earth is installed.")
-            ' Close does not leave this handler; the steps below still run.
             Me.Close()
+            Exit Sub
         End If
         Try
             ' Running Google Earth processes are ended before myPlaces.kml is deleted; errors

@@ -187,6 +187,8 @@ Partial Public Class SituationUnitManager
                     REM ### Add the POD percentage ###
                     If newPODheader Then kgrid = PODup Else kgrid = ""
                     Dim incDate As String = gridRow("incidentDate")
+                    h.Add("CHARTRow" & pageCnt, Rchart) : h.Add("GridRow" & pageCnt, Rgrid) : h.Add("SECTIONRow" & pageCnt, Rsection)
+                    h.Add("DATE FLOWNRow" & pageCnt, incDate) : h.Add("PODRow" & pageCnt, os) : h.Add("CUM PODRow" & pageCnt, kgrid)
 
                     REM ### only add row if there is a new POD Percentage to list ###
                     If kgrid <> "" Then
@@ -378,6 +380,7 @@ Partial Public Class SituationUnitManager
             pdfPage = pdfPage + 1
 
         Next
+        formFiller.Main1(h, Application.StartupPath & "\GridSummary.pdf", BuildTargetPDFfolder(Incident_Date) & "\POD_Page " & pageReportNumber & ".pdf")
     End Sub
 
     Private Sub Button4_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button4.Click

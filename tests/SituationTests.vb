@@ -131,6 +131,8 @@ Public Class SituationTests
         ops.Tail.Text = "N2"
         ops.ETD.Text = "11:00 12/14/2026"
         Assert.Equal({"S7", "N2", "T1", "11:00 12/14/2026"}, {ops.Grid(1, row).Value, ops.Grid(2, row).Value, ops.Grid(3, row).Value, ops.Grid(4, row).Value})
+        CallPrivate(ops, "Button5_Click")
+        Assert.DoesNotContain(ops.Grid.Rows.Cast(Of DataGridViewRow), Function(g) CStr(g.Cells(2).Value) = "N2")
         ops.Close()
     End Sub
     <Fact>
