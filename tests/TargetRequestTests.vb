@@ -28,7 +28,7 @@ Public Class TargetRequestTests
         SQLexecute("INSERT INTO Instructions (incident, title, Instructions) VALUES ('" & incident & "', 'Email', 'Mail the photos')")
         SQLexecute("INSERT INTO Customers (incident, title, org) VALUES ('" & incident & "', 'County EM', 'County EM')")
         SQLexecute("INSERT INTO targetTemplate (resource, type, title) VALUES ('Air', 'Photo', 'Levee survey')")
-        SQLexecute("INSERT INTO CHARTS (ident, maxLat, minLat, maxLong, minLong) VALUES ('TQA', 40, 39, 120, 119)")
+        SQLexecute("INSERT INTO CHARTS (chart, ident, maxLat, minLat, maxLong, minLong) SELECT 'Test TQA', 'TQA', 40, 39, 120, 119 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM CHARTS WHERE ident='TQA')")
         Dim f = OpenRequests()
         Assert.Contains(incident, f.MissionNumber.Items.Cast(Of String))
         Assert.Contains("Old bridge", f.TargetSelector.Items.Cast(Of String))
@@ -108,7 +108,7 @@ Public Class TargetRequestTests
 
     <Fact>
     Public Sub AGridCellOrTypedCoordinatesLocateTheTarget()
-        SQLexecute("INSERT INTO CHARTS (ident, maxLat, minLat, maxLong, minLong) VALUES ('TQB', 40, 39, 120, 119)")
+        SQLexecute("INSERT INTO CHARTS (chart, ident, maxLat, minLat, maxLong, minLong) SELECT 'Test TQB', 'TQB', 40, 39, 120, 119 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM CHARTS WHERE ident='TQB')")
         Dim f = OpenRequests()
         NameTarget(f, "Grid six")
         f.SAR.Checked = True
