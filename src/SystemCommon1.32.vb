@@ -84,7 +84,7 @@ Partial Module SystemCommon1
         Dim myResult As Double = 0
         Dim myCoord As String = ""
 
-        For i = 1 To Len(geoCoordinate) - 1
+        For i = 1 To Len(geoCoordinate)
             If IsNumeric(Mid(geoCoordinate, i, 1)) Or Mid(geoCoordinate, i, 1) = " " Or Mid(geoCoordinate, i, 1) = "." Then myCoord &= Mid(geoCoordinate, i, 1)
         Next
 

@@ -13,7 +13,6 @@ Partial Public Class TargetRequest
             For Each dr In ds.Tables(0).Rows
                 MissionNumber.Items.Add(UCase(dr!incident))
             Next
-            MissionNumber.Items.Add(incident_Number)
         End If
         If MissionNumber.Items.Count = 1 Then
             MissionNumber.SelectedIndex = 0

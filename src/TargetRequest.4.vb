@@ -28,7 +28,7 @@ Partial Public Class TargetRequest
             Desired.Text = Format$(wDate, "MM/dd/yyyy HH:mm")
 
             Cursor = Cursors.Default
-            Exit Sub
+            If showTarget Then Exit Sub
         End If
         SystemCommon1.photoQuality = ""
         If sender IsNot Nothing Then photoQualMessage = ""

@@ -199,9 +199,9 @@ Public Class TaskingBuilder
             q = q & ", reqType='Basic'"
 
             Dim myDat As String = Format(CDate(RequestDTG.Text), "ddMMMyyyyHHmm")
-            myDat = Format(CDate(durDTG.Text), "ddMMMyyyyHHmm")
+            If IsDate(durDTG.Text) Then q = q & ", dueDTG='" & Format(CDate(durDTG.Text), "ddMMMyyyyHHmm") & "'"
             Try
-                myDat = Format(CDate(safetyTime.Text), "ddMMMyyyyHHmm")
+                q = q & ", safetyDTG='" & Format(CDate(safetyTime.Text), "ddMMMyyyyHHmm") & "'"
             Catch ex As Exception
 
             End Try

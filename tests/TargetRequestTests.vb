@@ -12,7 +12,6 @@ Public Class TargetRequestTests
         Using New FormAnswerer()
             f.Show()
         End Using
-        f.MissionNumber.SelectedIndex = 0
         Return f
     End Function
 
@@ -30,7 +29,7 @@ Public Class TargetRequestTests
         SQLexecute("INSERT INTO targetTemplate (resource, type, title) VALUES ('Air', 'Photo', 'Levee survey')")
         SQLexecute("INSERT INTO CHARTS (ident, maxLat, minLat, maxLong, minLong) VALUES ('TQA', 40, 39, 120, 119)")
         Dim f = OpenRequests()
-        Assert.Contains(incident, f.MissionNumber.Items.Cast(Of String))
+        Assert.Equal({UCase(incident)}, f.MissionNumber.Items.Cast(Of String))
         Assert.Contains("Old bridge", f.TargetSelector.Items.Cast(Of String))
         Assert.Contains("Email", f.deliverySelector.Items.Cast(Of String))
         Assert.Contains("County EM", f.Customerselector.Items.Cast(Of String))
@@ -150,7 +149,7 @@ Public Class TargetRequestTests
         Dim results As String = Path.Combine(Path.GetTempPath, incident & "-out.csv")
         File.WriteAllText(sheet, "#!/bin/sh" & vbLf)
         Process.Start("chmod", "+x " & sheet).WaitForExit() ' opened by Process.Start on any system
-        File.WriteAllText(Path.ChangeExtension(sheet, ".csv"), "Name,Latitude,Longitude,Priority,Expected,Notes" & vbCrLf & "Bridge #4,38.5N,77.25W,High,12/20/2026 10:00,x" & vbCrLf & "Pier,38.6N,77.3W,Low,12/20/2026 11:00,y" & vbCrLf)
+        File.WriteAllText(Path.ChangeExtension(sheet, ".csv"), "Name,Latitude,Longitude,Priority,Expected,Notes" & vbCrLf & "Bridge #4,38.5N,77.25W,High,,x" & vbCrLf & "Pier,38.6,-77.3,Low,12/20/2026 11:00,y" & vbCrLf)
         Dim f = OpenRequests()
         f.ShowUpdateCSVAtEndToolStripMenuItem.PerformClick()
         Using w As New FormAnswerer(Sub(d) FormAnswerer.PickFile(d, If(d.Text.StartsWith("Save"), results, sheet)))
@@ -161,7 +160,7 @@ Public Class TargetRequestTests
             Assert.Contains(w.Seen, Function(t) t.StartsWith("fieldMapper"))
         End Using
         Assert.Equal(77.25, CDbl(Scalar("SELECT longitude FROM Targets WHERE incident='" & incident & "' AND targetName='Bridge 4' AND priority='High'")))
-        Assert.NotNull(Scalar("SELECT id FROM Targets WHERE incident='" & incident & "' AND targetName='Pier'"))
+        Assert.NotNull(Scalar("SELECT id FROM Targets WHERE incident='" & incident & "' AND targetName='Pier' AND ROUND(latitude, 2)=38.6 AND ROUND(longitude, 2)=77.3"))
         Dim lines = File.ReadAllLines(results)
         Assert.Equal(3, lines.Length)
         Assert.StartsWith("Pier,", lines(2))

@@ -159,14 +159,15 @@ Public Class TaskBuilderTests
             f.AgencyName.Text = "New ..."
         End Using
         Assert.NotNull(Scalar("SELECT id FROM Customers WHERE incident='" & incident & "' AND title='COUNTY EM'"))
-        Using New FormAnswerer(AddressOf PickDate)
-            CallPrivate(f, "durDTG_Click")
-        End Using
         f.taskDescription.Text = "Photograph the bridge"
-        Using New FormAnswerer()
+        Using New FormAnswerer(AddressOf PickDate)
+            f.btnEnterUpdate.PerformClick()
+            f.btnEnterUpdate.PerformClick() ' the update, still without a due time
+            CallPrivate(f, "durDTG_Click")
+            CallPrivate(f, "safetyTime_Click")
             f.btnEnterUpdate.PerformClick()
         End Using
-        Assert.Equal("20Dec20261300", Scalar("SELECT dueDTG FROM TaskRequests WHERE incident='" & incident & "' AND shortName='BRIDGE RUN' AND reqType='Basic' AND agency='COUNTY EM'"))
+        Assert.Equal("20Dec20261300", Scalar("SELECT safetyDTG FROM TaskRequests WHERE dueDTG='20Dec20261300' AND incident='" & incident & "' AND shortName='BRIDGE RUN' AND reqType='Basic' AND agency='COUNTY EM'"))
         Try
             f.PrintToolStripMenuItem.PerformClick()
         Catch ex As ComponentModel.Win32Exception ' Mono here opens no document
