@@ -4,7 +4,7 @@ Public Class TaskingBuilder
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim temp As DataSet = Nothing
 
-        temp = SQLquery("SELECT objectives FROM ICS202 WHERE incident='" & fixTic(MissionNumber.Text) & "' AND incidentDate='" & MYSQLdate(Incident_Date) & "'")  'ICS202 can only be manually created. No auto-monitoring.
+        temp = SQLquery("SELECT objectives FROM ICS202 WHERE incident='" & fixTic(myMissionName) & "' AND incidentDate='" & MYSQLdate(Incident_Date) & "'")  'ICS202 can only be manually created. No auto-monitoring.
         If dataEOF(temp) = False Then
             ICS202Objectives.Text = temp.Tables(0).Rows(0)(0).ToString
         Else

@@ -148,9 +148,10 @@ Public Class TaskBuilderTests
 
     <Fact>
     Public Sub TheBasicTaskingBuilderSavesAndPrintsARequest()
-        NewMission(incident)
+        SQLexecute("INSERT INTO ICS202 (incident, incidentDate, objectives) VALUES ('" & NewMission(incident) & "', '" & MYSQLdate(Incident_Date) & "', 'Photograph the bridges')")
         Dim f As New TaskingBuilder
         f.Show()
+        Assert.Equal("Photograph the bridges", f.ICS202Objectives.Text)
         Assert.Equal({UCase(incident)}, f.MissionNumber.Items.Cast(Of String).Select(Function(i) UCase(i)))
         Using w As New DialogWatcher()
             w.Inputs.Enqueue("bridge run")
