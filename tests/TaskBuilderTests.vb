@@ -148,9 +148,10 @@ Public Class TaskBuilderTests
 
     <Fact>
     Public Sub TheBasicTaskingBuilderSavesAndPrintsARequest()
-        NewMission(incident)
+        SQLexecute("INSERT INTO ICS202 (incident, incidentDate, objectives) VALUES ('" & NewMission(incident) & "', '" & MYSQLdate(Incident_Date) & "', 'Photograph the bridges')")
         Dim f As New TaskingBuilder
         f.Show()
+        Assert.Equal("Photograph the bridges", f.ICS202Objectives.Text)
         Assert.Equal({UCase(incident)}, f.MissionNumber.Items.Cast(Of String).Select(Function(i) UCase(i)))
         Using w As New DialogWatcher()
             w.Inputs.Enqueue("bridge run")
@@ -159,14 +160,15 @@ Public Class TaskBuilderTests
             f.AgencyName.Text = "New ..."
         End Using
         Assert.NotNull(Scalar("SELECT id FROM Customers WHERE incident='" & incident & "' AND title='COUNTY EM'"))
-        Using New FormAnswerer(AddressOf PickDate)
-            CallPrivate(f, "durDTG_Click")
-        End Using
         f.taskDescription.Text = "Photograph the bridge"
-        Using New FormAnswerer()
+        Using New FormAnswerer(AddressOf PickDate)
+            f.btnEnterUpdate.PerformClick()
+            f.btnEnterUpdate.PerformClick() ' the update, still without a due time
+            CallPrivate(f, "durDTG_Click")
+            CallPrivate(f, "safetyTime_Click")
             f.btnEnterUpdate.PerformClick()
         End Using
-        Assert.Equal("20Dec20261300", Scalar("SELECT dueDTG FROM TaskRequests WHERE incident='" & incident & "' AND shortName='BRIDGE RUN' AND reqType='Basic' AND agency='COUNTY EM'"))
+        Assert.Equal("20Dec20261300", Scalar("SELECT safetyDTG FROM TaskRequests WHERE dueDTG='20Dec20261300' AND incident='" & incident & "' AND shortName='BRIDGE RUN' AND reqType='Basic' AND agency='COUNTY EM'"))
         Try
             f.PrintToolStripMenuItem.PerformClick()
         Catch ex As ComponentModel.Win32Exception ' Mono here opens no document
