@@ -20,7 +20,7 @@ Partial Public Class IAP
             Dim LeadList As Integer = 1
             Dim FullPath() As String = New String(LeadList) {}
             Dim myLeadRow As DataRow
-            Dim qh1 As DataSet = SQLquery("SELECT fid FROM leads WHERE facility='" & fixTic(ICPName.Text) & "' AND incident='" & fixTic(myMissionName) & "' AND closed<>1 ORDER BY id")
+            Dim qh1 As DataSet = SQLquery("SELECT fid FROM leads WHERE incident='" & fixTic(incident_Numbers(0)) & "' AND closed<>1 ORDER BY id")
             If dataEOF(qh1) = False Then
                 For Each myLeadRow In qh1.Tables(0).Rows
                     ReDim Preserve FullPath(LeadList)

@@ -7,13 +7,6 @@ Public Class ICS206
     Private Sub MedicalPlan_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ICS206_Active = False
         Dim roles As DataSet
-        For Each col As DataColumn In SQLquery("SELECT * FROM ICS206 LIMIT 0").Tables(0).Columns
-            For Each ctl As Control In Controls.Find(col.ColumnName, True)
-                FileNames(ctl.Name) = col.ColumnName
-                FileNames(col.ColumnName) = ctl.Name
-            Next
-        Next
-        FileNames("PreparedBy") = "PreparedBy"
         FillFacilities(baseName, "")
 
         roles = SQLquery("SELECT baseName FROM ICS206 GROUP BY baseName ORDER BY basename")

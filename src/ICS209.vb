@@ -232,7 +232,7 @@ Public Class ICS209
             'Fill the block 33 information for new forms
             i_33.Text = "Our first priority is the safety of our Personnel and resources."
             rs = SQLquery("SELECT safetyMessage FROM ICS208 " + _
-                        "WHERE facility='" & fixTic(ICPName.Text) & "' AND incident='" & fixTic(myMissionName) & "' AND " + _
+                        "WHERE facility='" & fixTic(ICPName.Text) & "' AND incidentNumber='" & fixTic(myMissionName) & "' AND " + _
                         "periodStart='" & MYSQLdate(Mid(Me.beginningOpPeriod.Text, 1, 14)) & "'")
             If Not dataEOF(rs) Then
                 Me.i_33.Text = rs.Tables(0).Rows(0).Item(0)

@@ -138,8 +138,8 @@ Public Class ICS302
             vals += ", " & leadCounter + 1
             fields += ", leadName"
             vals += ", 'ICS302_" & leadCounter + 1 & "_" & SqlText(LeadType.Text) & ".pdf'"
-            fields += ", leadTime"
-            vals += ", '" & MYSQLdate(CDate(leadRecieved.Text)) & "'"
+            fields += ", leadTime, incidentDate, closed, fid"
+            vals += ", '" & MYSQLdate(CDate(leadRecieved.Text)) & "', '" & MYSQLdate(Incident_Date) & "', " & If(IsDate(leadClosed.Text), 1, 0) & ", '" & SqlText(incident_Numbers(0)) & "-" & leadCounter + 1 & "'"
             If IsDate(leadClosed.Text) Then
                 fields += ", leadclosed"
                 vals += ", '" & MYSQLdate(CDate(leadClosed.Text)) & "'"
@@ -159,7 +159,7 @@ Public Class ICS302
             If IsDate(leadClosed.Text) Then
                 ' Runs only with a closed date, so clearing the label and saving leaves the stored
                 ' close time unchanged.
-                SQLexecute("Update leads SET leadclosed='" & MYSQLdate(CDate(leadClosed.Text)) & "' WHERE wing='" & SqlText(WingID) & "' AND incident='" & SqlText(incident_Numbers(0)) & "' AND leadNumber=" & Val(LeadNum.Text))
+                SQLexecute("Update leads SET closed=1, leadclosed='" & MYSQLdate(CDate(leadClosed.Text)) & "' WHERE wing='" & SqlText(WingID) & "' AND incident='" & SqlText(incident_Numbers(0)) & "' AND leadNumber=" & Val(LeadNum.Text))
                 '********************************************************************************************************
                 clearForm()
             End If

@@ -146,7 +146,27 @@ Partial Module SystemCommon1
     Public WMIRSwaitTime As DateTime
     Public ShowMsnWng As Boolean = False
     Public NonMemberCompany As String = ""
-    Public FileNames As New Hashtable
+    Private ICS206Map As New Hashtable
+    ''' <summary>
+    ''' The ICS 206 column map, both ways between each ICS206 column and the medical plan window's
+    ''' control of that name; filled on first use, so the print has it without the window.
+    ''' </summary>
+    Public ReadOnly Property FileNames As Hashtable
+        Get
+            If ICS206Map.Count = 0 Then
+                Using plan As New ICS206
+                    For Each col As DataColumn In SQLquery("SELECT * FROM ICS206 LIMIT 0").Tables(0).Columns
+                        For Each ctl As Control In plan.Controls.Find(col.ColumnName, True)
+                            ICS206Map(ctl.Name) = col.ColumnName
+                            ICS206Map(col.ColumnName) = ctl.Name
+                        Next
+                    Next
+                End Using
+                ICS206Map("PreparedBy") = "PreparedBy"
+            End If
+            Return ICS206Map
+        End Get
+    End Property
     Public DefaultMissionReportFolder As String = ""
     Public DefaultSituationFolder As String = ""
     Public WMIRS2IMS As New Dictionary(Of String, String)

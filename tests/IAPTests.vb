@@ -77,7 +77,7 @@ Public Class IAPTests
         SQLexecute("INSERT INTO sorties (facility, incident, sortie, task, results, atd, ata) VALUES ('NORTH ICP', '" & m & "', '12', '7', 'Nothing seen', '2026-12-13 20:00:00', '2026-12-13 23:00:00')")
         Using w As New DialogWatcher()
             f.Leads.Checked = True
-            SQLexecute("INSERT INTO leads (facility, incident, fid, closed) VALUES ('NORTH ICP', '" & m & "', '" & m & "L1', 0)")
+            SQLexecute("INSERT INTO leads (facility, incident, fid, closed) VALUES ('NORTH ICP', '" & incident_Numbers(0) & "', '" & m & "L1', 0)")
             f.Leads.Checked = True
             f.IncludeTaskings.Checked = True
             f.IncludeTaskings.Checked = False
