@@ -75,6 +75,7 @@ Public Class CrossFormTests
         Dim pdf As New PdfReader(BuildTargetPDFfolder("") & "\ICS206 - " & medical & ".pdf")
         Assert.Equal("ST MARY", pdf.AcroFields.GetField("HosName1"))
         pdf.Close()
+        ICS206_Active = False ' set by the IAP's ICS 206 list; the main window's menu waits on it
     End Sub
 
     <Fact>

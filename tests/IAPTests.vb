@@ -3,7 +3,7 @@ Imports iTextSharp.text.pdf
 Public Class IAPTests
     ''' <summary>A mission with a command post, opened in the IAP window on its first 12-hour period.</summary>
     Private Function OpenIAP() As IAP
-        Dim name = NewMission("99M0014")
+        Dim name = NewMission("99M" & Now.Ticks Mod 100000)
         Incident_Date = #12/14/2026 06:00#
         opPeriodHours = 12
         thisBaseName = "NORTH ICP"
