@@ -3,7 +3,7 @@ Imports iTextSharp.text.pdf
 Public Class IAPTests
     ''' <summary>A mission with a command post, opened in the IAP window on its first 12-hour period.</summary>
     Private Function OpenIAP() As IAP
-        Dim name = NewMission("99M0014")
+        Dim name = NewMission("99M" & Now.Ticks Mod 100000)
         Incident_Date = #12/14/2026 06:00#
         opPeriodHours = 12
         thisBaseName = "NORTH ICP"
@@ -77,7 +77,7 @@ Public Class IAPTests
         SQLexecute("INSERT INTO sorties (facility, incident, sortie, task, results, atd, ata) VALUES ('NORTH ICP', '" & m & "', '12', '7', 'Nothing seen', '2026-12-13 20:00:00', '2026-12-13 23:00:00')")
         Using w As New DialogWatcher()
             f.Leads.Checked = True
-            SQLexecute("INSERT INTO leads (facility, incident, fid, closed) VALUES ('NORTH ICP', '" & m & "', '" & m & "L1', 0)")
+            SQLexecute("INSERT INTO leads (facility, incident, fid, closed) VALUES ('NORTH ICP', '" & incident_Numbers(0) & "', '" & m & "L1', 0)")
             f.Leads.Checked = True
             f.IncludeTaskings.Checked = True
             f.IncludeTaskings.Checked = False
