@@ -126,13 +126,13 @@ Public Class SituationTests
         SQLexecute("INSERT INTO SortieList (incident, sortieNumber, tailNo, trackingNo, estDeparture, estArrival, status) VALUES ('99M0001', 'S7', 'N1', 'T1', '2026-12-14 10:00', '2026-12-14 12:00', 'Active')")
         Dim ops As New demoSortieListManager
         ops.Show()
-        Dim row = ops.Grid.Rows.Cast(Of DataGridViewRow).First(Function(g) CStr(g.Cells(1).Value) = "S7").Index
+        Dim row = ops.Grid.Rows.Cast(Of DataGridViewRow).First(Function(g) Convert.ToString(g.Cells(1).Value) = "S7").Index
         CallPrivate(ops, "Grid_CellClick", ops.Grid, New DataGridViewCellEventArgs(0, row))
         ops.Tail.Text = "N2"
         ops.ETD.Text = "11:00 12/14/2026"
         Assert.Equal({"S7", "N2", "T1", "11:00 12/14/2026"}, {ops.Grid(1, row).Value, ops.Grid(2, row).Value, ops.Grid(3, row).Value, ops.Grid(4, row).Value})
         CallPrivate(ops, "Button5_Click")
-        Assert.DoesNotContain(ops.Grid.Rows.Cast(Of DataGridViewRow), Function(g) CStr(g.Cells(2).Value) = "N2")
+        Assert.DoesNotContain(ops.Grid.Rows.Cast(Of DataGridViewRow), Function(g) Convert.ToString(g.Cells(2).Value) = "N2")
         ops.Close()
     End Sub
     <Fact>
