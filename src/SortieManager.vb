@@ -47,7 +47,7 @@ Public Class SortieManager
         sortie_Period.Items.Add(Format(periodStartDate, "dddd, MMMM dd, yyyy HH:mm"))
         sortie_Period.SelectedIndex = 1 'current opperiod
         Application.DoEvents()
-        Process.Start("https://www.capnhq.gov/WMIRS/Air/AirSortieList.aspx?missionid=" & WMIRSmissionIDint & "&Ops=1")
+        Process.Start(r.GetSetting("ICS Toolbox", "Web", "WMIRS", "http://127.0.0.1:8089/WMIRS/Air/AirSortieList.aspx") & "?missionid=" & WMIRSmissionIDint & "&Ops=1")
         Application.DoEvents()
         Panel2.Visible = True
 
