@@ -47,7 +47,8 @@ Public Class SortieManager
         sortie_Period.Items.Add(Format(periodStartDate, "dddd, MMMM dd, yyyy HH:mm"))
         sortie_Period.SelectedIndex = 1 'current opperiod
         Application.DoEvents()
-        Process.Start(r.GetSetting("ICS Toolbox", "Web", "WMIRS", "http://127.0.0.1:8089/WMIRS/Air/AirSortieList.aspx") & "?missionid=" & WMIRSmissionIDint & "&Ops=1")
+        ' Where the system can't open the page (Mono here throws), the board loads without it.
+        Try : Process.Start(r.GetSetting("ICS Toolbox", "Web", "WMIRS", "http://127.0.0.1:8089/WMIRS/Air/AirSortieList.aspx") & "?missionid=" & WMIRSmissionIDint & "&Ops=1") : Catch ex As ComponentModel.Win32Exception : End Try
         Application.DoEvents()
         Panel2.Visible = True
 

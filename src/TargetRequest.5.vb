@@ -80,8 +80,10 @@ Partial Public Class TargetRequest
             ' exists at csvFile. There is no other way out of this loop.
             Do
                 ' Process.Start returns Nothing when no new process is started, so the Dispose
-                ' below is guarded.
-                Dim xlApp As Process = Process.Start(fdName)
+                ' below is guarded. Where the system can't open the workbook (Mono here throws),
+                ' the user opens it and the import goes on.
+                Dim xlApp As Process = Nothing
+                Try : xlApp = Process.Start(fdName) : Catch ex As ComponentModel.Win32Exception : End Try
                 Me.WindowState = FormWindowState.Minimized
                 Dim mb As New myMessageBox
                 mb.Label1.Text = "It is necessary to prepare the spreadsheet such that the Toolbox can read it"
