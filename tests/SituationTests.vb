@@ -86,17 +86,23 @@ Public Class SituationTests
     Public Sub PositionReportIsCheckedThenStoredWithItsCommLog()
         Dim console = OpenConsole()
         SQLexecute("INSERT INTO Assets (organization, assetCallSign, assetID, assetType, wing) VALUES ('" & myOrganization & "', 'CAP 4521', 'N9876C', 'Aircraft', '" & WingID & "')")
+        ' The aircraft has its sortie, so the report doesn't open the sortie board.
+        SQLexecute("INSERT INTO sortieList (tailNo, sortieNumber, incident) VALUES ('N9876C', 'S1', '" & incident_Numbers(0) & "')")
         Dim report = Sub(lat As String, day As String) AnswerDialog(Of AssetLocationTool)(Sub(t)
                                                                                  t.AssetID.Text = "CAP 4521" : t.WMIRSsortie.Text = "S1" : t.eventDate.Text = day : t.EventTime.Text = "10:30"
                                                                                  t.LatDegrees.Text = lat : t.LatMinutes.Text = "30" : t.LongDegrees.Text = "111" : t.LongMinutes.Text = "15"
                                                                              End Sub, Sub() CallPrivate(console, "Button5_Click"))
-        Using w As New DialogWatcher()
-            report("40", "14/14/2026")
-            Assert.Contains("You did not enter a valid timestamp!", w.Messages.Last)
-            report("north", "12/14/2026")
-            Assert.Contains("You did not enter a valid Latitude!", w.Messages.Last)
-            report("40", "12/14/2026")
-        End Using
+        Try
+            Using w As New DialogWatcher()
+                report("40", "14/14/2026")
+                Assert.Contains("You did not enter a valid timestamp!", w.Messages.Last)
+                report("north", "12/14/2026")
+                Assert.Contains("You did not enter a valid Latitude!", w.Messages.Last)
+                report("40", "12/14/2026")
+            End Using
+        Finally
+            SQLexecute("DELETE FROM sortieList WHERE tailNo='N9876C' AND sortieNumber='S1' AND estDeparture IS NULL")
+        End Try
         Dim row = SQLquery("SELECT V00, V05, V06 FROM SituationObjects WHERE '" & myMissionName & "' IN (incident, incidentName) AND `group`='Situation'").Tables(0).Rows(0)
         Assert.Equal("N9876C 40 30", row(0) & " " & row(1) & " " & row(2))
         Assert.False(dataEOF(SQLquery("SELECT id FROM LocalCommLog WHERE callSign='CAP 4521' AND sortieNumber='S1'")))
