@@ -8,6 +8,8 @@ Public Class StartTests
             Application.DoEvents()
             Assert.Equal(r.GetSetting("ICS Toolbox", "Network", "Wng", ""), WingID)
             Assert.Equal(Not up, w.Messages.Any(Function(m) m.Contains("requires an internet connection")))
+            ' The build check fetched the server's build file (deleted first) over FTP.
+            Assert.True(IO.File.Exists(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ICS Toolbox", "app_data", "toolBoxBuild.txt")))
         End Using
     End Sub
 
