@@ -46,6 +46,11 @@ Public Class AssetsTests
         Assert.Equal("C182", Trim(Scalar("SELECT model FROM Assets WHERE assetID LIKE '" & tail & "%' AND wing LIKE 'NV%'")))
         Assert.Contains(tail, f.CheckedIn.Text)
 
+        ' Entering the checked-in aircraft again updates its row.
+        f.TailNumber.Text = tail : f.ACtype.Text = "C182" : f.ACseats.Text = "2" : f.vehLocation.Text = "RENO STAGING"
+        CallPrivate(f, "ACenter_Click")
+        Assert.Equal("1 2", Scalar("SELECT CONCAT(COUNT(*), ' ', MAX(seats)) FROM ICS218 WHERE " & key))
+
         f.TailNumber.Text = tail
         CallPrivate(f, "ACsignOut_Click")
         Assert.False(IsDBNull(Scalar("SELECT checkout FROM ICS218 WHERE " & key)))
