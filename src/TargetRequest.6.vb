@@ -1,5 +1,3 @@
-Imports MySql.Data.MySqlClient
-
 Partial Public Class TargetRequest
     ''' <summary>
     ''' Save is allowed once a target is named and located: a SAR grid section, or coordinates or
@@ -30,9 +28,9 @@ Partial Public Class TargetRequest
             f.Dispose()
             Exit Sub
         End If
-        Dim ds As DataSet = MySqlHelper.ExecuteDataset(DatabaseConnection(), "SELECT * FROM Targets WHERE incident=@i AND targetName=@n", New MySqlParameter("@i", MissionNumber.Text), New MySqlParameter("@n", TargetSelector.Text))
-        If Not dataEOF(ds) Then
-            Dim dr As DataRow = ds.Tables(0).Rows(0)
+        Dim rows As DataTable = situationQuery("SELECT * FROM Targets WHERE incident=@p0 AND targetName=@p1", MissionNumber.Text, TargetSelector.Text)
+        If rows.Rows.Count > 0 Then
+            Dim dr As DataRow = rows.Rows(0)
             Select Case dr!type.ToString
                 Case "SAR" : SAR.Checked = True
                 Case "Transport" : Transport.Checked = True
@@ -85,14 +83,14 @@ Partial Public Class TargetRequest
             f.Panel2.Visible = True
             f.Height = 392
             If f.ShowDialog = DialogResult.OK And f.NewName.Text <> "" Then
-                MySqlHelper.ExecuteNonQuery(DatabaseConnection(), "INSERT INTO targetTemplate (resource, type, title, objective) VALUES ('Air', @t, @n, @o)", New MySqlParameter("@t", type), New MySqlParameter("@n", f.NewName.Text), New MySqlParameter("@o", f.instructions.Text))
+                situationQuery("INSERT INTO targetTemplate (resource, type, title, objective) VALUES ('Air', @p0, @p1, @p2)", type, f.NewName.Text, f.instructions.Text)
                 fillObjectiveTemplates(type)
                 objectiveSelector.Text = f.NewName.Text
             End If
             f.Dispose()
         ElseIf objectiveSelector.Text <> "" Then
-            Dim ds As DataSet = MySqlHelper.ExecuteDataset(DatabaseConnection(), "SELECT objective FROM targetTemplate WHERE resource='Air' AND type=@t AND title=@n", New MySqlParameter("@t", type), New MySqlParameter("@n", objectiveSelector.Text))
-            If Not dataEOF(ds) Then objective.Text = ds.Tables(0).Rows(0)!objective.ToString
+            Dim rows As DataTable = situationQuery("SELECT objective FROM targetTemplate WHERE resource='Air' AND type=@p0 AND title=@p1", type, objectiveSelector.Text)
+            If rows.Rows.Count > 0 Then objective.Text = rows.Rows(0)!objective.ToString
         End If
     End Sub
 
