@@ -60,6 +60,8 @@ Partial Module SystemCommon1
         End Try
         Incident_Date = getIncidentDate(Now)
         opsPeriodStart = Incident_Date
+        opsPeriodEnd = DateAdd(DateInterval.Hour, opPeriodHours, Incident_Date)
+        CommonMissionName = missionName
         localWorkstationWindowStart = Incident_Date
         localWorkstationWindowEnd = DateAdd(DateInterval.Hour, opPeriodHours, Incident_Date)
         r.SaveSetting("Settings", "Initial", "missionName", missionName)

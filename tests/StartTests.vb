@@ -49,6 +49,8 @@ Public Class StartTests
         Assert.Equal("98M0002", incident_Number)
         Assert.Equal(30, Incident_Date.Minute)
         Assert.InRange(Now, Incident_Date, DateAdd(DateInterval.Hour, opPeriodHours, Incident_Date))
+        Assert.Equal(DateAdd(DateInterval.Hour, opPeriodHours, Incident_Date), opsPeriodEnd)
+        Assert.Equal(name, CommonMissionName)
         Assert.Equal(name, New CSettings(True).GetSetting("Settings", "Initial", "missionName"))
     End Sub
 
