@@ -146,15 +146,14 @@ Public Class ICS302
             End If
             SQLexecute("INSERT INTO leads (" & fields & ") VALUES (" & vals & ")")
             '********************************************************************************************************
+            ' clearForm recounts the files, the one just written included, so the next new lead
+            ' takes the next number.
             clearForm()
-            ' clearForm recounted the files including the one just written, so the old count is
-            ' restored to make the name below match that file.
-            leadCounter = curLeadCounter
             ' clearForm cleared the type, and the name below needs it.
             LeadType.Text = curLeadType
             ' Setting Text on a DropDownList selects the matching item, which fires
             ' SelectedIndexChanged, loading the new row and opening its PDF.
-            leads.Text = "ICS302_" & leadCounter + 1 & "_" & LeadType.Text & ".pdf"
+            leads.Text = "ICS302_" & curLeadCounter + 1 & "_" & LeadType.Text & ".pdf"
         Else
             If IsDate(leadClosed.Text) Then
                 ' Runs only with a closed date, so clearing the label and saving leaves the stored

@@ -335,10 +335,16 @@ Public Class ICSFormsTests
         Assert.Equal("ICS302_1_Smoke.pdf", SaveLead(f, "Smoke"))
         Assert.Equal(incident, PdfField(BuildTargetPDFfolder("common") & "\ICS302_1_Smoke.pdf", "V001"))
         Assert.Equal("1", f.LeadNum.Text)
+        ' The next lead of the same sitting takes the next number.
+        Assert.Equal("ICS302_2_Sound.pdf", SaveLead(f, "Sound"))
+        Try
+            f.leads.Text = "ICS302_1_Smoke.pdf"
+        Catch ex As ComponentModel.Win32Exception
+        End Try
         AnswerDialog(Of GetDate)(Sub(d) d.SelTime.Text = "07:00", Sub() CallPrivate(f, "Label6_Click"))
         CallPrivate(f, "Button1_Click")
         Assert.True(IsDate(Scalar("SELECT leadclosed FROM leads WHERE incident='" & incident & "' AND leadName='ICS302_1_Smoke.pdf'")))
-        SaveLead(f, "Sound")
+        Assert.True(IsDBNull(Scalar("SELECT leadclosed FROM leads WHERE incident='" & incident & "' AND leadName='ICS302_2_Sound.pdf'")))
         f.showClosed.Checked = True
         Assert.Equal({"ICS302_1_Smoke.pdf", "New ..."}, f.leads.Items.Cast(Of String))
         f.showOpen.Checked = True
