@@ -212,15 +212,15 @@ Partial Module SystemCommon1
                     myFields.Add("ColHeader3", myWings(2, 0))
                     ' This section represents the wing totals
                     ' first three columns in the pdf
-                    myFields.Add("Z.0", rec("b1"))
-                    myFields.Add("Z.1", rec("b2"))
-                    myFields.Add("ACcount1", rec("b3"))
-                    myFields.Add("sorties1", rec("b4"))
-                    myFields.Add("Hours1", rec("b5"))
-                    myFields.Add("Enroute1", rec("b6"))
-                    myFields.Add("Total1", rec("b7"))
-                    myFields.Add("Persons1", rec("b8"))
-                    myFields.Add("xx", rec("b1"))
+                    myFields.Add("Z.0", myWings(0, 1))
+                    myFields.Add("Z.1", myWings(0, 2))
+                    myFields.Add("ACcount1", myWings(0, 3))
+                    myFields.Add("sorties1", myWings(0, 4))
+                    myFields.Add("Hours1", myWings(0, 5))
+                    myFields.Add("Enroute1", myWings(0, 6))
+                    myFields.Add("Total1", myWings(0, 7))
+                    myFields.Add("Persons1", myWings(0, 8))
+                    myFields.Add("xx", myWings(0, 1))
                     ' Each b9xx value prints as its first six characters, a space, the seventh, a
                     ' space, then everything from the ninth on, so the eighth is dropped. For
                     ' example "123456A-7890" becomes "123456 A 7890". A value shorter than seven

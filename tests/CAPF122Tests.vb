@@ -113,6 +113,7 @@ Public Class CAPF122Tests
         opPeriodHours = 12
         Dim f = Open122(DialogResult.Yes)
         Edit(f, "C2", "North ridge")
+        Edit(f, "B3", "2")
         Using w As New DialogWatcher()
             CallPrivate(f, "MenuItem3_Click")
             Assert.Empty(w.Messages)
@@ -120,6 +121,7 @@ Public Class CAPF122Tests
         Dim reader As New PdfReader(BuildTargetPDFfolder(Incident_Date) & "\ICS209.pdf")
         Assert.Equal(incident_Numbers(0), reader.AcroFields.GetField("MISSION NUMBER"))
         Assert.Equal("North ridge", reader.AcroFields.GetField("PLANNEDSearchArea"))
+        Assert.Equal("2", reader.AcroFields.GetField("ACcount1"))
         reader.Close()
         f.Close()
     End Sub
