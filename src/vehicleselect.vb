@@ -660,10 +660,10 @@ Public Class vehicleselect
                                     End If
                                 Case 9
                                     If acftFrm.ACequipment.GetItemCheckState(i) = CheckState.Checked Then
-                                        cols = cols & ", signal"
+                                        cols = cols & ", `signal`"
                                         vals = vals & ", TRUE"
                                     Else
-                                        cols = cols & ", signal"
+                                        cols = cols & ", `signal`"
                                         vals = vals & ", FALSE"
                                     End If
                                 Case 10
@@ -857,9 +857,9 @@ Public Class vehicleselect
                                     End If
                                 Case 9
                                     If acftFrm.ACequipment.GetItemCheckState(i) = CheckState.Checked Then
-                                        localCol = localCol & ", signal=TRUE"
+                                        localCol = localCol & ", `signal`=TRUE"
                                     Else
-                                        localCol = localCol & ", signal=FALSE"
+                                        localCol = localCol & ", `signal`=FALSE"
                                     End If
                                 Case 10
                                     If acftFrm.ACequipment.GetItemCheckState(i) = CheckState.Checked Then

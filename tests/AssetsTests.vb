@@ -93,6 +93,22 @@ Public Class AssetsTests
                                     End Sub, Sub() CallPrivate(f, "VehicleInfoToolStripMenuItem_Click"))
         Assert.True(listed)
         Assert.Equal("WHITE", Scalar("SELECT color FROM vehicles WHERE license='" & license & "'"))
+
+        ' In aircraft mode the dialog lists the wing's tails (stored as the console stores them) and
+        ' aircraftDetails' Update stores the edit.
+        Dim tail = "N" & Right(mission, 4)
+        SQLexecute("INSERT INTO Aircraft (tail, type, CAPFlight, HomeBase, corporate, wing) VALUES ('" & tail & "', 'C182', '4521', 'RTS', 1, 'NV')")
+        f.RadioButton3.Checked = True
+        AnswerDialog(Of vehicleselect)(Sub(sel)
+                                        AnswerDialog(Of aircraftDetails)(Sub(d)
+                                                                          d.Burn.Text = "14.2" : d.colors.Text = "WHITE/GREEN" : d.cruise.Text = "125"
+                                                                          d.ACequipment.SetItemChecked(9, True)
+                                                                          d.DialogResult = DialogResult.OK
+                                                                      End Sub, Sub() sel.Licenses.SelectedItem = tail)
+                                        sel.DialogResult = DialogResult.Cancel
+                                    End Sub, Sub() CallPrivate(f, "VehicleInfoToolStripMenuItem_Click"))
+        Dim aircraft = SQLquery("SELECT burn, color, cruise, `signal` FROM aircraft WHERE tail='" & tail & "'").Tables(0).Rows(0)
+        Assert.Equal("14.2 WHITE/GREEN 125 1", aircraft(0) & " " & aircraft(1) & " " & aircraft(2) & " " & aircraft(3))
         f.Dispose()
     End Sub
 
