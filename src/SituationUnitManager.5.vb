@@ -152,7 +152,7 @@ Partial Public Class SituationUnitManager
         grid.Rows.Clear()
 
         curAC = SQLquery("select * from SortieList where estDeparture>='" & MYSQLdate(Format(DateAdd(DateInterval.Hour, -opPeriodHours, localWorkstationWindowStart), "MM/dd/yyyy HH:mm")) & "' AND " &
-                         "Incident='" & fixTic(myMissionName) & "' and (status<>'complete' AND status<>'cancel') order by sortieDate, tailno,fuel,estDeparture")
+                         fixIncidentNumbers("Incident") & " and (status<>'complete' AND status<>'cancel') order by sortieDate, tailno,fuel,estDeparture")
         If Not dataEOF(curAC) Then
             For Each Row In curAC.Tables(0).Rows
                 Try

@@ -288,7 +288,7 @@ Partial Public Class SituationUnitManager
 
                         ' Colours are only chosen for missions whose type starts with SAR or
                         ' Search.
-                        If dataEOF(SQLquery("SELECT mission_type FROM Mission_Info WHERE (mission_type like 'SAR%' OR mission_type like 'Search%') AND mission='" & SqlText(Mission) & "'")) Then
+                        If dataEOF(SQLquery("SELECT mission_type FROM Mission_Info WHERE (mission_type like 'SAR%' OR mission_type like 'Search%') AND mission='" & SqlText(stripIncident(incident_Numbers(0))) & "'")) Then
                             REM ###   No need to publish as only SAR & Search Missions require POD reports   ###
                         ElseIf Not IsNumeric(kgrid) Then
                         Else

@@ -342,7 +342,7 @@ Partial Module SystemCommon1
                         Dim q2 As String = "'" & fixTic(oneRec("assetID").ToString) & "'"
                         q1 &= ", objType"
                         Select Case LCase(oneRec("assetType"))
-                            Case "aircraft" : q2 &= ", 'aircraft'"
+                            Case "aircraft" : q2 &= ", 'Aircraft'"
                             Case "vehicle" : q2 &= ", 'Vehicle'"
                             Case Else : q2 &= ", 'Vehicle'"
                         End Select

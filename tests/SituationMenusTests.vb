@@ -9,10 +9,17 @@ Public Class SituationMenusTests
             SQLexecute("INSERT INTO Grid (incident, chart, grid, sectionID, pod, incidentDate) VALUES ('" & myMissionName & "', 'SLC', '010', " & row & ")")
         Next
         GoogleDelayTime = 0
-        CallPrivate(console, "ShowPODGridsToolStripMenuItem_Click")
+        ' A search mission's boxes are coloured by their combined POD.
+        SQLexecute("INSERT INTO mission_info (mission, mission_type) VALUES ('99M0001', 'SAR')")
+        Try
+            CallPrivate(console, "ShowPODGridsToolStripMenuItem_Click")
+        Finally
+            SQLexecute("DELETE FROM mission_info WHERE mission='99M0001' AND mission_type='SAR'")
+        End Try
         Dim fields = New PdfReader(BuildTargetPDFfolder(Incident_Date) & "/POD_Page 1.pdf").AcroFields
         Assert.Equal({"SLC", "010", "A", "40", "70", "30"}, {fields.GetField("CHARTRow2"), fields.GetField("GridRow2"), fields.GetField("SECTIONRow2"), fields.GetField("PODRow2"), fields.GetField("CUM PODRow2"), fields.GetField("CUM PODRow3")})
         Assert.Contains("POD = 70", File.ReadAllText(DropBoxPath & "/POD - SLC-010 (A).kml"))
+        Assert.Contains("503cff14", File.ReadAllText(DropBoxPath & "/POD - SLC-010 (A).kml"))
         console.Close()
     End Sub
 

@@ -83,11 +83,11 @@ Public Class SituationTests
     End Sub
 
     <Fact>
-    Public Sub PositionReportIsCheckedThenStoredWithItsCommLog()
-        Dim console = OpenConsole()
+    Public Sub PositionReportIsCheckedThenStoredWithItsCommLogAndTheSortieIsListed()
         SQLexecute("INSERT INTO Assets (organization, assetCallSign, assetID, assetType, wing) VALUES ('" & myOrganization & "', 'CAP 4521', 'N9876C', 'Aircraft', '" & WingID & "')")
-        ' The aircraft has its sortie, so the report doesn't open the sortie board.
-        SQLexecute("INSERT INTO sortieList (tailNo, sortieNumber, incident) VALUES ('N9876C', 'S1', '" & incident_Numbers(0) & "')")
+        Dim console = OpenConsole()
+        ' The aircraft has its active sortie, so the report doesn't open the sortie board.
+        SQLexecute("INSERT INTO sortieList (tailNo, sortieNumber, incident, status, estDeparture) VALUES ('N9876C', 'S1', '" & incident_Numbers(0) & "', 'Active', '" & MYSQLdate(Now) & "')")
         Dim report = Sub(lat As String, day As String) AnswerDialog(Of AssetLocationTool)(Sub(t)
                                                                                  t.AssetID.Text = "CAP 4521" : t.WMIRSsortie.Text = "S1" : t.eventDate.Text = day : t.EventTime.Text = "10:30"
                                                                                  t.LatDegrees.Text = lat : t.LatMinutes.Text = "30" : t.LongDegrees.Text = "111" : t.LongMinutes.Text = "15"
@@ -100,8 +100,12 @@ Public Class SituationTests
                 Assert.Contains("You did not enter a valid Latitude!", w.Messages.Last)
                 report("40", "12/14/2026")
             End Using
+            ' The console lists the sortie's aircraft, and no blank row for the aircraft it placed.
+            CallPrivate(console, "fillGrid")
+            Assert.Contains(console.grid.Rows.Cast(Of DataGridViewRow), Function(g) CStr(g.Cells(0).Value) = "Aircraft" AndAlso CStr(g.Cells(1).Value) = "N9876C")
+            Assert.DoesNotContain(console.grid.Rows.Cast(Of DataGridViewRow), Function(g) CStr(g.Cells(0).Value) = "aircraft")
         Finally
-            SQLexecute("DELETE FROM sortieList WHERE tailNo='N9876C' AND sortieNumber='S1' AND estDeparture IS NULL")
+            SQLexecute("DELETE FROM sortieList WHERE tailNo='N9876C' AND sortieNumber='S1'")
         End Try
         Dim row = SQLquery("SELECT V00, V05, V06 FROM SituationObjects WHERE '" & myMissionName & "' IN (incident, incidentName) AND `group`='Situation'").Tables(0).Rows(0)
         Assert.Equal("N9876C 40 30", row(0) & " " & row(1) & " " & row(2))
