@@ -245,6 +245,7 @@ Partial Public Class AssignmentList
         If x = 0 Then Exit Sub
         getDuties(Mid(PeriodSelector.Text, 1, x - 1))
         currentOperiod = Mid(PeriodSelector.Text, 1, x - 1)
+        PrintICS203ToolStripMenuItem.Enabled = True
     End Sub
 
     ''' <summary>

@@ -885,49 +885,10 @@ Public Class ICS205
             End If
         End If
 
+        ' The facility's plan is shown, every row and its id, as the period choice shows it.
         If found Then
-            For Each row In data.Tables(0).Rows
-                If row("incident") = incident_Numbers(0) Then
-                    id.Text = row("fid")
-                Else
-                    id.Text = ""
-                End If
-                ICS205Author.Text = row("author")
-                Facility.Text = row("facility").ToString()
-                TimePrepared.Text = Format(CDate(row("timePrepared")), "HH:mm MM/dd/yyyy")
-                Exit For
-            Next
-            data = SQLquery("SELECT * FROM ICS205detail WHERE fid='" & row("Fid") & "'")
-            If Not dataEOF(data) Then
-                Dim line As Integer
-                line = 0
-                For Each row In data.Tables(0).Rows
-                    line = line + 1
-                    Select Case line
-                        Case 1
-                            FunctionRow1.Text = row("description").ToString()
-                            AltNameRow1.Text = row("altname").ToString()
-                            frequency1.Text = row("channel").ToString()
-                            Zone1.Text = row("value110").ToString()
-                        Case 2
-
-                        Case 3
-
-                        Case 4
-
-                        Case 5
-
-                        Case 6
-
-                        Case 7
-
-                        Case 8
-
-                    End Select
-                    If line = 8 Then Exit For
-                Next
-            End If
-
+            ICS205Clear()
+            getInformation()
         Else
             ICS205Clear()
             id.Text = ""

@@ -72,9 +72,10 @@ Public Class AssignmentListTests
         Next
         Dim f As New AssignmentList
         f.Show()
+        Assert.True(f.PrintICS203ToolStripMenuItem.Enabled)
         Try
-            CallPrivate(f, "PrintICS203ToolStripMenuItem_Click")
-        Catch ex As Reflection.TargetInvocationException When TypeOf ex.InnerException Is ComponentModel.Win32Exception
+            f.PrintICS203ToolStripMenuItem.PerformClick()
+        Catch ex As ComponentModel.Win32Exception
             ' Mono opens no viewer here (README); the PDF is written before.
         End Try
         f.Close()

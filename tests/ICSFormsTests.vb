@@ -46,6 +46,7 @@ Public Class ICSFormsTests
             f.frequency1.Text = "155.160"
             f.GeoAreaRow1.Text = "NORTH"
             f.AssignmentRow1.Text = "ALL"
+            f.frequency2.Text = "155.175"
             CallPrivate(f, "ICS205Enter_Click")
             Assert.Contains(w.Messages, Function(m) m.Contains("The ICS 205 has been updated"))
             Assert.Equal("NORTH", Scalar("SELECT GeoAreaRow FROM ICS205detail WHERE incident='" & mission & "' AND FunctionRow='COMMAND'"))
@@ -59,6 +60,11 @@ Public Class ICSFormsTests
             f.PeriodSelector.Text = Period
             Assert.Equal("155.160", f.frequency1.Text)
             Assert.Equal("ALL", f.AssignmentRow1.Text)
+            ' Choosing the facility again shows its plan, every row and its id.
+            Dim planId As String = f.id.Text
+            f.Facility.SelectedIndex = -1
+            f.Facility.SelectedItem = "TEST ICP"
+            Assert.Equal({"155.160", "155.175", planId}, {f.frequency1.Text, f.frequency2.Text, f.id.Text})
         End Using
     End Sub
 
