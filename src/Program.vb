@@ -4,6 +4,9 @@ Module Program
     ''' </summary>
     Public Sub Main()
         Application.EnableVisualStyles()
+        ' An exception that a window's handler leaves is shown with Ignore and Abort, as the .NET
+        ' Framework does; Mono would end Application.Run at it.
+        AddHandler Application.ThreadException, Sub(sender, e) If New ThreadExceptionDialog(e.Exception).ShowDialog() = DialogResult.Abort Then Application.Exit()
         Dim result As DialogResult = New Login().ShowDialog()
         If result = DialogResult.OK OrElse result = DialogResult.Yes Then
             Application.Run(New MainWindow())
