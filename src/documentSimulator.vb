@@ -251,7 +251,7 @@ Public Class documentSimulator
         fieldList &= ", incident"
         valueList &= ", '" & incident_Numbers(0) & "'"
 
-        fieldList &= ", channel"
+        fieldList &= ", frequency"
         valueList &= ", '" & "AIR 1" & "'"
 
         fieldList &= ", description"

@@ -27,7 +27,7 @@ Public Class DemoTests
         Using w As New DialogWatcher(), f As New ICS205
             f.Show()
             f.Facility.Text = "ICP"
-            f.getInformation()
+            f.PeriodSelector.SelectedIndex = f.PeriodSelector.Items.Count - 1
             Assert.Equal("Andersen,Peter", f.ICS205Author.Text)
             Assert.Equal("AIR 1", f.frequency1.Text)
         End Using
