@@ -867,33 +867,11 @@ Public Class ICS205
 
     Private Sub Facility_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Facility.SelectedIndexChanged
         If Facility.SelectedIndex = -1 Then Exit Sub
-
-        Dim data As DataSet
-        Dim row As DataRow
-        Dim found As Boolean
-
-        data = SQLquery("SELECT * FROM ICS205 WHERE facility='" & fixTic(Facility.Text) & "' AND incident='" & fixTic(myMissionName) & "' AND incidentDate='" & MYSQLdate(thisEventTime) & "' ORDER BY periodstart DESC")
-        If Not dataEOF(data) Then
-            found = True
-        Else
-            data = SQLquery("SELECT * FROM ICS205 WHERE facility='" & fixTic(Facility.Text) & "'  AND incident='" & fixTic(myMissionName) & "' ORDER BY incidentDate DESC, periodstart DESC")
-            If Not dataEOF(data) Then
-                found = True
-            Else
-                data = SQLquery("SELECT * FROM ICS205 WHERE facility='" & fixTic(Facility.Text) & "' AND incident='" & fixTic(myMissionName) & "' ORDER BY incidentDate DESC, periodstart DESC")
-                If Not dataEOF(data) Then found = True
-            End If
-        End If
-
-        ' The facility's plan is shown, every row and its id, as the period choice shows it.
-        If found Then
-            ICS205Clear()
-            getInformation()
-        Else
-            ICS205Clear()
-            id.Text = ""
-        End If
-
+        ' The facility's plan is shown, every row and its id, as the period choice shows it;
+        ' getInformation runs the lookup, and a facility without a plan stays cleared.
+        ICS205Clear()
+        id.Text = ""
+        getInformation()
     End Sub
 
     Private Sub PeriodSelector_SelectedIndexChanged(sender As Object, e As EventArgs) Handles PeriodSelector.SelectedIndexChanged
