@@ -1,6 +1,7 @@
 -- Reference data the jobs only read: airports (FAA identifier, latitude in decimal degrees north,
--- longitude in decimal degrees west, as the grid and route code reads them) and sectional charts
--- (CAP grid bounds: maxLong is the west edge, minLong the east edge, in degrees west). Loaded after schema.sql (db/*.sql in name order).
+-- longitude in decimal degrees west, as the grid and route code reads them), sectional charts
+-- (CAP grid bounds: maxLong is the west edge, minLong the east edge, in degrees west) and the aircraft
+-- types that ICS218 maps model codes to. Loaded after schema.sql (db/*.sql in name order).
 
 INSERT INTO PUBARPTS (ident, city, state, latitude, longitude) VALUES
 ('FLG', 'Flagstaff', 'AZ', 35.1385, 111.671),
@@ -49,3 +50,6 @@ INSERT INTO CHARTS (chart, ident, maxLat, maxLong, minLat, minLong) VALUES
 ('Denver', 'DEN', 40, 111, 35.75, 104),
 ('Los Angeles', 'LAX', 36, 121.5, 32, 115),
 ('Phoenix', 'PHX', 35.75, 116, 31.25, 109);
+
+INSERT INTO acfGrp (aircraftType) VALUES
+('C172'), ('C182'), ('C182/G1000'), ('C182Q'), ('C182RG'), ('C182T'), ('C206');

@@ -6,7 +6,6 @@ Public Class AssetsTests
         WingID = "NV" : myWing = "NV" : myOrganization = "CAP"
         Dim name As String = NewMission("99M" & Guid.NewGuid.ToString("N").Substring(0, 4))
         SQLexecute("INSERT INTO Facilities (incident, facilityName, facilityType, facilityCloudName, facilityCloudUserName) VALUES ('" & name & "', 'RENO STAGING', 'SA', '39.5', '-119.8')")
-        If dataEOF(SQLquery("SELECT aircraftType FROM acfGrp WHERE aircraftType='C182'")) Then SQLexecute("INSERT INTO acfGrp (aircraftType) VALUES ('C182')")
         Return name
     End Function
 
@@ -95,7 +94,7 @@ Public Class AssetsTests
         Assert.Equal("WHITE", Scalar("SELECT color FROM vehicles WHERE license='" & license & "'"))
 
         ' In aircraft mode the dialog lists the wing's tails (stored as the console stores them) and
-        ' aircraftDetails' Update stores the edit.
+        ' aircraftDetails' Update stores the edit and keeps the stored type, listed from the seeded acfGrp.
         Dim tail = "N" & Right(mission, 4)
         SQLexecute("INSERT INTO Aircraft (tail, type, CAPFlight, HomeBase, corporate, wing) VALUES ('" & tail & "', 'C182', '4521', 'RTS', 1, 'NV')")
         f.RadioButton3.Checked = True
@@ -107,8 +106,8 @@ Public Class AssetsTests
                                                                       End Sub, Sub() sel.Licenses.SelectedItem = tail)
                                         sel.DialogResult = DialogResult.Cancel
                                     End Sub, Sub() CallPrivate(f, "VehicleInfoToolStripMenuItem_Click"))
-        Dim aircraft = SQLquery("SELECT burn, color, cruise, `signal` FROM aircraft WHERE tail='" & tail & "'").Tables(0).Rows(0)
-        Assert.Equal("14.2 WHITE/GREEN 125 1", aircraft(0) & " " & aircraft(1) & " " & aircraft(2) & " " & aircraft(3))
+        Dim aircraft = SQLquery("SELECT burn, color, cruise, `signal`, type FROM aircraft WHERE tail='" & tail & "'").Tables(0).Rows(0)
+        Assert.Equal("14.2 WHITE/GREEN 125 1 C182", aircraft(0) & " " & aircraft(1) & " " & aircraft(2) & " " & aircraft(3) & " " & aircraft(4))
         f.Dispose()
     End Sub
 
