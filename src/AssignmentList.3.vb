@@ -235,8 +235,9 @@ Partial Public Class AssignmentList
     Private Sub PrintICS203ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PrintICS203ToolStripMenuItem.Click
         'print the ICS203 report
         Dim tic As Integer = InStr(Me.PeriodSelector.Text, " to") 'tic marks the loaction to strip with MID. 
-        ' If " to" is absent, tic is 0 and Mid gets a length of -1, which raises an
-        ' ArgumentException. CDate parses the start with the current culture's date format.
+        If tic = 0 Then Exit Sub
+        ' If " to" is absent, tic is 0 and nothing is printed.
+        ' CDate parses the start with the current culture's date format.
         printICS203(ICPname.Text, CDate(Mid(Me.PeriodSelector.Text, 1, tic - 1)), myMissionName, True)
     End Sub
 
