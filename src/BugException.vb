@@ -101,7 +101,7 @@ Public Class BugException : Inherits ApplicationException
 						' The check runs before the increment, so rows 1 to 24 fill a page and the
 						' 25th starts the next one.
 						If rowCount > 23 Then
-							logfile = BuildTargetPDFfolder(CStr(Incident_Date)) & "\POD_Page " & Page - 1 + 1 & ".pdf"
+							logfile = BuildTargetPDFfolder(OPperiod) & "\POD_Page " & Page - 1 + 1 & ".pdf"
 							frm.Main(dataIN, Application.StartupPath & "\GridSummary.pdf", logfile)
 							pdfs(pdfNum) = logfile
 							pdfNum += 1
@@ -116,8 +116,9 @@ Public Class BugException : Inherits ApplicationException
 
                         ' Int truncates, so a POD of 45.9 prints as 45.
                         printPOD = Int(rs.Item("pod"))
-                        ' Each pass stores its miss chance; NewChartData holds 21 entries, so one
-                        ' section can take at most 21 passes.
+                        ' Each pass stores its miss chance; NewChartData grows past its 21 entries
+                        ' when one section has more passes.
+                        If PODcnt > NewChartData.GetUpperBound(0) Then ReDim Preserve NewChartData(PODcnt)
                         NewChartData(PODcnt) = 1 - (Int(rs.Item("pod")) / 100)
                         PODcnt = PODcnt + 1
                         CumPOD = NewChartData(PODcnt - 1)
@@ -178,13 +179,15 @@ Public Class BugException : Inherits ApplicationException
             pdfs(pdfNum) = logfile
             frm.Main(dataIN, Application.StartupPath & "\GridSummary.pdf", logfile)
             logfile = BuildTargetPDFfolder(OPperiod) & "\POD.pdf"
-            ' Errors from merging or deleting are ignored, so the remaining files are still
-            ' processed.
+            ' A failed merge is shown and ends the report; errors from deleting are ignored, so
+            ' the remaining files are still processed.
             Try
                 BuildMultiPagePDF(pdfs, logfile)
             Catch e As Exception
+                MsgBox(logfile & Environment.NewLine & e.Message, Title:="Incident Mnagement System")
+                Return Nothing
             End Try
-            For iii As Integer = 0 To pdfs.GetUpperBound(0) - 1
+            For iii As Integer = 0 To pdfs.GetUpperBound(0)
                 Try
                     System.IO.File.Delete(pdfs(iii))
                 Catch e As Exception
