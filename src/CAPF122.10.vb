@@ -212,7 +212,7 @@ Partial Public Class CAPF122
 
         If c122Value <> F4A.Text And IsNumeric(ID.Text) Then
             If F4A.Text <> "" Then
-                If Len(F4A.Text) <> 7 Then
+                If Len(F4A.Text) <> 7 OrElse Not IsDate(Month(Incident_Date) & "/" & Mid(F4A.Text, 1, 2) & "/" & Year(Incident_Date) & " " & Mid(F4A.Text, 3, 2) & ":" & Mid(F4A.Text, 5, 2)) Then
                     MsgBox("You must enter the date in the form DDHHMMZ.", , "Incident Mnagement System")
                     F4A.Text = c122Value
                     F4A.Focus()
