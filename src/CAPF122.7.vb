@@ -11,9 +11,9 @@ Partial Public Class CAPF122
             ' The text is uppercased before the A to D check, so "b" is accepted and stored as
             ' "B".
             B904A.Text = UCase(B904A.Text)
-            ' The checks below run only while the row is incomplete: the grid is not 6 characters,
-            ' the section is blank, or the POD is not numeric.
-            If Len(B904.Text) <> 6 Or B904A.Text = "" Or Not IsNumeric(B904B.Text) Then
+            ' The checks below run only while the row is incomplete or the section is not A to D:
+            ' the grid is not 6 characters, the section is blank or invalid, or the POD is not numeric.
+            If Len(B904.Text) <> 6 Or B904A.Text = "" Or Not IsNumeric(B904B.Text) Or (B904A.Text <> "A" And B904A.Text <> "B" And B904A.Text <> "C" And B904A.Text <> "D") Then
                 ' Emptying the section clears the whole row, so the test further down finds blank
                 ' boxes and sets the column to NULL.
                 If B904A.Text = "" Then
