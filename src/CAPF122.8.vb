@@ -12,9 +12,9 @@ Partial Class CAPF122
         ' an UPDATE.
         If c122Value <> B909A.Text And IsNumeric(ID.Text) Then
             B909A.Text = UCase(B909A.Text)
-            ' The checks below run only when the row is incomplete. A row with a six-character
-            ' grid, a section and a numeric number goes straight to the save.
-            If Not Len(B909.Text) = 6 Or B909A.Text = "" Or Not IsNumeric(B909B.Text) Then
+            ' The checks below run only when the row is incomplete or the section is not A to D. A
+            ' row with a six-character grid, a valid section and a numeric number goes straight to the save.
+            If Not Len(B909.Text) = 6 Or B909A.Text = "" Or Not IsNumeric(B909B.Text) Or (B909A.Text <> "A" And B909A.Text <> "B" And B909A.Text <> "C" And B909A.Text <> "D") Then
                 ' Blanking the section blanks the whole row. Without this, the boxes would keep a
                 ' partial entry that the save stores as NULL anyway.
                 If B909A.Text = "" Then
@@ -55,14 +55,14 @@ Partial Class CAPF122
     ''' </summary>
     Private Sub B909B_LostFocus(sender As Object, e As EventArgs) Handles B909B.LostFocus
         If c122Value <> B909B.Text And IsNumeric(ID.Text) Then
-            If Not Len(B909.Text) = 6 Or B909A.Text = "" Or Not IsNumeric(B909B.Text) Then
+            If Not Len(B909.Text) = 6 Or B909A.Text = "" Or Not IsNumeric(B909B.Text) OrElse CDbl(B909B.Text) < 0 OrElse CDbl(B909B.Text) > 99 Then
                 ' Clearing the number clears the grid and section too, for the same reason as
                 ' clearing the section.
                 If B909B.Text = "" Then
                     B909.Text = ""
                     B909A.Text = ""
-                ElseIf Not IsNumeric(B909B.Text) Then
-                    ' A non-numeric entry is rejected here without saving.
+                ElseIf Not IsNumeric(B909B.Text) OrElse CDbl(B909B.Text) < 0 OrElse CDbl(B909B.Text) > 99 Then
+                    ' A non-numeric or out-of-range entry is rejected here without saving.
                     MsgBox("The Grid POD entry must be a number between 0 and 99", 48, "Entry Error")
                     Exit Sub
                 End If
