@@ -62,7 +62,7 @@ Partial Public Class CAPF122
 
         If c122Value <> E6B.Text And IsNumeric(ID.Text) Then
             If IsNumeric(E6B.Text) Then
-                Z = "UPDATE CAPF122 SET e6b=" & E6B.Text & " WHERE fid='" & ID.Text & "'"
+                Z = "UPDATE CAPF122 SET e6b=" & Str(CDbl(E6B.Text)) & " WHERE fid='" & ID.Text & "'"
 
             Else
                 Z = "UPDATE CAPF122 SET e6b=NULL WHERE fid='" & ID.Text & "'"
@@ -81,7 +81,7 @@ Partial Public Class CAPF122
 
         If c122Value <> E6C.Text And IsNumeric(ID.Text) Then
             If IsNumeric(E6C.Text) Then
-                Z = "UPDATE CAPF122 SET e6c=" & E6C.Text & " WHERE fid='" & ID.Text & "'"
+                Z = "UPDATE CAPF122 SET e6c=" & Str(CDbl(E6C.Text)) & " WHERE fid='" & ID.Text & "'"
 
             Else
                 Z = "UPDATE CAPF122 SET e6c=NULL WHERE fid='" & ID.Text & "'"
@@ -100,7 +100,7 @@ Partial Public Class CAPF122
 
         If c122Value <> F1.Text And IsNumeric(ID.Text) Then
             If IsNumeric(F1.Text) Then
-                Z = "UPDATE CAPF122 SET f1=" & F1.Text & " WHERE fid='" & ID.Text & "'"
+                Z = "UPDATE CAPF122 SET f1=" & Str(CDbl(F1.Text)) & " WHERE fid='" & ID.Text & "'"
             Else
                 Z = "UPDATE CAPF122 SET f1=NULL WHERE fid='" & ID.Text & "'"
             End If
@@ -118,7 +118,7 @@ Partial Public Class CAPF122
 
         If c122Value <> F2.Text And IsNumeric(ID.Text) Then
             If IsNumeric(F2.Text) Then
-                Z = "UPDATE CAPF122 SET f2=" & F2.Text & " WHERE fid='" & ID.Text & "'"
+                Z = "UPDATE CAPF122 SET f2=" & Str(CDbl(F2.Text)) & " WHERE fid='" & ID.Text & "'"
 
             Else
                 Z = "UPDATE CAPF122 SET f2=NULL WHERE fid='" & ID.Text & "'"

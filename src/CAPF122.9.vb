@@ -169,7 +169,7 @@ Partial Public Class CAPF122
 		If c122Value <> C1A.Text And IsNumeric(ID.Text) Then
 			Dim command As String
 			If IsNumeric(C1A.Text) Then
-				command = "UPDATE CAPF122 SET c1a=" & C1A.Text & " WHERE fid='" & ID.Text & "'"
+				command = "UPDATE CAPF122 SET c1a=" & Str(CDbl(C1A.Text)) & " WHERE fid='" & ID.Text & "'"
 			Else
 				command = "UPDATE CAPF122 SET c1a=NULL WHERE fid='" & ID.Text & "'"
 			End If
@@ -183,7 +183,7 @@ Partial Public Class CAPF122
 		If c122Value <> C1B.Text And IsNumeric(ID.Text) Then
 			Dim command As String
 			If IsNumeric(C1B.Text) Then
-				command = "UPDATE CAPF122 SET c1b=" & C1B.Text & " WHERE fid='" & ID.Text & "'"
+				command = "UPDATE CAPF122 SET c1b=" & Str(CDbl(C1B.Text)) & " WHERE fid='" & ID.Text & "'"
 			Else
 				command = "UPDATE CAPF122 SET c1b=NULL WHERE fid='" & ID.Text & "'"
 			End If
@@ -351,7 +351,7 @@ Partial Public Class CAPF122
 		If c122Value <> D5A.Text And IsNumeric(ID.Text) Then
 			Dim command As String
 			If IsNumeric(D5A.Text) Then
-				command = "UPDATE CAPF122 SET d5a=" & D5A.Text & " WHERE fid='" & ID.Text & "'"
+				command = "UPDATE CAPF122 SET d5a=" & Str(CDbl(D5A.Text)) & " WHERE fid='" & ID.Text & "'"
 			Else
 				command = "UPDATE CAPF122 SET d5a=NULL WHERE fid='" & ID.Text & "'"
 			End If
@@ -365,7 +365,7 @@ Partial Public Class CAPF122
         If c122Value <> D5B.Text And IsNumeric(ID.Text) Then
             Dim command As String
             If IsNumeric(D5B.Text) Then
-                command = "UPDATE CAPF122 SET d5b=" & D5B.Text & " WHERE fid='" & ID.Text & "'"
+                command = "UPDATE CAPF122 SET d5b=" & Str(CDbl(D5B.Text)) & " WHERE fid='" & ID.Text & "'"
             Else
                 command = "UPDATE CAPF122 SET d5b=NULL WHERE fid='" & ID.Text & "'"
             End If
@@ -379,7 +379,7 @@ Partial Public Class CAPF122
 		If c122Value <> D5C.Text And IsNumeric(ID.Text) Then
 			Dim command As String
 			If IsNumeric(D5C.Text) Then
-				command = "UPDATE CAPF122 SET d5c=" & D5C.Text & " WHERE fid='" & ID.Text & "'"
+				command = "UPDATE CAPF122 SET d5c=" & Str(CDbl(D5C.Text)) & " WHERE fid='" & ID.Text & "'"
 			Else
 				command = "UPDATE CAPF122 SET d5c=NULL WHERE fid='" & ID.Text & "'"
 			End If
@@ -393,7 +393,7 @@ Partial Public Class CAPF122
 		If c122Value <> D5D.Text And IsNumeric(ID.Text) Then
 			Dim command As String
 			If IsNumeric(D5D.Text) Then
-				command = "UPDATE CAPF122 SET d5d=" & D5D.Text & " WHERE fid='" & ID.Text & "'"
+				command = "UPDATE CAPF122 SET d5d=" & Str(CDbl(D5D.Text)) & " WHERE fid='" & ID.Text & "'"
 			Else
 				command = "UPDATE CAPF122 SET d5d=NULL WHERE fid='" & ID.Text & "'"
 			End If
