@@ -51,8 +51,9 @@ Partial Public Class IAP
             End If
 
         End If
-        ' This folder scan runs whether the box was just checked or unchecked; any file name
+        ' This folder scan runs only while the box is checked; any file name
         ' containing "ICS209_" counts as found.
+        If IncludeICS209.Checked Then
         Dim f As New IO.DirectoryInfo(BuildTargetPDFfolder(Incident_Date))
         Dim InFiles = f.GetFiles
         Dim bFound As Boolean = False
@@ -68,7 +69,8 @@ Partial Public Class IAP
             If MsgBox("The is no printed ICS 209 document in the archive for the operational period. ",
                                   MsgBoxStyle.OkCancel +
                                   MsgBoxStyle.Information,
-                                  "ICS 208") = MsgBoxResult.Ok Then IncludeICS209.Checked = False
+                                  "ICS 208") <> MsgBoxResult.Ok Then IncludeICS209.Checked = False
+        End If
         End If
         Button1.Enabled = ItemIsChecked()
     End Sub
