@@ -1049,7 +1049,7 @@ Partial Class ICS205
         Me.FunctionRow8.Size = New System.Drawing.Size(122, 18)
         Me.FunctionRow8.TabIndex = 560
         Me.FunctionRow8.Text = "FUNCTIONROW8"
-        Me.FunctionRow8.Visible = False
+        Me.FunctionRow8.Visible = True
         '
         'RemarksRow8
         '
