@@ -34,7 +34,8 @@ Public Class ICS206
         clearForm()
 
         ' medFacilityName.Text was just set to either an alias or "New ...", so this only depends
-        ' on a base being selected. The call enables the sections and loads the saved plan.
+        ' on a base being selected. The call loads the saved plan and enables the sections
+        ' unless the placeholder is selected.
         If baseName.Text <> "" And medFacilityName.Text <> "" Then
             BaseName_SelectedIndexChanged(Nothing, Nothing)
         End If
@@ -259,10 +260,10 @@ Public Class ICS206
         ' showForm runs after clearForm, so fields with no stored value stay blank instead of
         ' keeping the previous base's data.
         showForm()
-        GroupBox1.Enabled = True
-        GroupBox2.Enabled = True
-        GroupBox4.Enabled = True
-        Procedures.Enabled = True
+        GroupBox1.Enabled = (medFacilityName.Text <> "New ...")
+        GroupBox2.Enabled = (medFacilityName.Text <> "New ...")
+        GroupBox4.Enabled = (medFacilityName.Text <> "New ...")
+        Procedures.Enabled = (medFacilityName.Text <> "New ...")
     End Sub
 
     Private Sub AidName1_GotFocus(sender As Object, e As EventArgs) Handles AidName1.GotFocus, AidLoc1.GotFocus, _

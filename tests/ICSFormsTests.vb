@@ -236,6 +236,7 @@ Public Class ICSFormsTests
     Public Sub ICS206_NewMedicalFacilityIsAddedForTheBase()
         Dim mission = OpenTestMission()
         Using f = NewICS206("New ...")
+            Assert.False(f.GroupBox1.Enabled)
             Using New FormAnswerer(Sub(d)
                                        d.Controls.OfType(Of TextBox).First.Text = "Aid tent " & mission
                                        d.AcceptButton.PerformClick()
@@ -243,6 +244,7 @@ Public Class ICSFormsTests
                 CallPrivate(f, "medFacilityName_Click")
             End Using
             Assert.Equal(UCase("Aid tent " & mission), f.medFacilityName.Text)
+            Assert.True(f.GroupBox1.Enabled)
         End Using
         Assert.Equal(UCase("Aid tent " & mission), Scalar("SELECT MedName FROM ICS206Alias WHERE incident='" & mission & "' AND facility='TEST ICP'"))
     End Sub
