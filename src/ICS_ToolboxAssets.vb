@@ -37,7 +37,7 @@ Public Class ICS_ToolboxAssets
                         End If
 
                         sfields &= ", checkin"
-                        svals &= ", '" & Now & "'"
+                        svals &= ", '" & MYSQLdate(Now) & "'"
 
                         sfields &= ", available"
                         svals &= ", 1"
@@ -98,9 +98,9 @@ Public Class ICS_ToolboxAssets
                     sfields &= ", assetType"
                     svals &= ", '" & sqlText(Grid.Item(1, q).Value) & "'"
 
-                    ' ToString on an empty cell throws. Any exception ends the loop, so rows
-                    ' already written stay written, later rows are not processed, and the grid is
-                    ' still reloaded below.
+                    ' ToString on an empty cell throws. Any exception ends the loop and is shown,
+                    ' so rows already written stay written, later rows are not processed, and the
+                    ' grid is still reloaded below.
                     If Grid.Item(3, q).Value.ToString <> "" Then
                         sfields &= ", assetCallSign"
                         svals &= ", '" & sqlText(Grid.Item(3, q).Value) & "'"
@@ -146,7 +146,7 @@ Public Class ICS_ToolboxAssets
                 End If
             Next
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
         ' Reloading shows what the database now holds, not what was ticked.
