@@ -94,6 +94,7 @@ Public Class Login
         If fnChkInternetConn() = False Then
             MsgBox("The ICS Toolbox requires an internet connection to run. An intrnet connection cannot be identified at this time. Please establish an internet connection and restart the application.")
             Application.Exit()
+            Exit Sub
         Else
             internetAvailable = True
         End If
@@ -116,6 +117,7 @@ Public Class Login
                 L = myReader.ReadLine
                 Exit Do
             Loop
+            myReader.Close()
             Dim v1 As New Version(L)
             Dim v2 As Version = New Version(System.Windows.Forms.Application.ProductVersion)
             Dim comparisonResult = v1.CompareTo(v2)
