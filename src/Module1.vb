@@ -60,7 +60,7 @@ Module Module1
             myDataAdapter.Fill(dataSet, tableName)
             sqlConnection.Close()
         Catch ex As MySqlException
-            MessageBox.Show("Cannot connect to database: " & ex.Message)
+            MessageBox.Show("Database query failed: " & ex.Message)
         Finally
             sqlConnection.Dispose()
         End Try

@@ -13,7 +13,7 @@ Public Class DatabaseTests
         Using watcher As New DialogWatcher()
             Dim ds As DataSet = SQLquery("SELECT nothing FROM NoSuchTable")
             Assert.True(dataEOF(ds))
-            Assert.Contains("Cannot connect to database", watcher.Messages.Single())
+            Assert.Contains("Database query failed", watcher.Messages.Single())
         End Using
         Assert.Equal(-1, SQLexecute("INSERT INTO NoSuchTable (a) VALUES (1)"))
     End Sub
