@@ -58,7 +58,10 @@ Partial Public Class SituationUnitManager
 
     Private Sub showVehResources_CheckedChanged(sender As Object, e As EventArgs) Handles showVehResources.CheckedChanged
         displayResourceVehicle = showVehResources.Checked
-        buildSituationFiles("")
+
+        If Not googleLockout Then
+            buildSituationFiles("")
+        End If
     End Sub
     Private Sub SimulatorToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SimulatorToolStripMenuItem.Click
         My.Forms.demoSortieListManager.Show()
@@ -103,16 +106,21 @@ Partial Public Class SituationUnitManager
         msg = "Open WMIRS and navigate to the mission Air Sortie List." + vbCrLf + vbCrLf
         msg = msg + "View the entir list."
         msg2.Label1.Text = msg
+        msg2.ShowDialog()
         msg = "Use  your mouse to click in the upper right corner of the and drag it to select the entire grid." + vbCrLf + vbCrLf
         msg = msg + "Enter cntrl-C on your keyboard."
         msg2.Label1.Text = msg
+        msg2.ShowDialog()
         msg = "Open Excell on your computer."
         msg2.Label1.Text = msg
+        msg2.ShowDialog()
         msg = "Place your cursor in the upper left box." + vbCrLf + vbCrLf
         msg = msg + "Enter cntrl-V to copy the data to excel.."
         msg2.Label1.Text = msg
+        msg2.ShowDialog()
         msg = "Save the spreadsheet as a CSV file named 'Air Sortie Snapshot.csv'."
         msg2.Label1.Text = msg
+        msg2.ShowDialog()
 
         ' Starts in My Documents, where the user is told to save the CSV.
         Dim dlg As New OpenFileDialog With {
