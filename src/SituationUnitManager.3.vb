@@ -89,7 +89,7 @@ Partial Public Class SituationUnitManager
                                     minLat = tempLat
                                 End If
 
-                            Case "Grid"
+                            Case "grid"
 
                                 Dim gridNameIn = dbRow("v00") & " " & dbRow("v01")
 
@@ -103,8 +103,8 @@ Partial Public Class SituationUnitManager
                                 Dim tempLat1 As Double
                                 Dim tempLat2 As Double
 
-                                Dim tempLong As Double = lat
-                                Dim tempLat As Double = longi
+                                Dim tempLong As Double = longi
+                                Dim tempLat As Double = lat
 
                                 ' The letter in v11 moves the corners by 0.125 degrees, which is
                                 ' half of one 0.25-degree cell.
@@ -128,7 +128,7 @@ Partial Public Class SituationUnitManager
                                         tempLong1 = tempLong
                                         tempLat1 = tempLat
                                         tempLong2 = tempLong - 0.125
-                                        tempLat2 = tempLat = longi - 0.125
+                                        tempLat2 = tempLat - 0.125
                                 End Select
 
                                 If tempLong2 > minLong Then
@@ -311,10 +311,10 @@ Partial Public Class SituationUnitManager
         Dim comma2 As Integer = InStr(comma1 + Len(gridChartSelect), gridChart, ",")
         Dim longitude As Double = CDbl(Mid(gridChart, comma1 + Len(gridChartSelect), comma2 - comma1 - Len(gridChartSelect)))
         ind = comma2 + 1
-        comma2 = InStr(ind + Len(gridChartSelect), gridChart, ",")
+        comma2 = InStr(ind, gridChart, ",")
         Dim col_inc As Double = CDbl(Mid(gridChart, ind, comma2 - ind))
         ind = comma2 + 1
-        comma2 = InStr(ind + Len(gridChartSelect), gridChart, ",")
+        comma2 = InStr(ind, gridChart, ",")
         Dim latitude As Double = CDbl(Mid(gridChart, ind, comma2 - ind))
         ind = comma2 + 1
 
@@ -327,14 +327,14 @@ Partial Public Class SituationUnitManager
 
         Dim row As Integer = 1
 
-        ' Row ends as gridNumber \ cells + 1. With 8 cells, grid 10 gives row 2, and grid 8 also
-        ' gives row 2, since 1 * 8 <= 8.
-        While (row * cells) <= gridNumber
+        ' Row ends as (gridNumber - 1) \ cells + 1. With 8 cells, grid 10 gives row 2, and grid 8
+        ' gives row 1, since 1 * 8 is not below 8.
+        While (row * cells) < gridNumber
             row = row + 1
         End While
 
         ' With 8 cells, grid 10 gives col 2.
-        Dim col As Integer = gridNumber Mod cells
+        Dim col As Integer = ((gridNumber - 1) Mod cells) + 1
 
         Dim LL As Lat_Long
         ' Half of the 0.25-degree step is added back to reach the cell centre. Latitude 40, row 2
