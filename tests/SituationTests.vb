@@ -181,6 +181,10 @@ Public Class SituationTests
         CallPrivate(console, "fillGrid")
         Assert.Contains(console.grid.Rows.Cast(Of DataGridViewRow), Function(g) CStr(g.Cells(0).Value) = "Vehicle" AndAlso CStr(g.Cells(1).Value) = "NV 123 -  Not Tasked")
         Assert.False(dataEOF(SQLquery("SELECT id FROM Assets WHERE assetID='NV 123' AND assetCallSign='GT 1' AND latitude=39.5")))
+        console.vehLIcense.Text = "NV 124" : console.VehCallSign.Text = "GT 2"
+        console.VehLatDeg.Text = "" : console.VehLatMin.Text = "" : console.VehLongDeg.Text = "" : console.VehLongMin.Text = ""
+        CallPrivate(console, "Button3_Click")
+        Assert.False(dataEOF(SQLquery("SELECT id FROM Assets WHERE assetID='NV 124' AND assetCallSign='GT 2'")))
         console.Close()
     End Sub
 
