@@ -50,7 +50,7 @@ Partial Module SystemCommon1
             If IsDate(opPeriod) Then
                 ' Keeps sorties with etd in the window from opPeriod up to, but not including,
                 ' opPeriod plus opPeriodHours.
-                incidentQuery = " AND CAPF104.etd>='" & MySqlHelper.EscapeString(opPeriod) & "' AND  CAPF104.etd<'" & DateAdd(DateInterval.Hour, opPeriodHours, CDate(opPeriod)) & "'"
+                incidentQuery = " AND CAPF104.etd>='" & MySqlHelper.EscapeString(opPeriod) & "' AND  CAPF104.etd<'" & DateAdd(DateInterval.Hour, opPeriodHours, CDate(opPeriod)).ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "'"
                 periodTitle = " - Op Period " & opPeriod
 
             Else
@@ -244,9 +244,9 @@ Partial Module SystemCommon1
             PrintCAPF107 = OutputFileName
 
         Catch ex As Exception
-            ' Errors are shown, not raised, and the path is still returned, so callers cannot tell
-            ' failure from the return value.
+            ' Errors are shown, not raised, and an empty string is returned in place of the path.
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Print Error")
+            OutputFileName = ""
         End Try
 
         PrintCAPF107 = OutputFileName
@@ -272,11 +272,11 @@ Partial Module SystemCommon1
                 minutes = "0" & minutes
             End If
 
-            ' Matches only when decimals is 0, since other settings give "60.0" and so on; 45.999
-            ' with decimals 0 gives "46 00'".
-            If minutes = "60" Then
+            ' Minutes that round up to sixty carry into the degrees; 45.999 with decimals 0 gives
+            ' "46 00'".
+            If CDbl(minutes) >= 60 Then
                 degs += 1
-                minutes = "00"
+                minutes = "0" & FormatNumber(0, decimals)
             End If
             toDegrees = CStr(degs) & " " & minutes & "'"
         Catch ex As Exception
