@@ -148,10 +148,10 @@ Partial Module SystemCommon1
                         workTable.Add("Service Branch Dir", dr.Item("leader"))
 
                     Case "sb2com"
-                        workTable.Add("Comms Unit Ldr", dr.Item("leader"))
+                        workTable("Comms Unit Ldr") = dr.Item("leader")
 
                     Case "cul"
-                        workTable.Add("Comms Unit Ldr", dr.Item("leader"))
+                        workTable("Comms Unit Ldr") = dr.Item("leader")
 
                     Case "sb2mu"
                         workTable.Add("Medical Unit Ldr", dr.Item("leader"))
@@ -372,7 +372,7 @@ Partial Module SystemCommon1
 
                 End If
                 'calculate number of form pages
-                lastGridRow = lastGridRow - 7
+                lastGridRow = lastGridRow - 6
                 i214Pages = 1
                 Do Until lastGridRow <= 0
                     i214Pages += 1
@@ -405,13 +405,13 @@ Partial Module SystemCommon1
                 printPage = printPage + 1
                 workTable.Clear()
                 For i = 2 To i214Pages
-                    ' A continuation page starts at row 7 for page 2, row 16 for page 3, and so
+                    ' A continuation page starts at row 6 for page 2, row 15 for page 3, and so
                     ' on, nine rows apart.
-                    lastGridRow = 7 + ((printPage - 2) * 9)
+                    lastGridRow = 6 + ((printPage - 2) * 9)
                     sectionOfPage = 1
                     ' The loop stops at the page's nine-row limit or at the last filled grid row,
                     ' whichever comes first.
-                    Do Until lastGridRow >= postEntry.Rows.Count - 1 Or lastGridRow >= 7 + ((printPage - 1) * 9)
+                    Do Until lastGridRow >= postEntry.Rows.Count - 1 Or lastGridRow >= 6 + ((printPage - 1) * 9)
                         workTable.Add("DateTimeRow" & sectionOfPage, postEntry.Item(0, lastGridRow).Value)
                         workTable.Add("Notable ActivitiesRow" & sectionOfPage, postEntry.Item(1, lastGridRow).Value)
                         sectionOfPage += 1
