@@ -211,8 +211,9 @@ Partial Module SystemCommon1
         Dim result As String = "", myPosn1 As Integer, myPosn2 As Integer
         myPosn1 = InStr(rawtext, "(")
         myPosn2 = InStr(rawtext, ")")
+        If myPosn1 = 0 Then myPosn1 = 1
         If myPosn2 > 0 Then
-            result = Trim(Mid(rawtext, myPosn1, myPosn2))
+            result = Trim(Mid(rawtext, myPosn1, myPosn2 - myPosn1 + 1))
             result = result.Replace("(", "")
             result = result.Replace(")", "")
         End If
