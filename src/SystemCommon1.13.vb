@@ -390,6 +390,7 @@ Partial Module SystemCommon1
                                 gtlDuty = "Psngr"
                             End If
                             If gtlDuty <> "" Then
+                                If DBarchDate > CDate("3/13/2014") Then gtlDuty = StringLimit(gtlDuty, 10) Else gtlDuty = StringLimit(gtlDuty, 5)
                                 sqlString = "SELECT recordNumber FROM Personnel WHERE duty='" & gtlDuty _
                                 & "' AND mission='" & fixTic(mission) & "' AND incidentDate='" & MYSQLdate(currentDate) & "' AND capid=" & gtlCID
                                 receivedDS2 = SQLquery(sqlString)
