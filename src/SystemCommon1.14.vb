@@ -157,7 +157,7 @@ Partial Module SystemCommon1
         Do Until min Mod 15 = 0
             min = min - 1
         Loop
-        If rawMin Mod 15 > 2 Then min = min + 15
+        If rawMin Mod 15 > 7 Then min = min + 15
         HM.minutes = min
         If Len(HM.minutes) < 2 Then HM.minutes = "0" & HM.minutes
         If HM.minutes = "60" Then
@@ -260,7 +260,7 @@ Partial Module SystemCommon1
         ' return True if the mission is "open" and thus reqirig a notation on the 9-line
         Dim CAPF122dat As DataSet, reqDat As DataSet, reqRow As DataRow
 
-        isMissionOpen = True
+        isMissionOpen = False
         CAPF122dat = SQLquery("SELECT f4a FROM CAPF122 WHERE mission='" & fixTic(msnNumber) & "' AND f4a IS NOT NULL")
         If Not dataEOF(CAPF122dat) Then
             isMissionOpen = False
@@ -288,7 +288,7 @@ Partial Module SystemCommon1
         events = SQLquery("SELECT incident FROM Events WHERE eventName='" & fixTic(incident_Numbers(0)) & "'")
         If Not dataEOF(events) Then
             For Each eventRow In events.Tables(0).Rows
-                Dim okDone As Boolean = True
+                Dim okDone As Boolean = False
                 neaCounter = SQLquery("SELECT f4a FROM CAPF122 WHERE mission='" & fixTic(eventRow.Item("incident")) & "' AND f4a IS NOT NULL")
                 If Not dataEOF(neaCounter) Then
                     okDone = False
