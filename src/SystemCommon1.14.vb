@@ -354,7 +354,7 @@ Partial Module SystemCommon1
 
         XMLgetValue = ""
         ' find the wing record
-        pos1 = InStr(LCase(XMLstring), "<wing>" & LCase(wing))
+        pos1 = InStr(LCase(XMLstring), "<wing>" & LCase(Trim(wing)) & "</wing>")
         If pos1 > 0 Then
             hold = Mid(XMLstring, pos1 + 1, Len(XMLstring) - pos1)
             pos1 = InStr(LCase(hold), "<" & LCase(Trim(id)) & ">")

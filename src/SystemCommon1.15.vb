@@ -10,7 +10,7 @@ Partial Module SystemCommon1
         If XMLstring = "" Then
             XMLstring = "<extra><wingvalues><wing>" & UCase(Trim(wing)) & "</wing><launch></launch><ELT></ELT><AC></AC><sortie></sortie><area></area><enroute></enroute><total></total><pers></pers></wingvalues></extra>"
         End If
-        i = InStr(LCase(XMLstring), "<wing>" & LCase(wing))
+        i = InStr(LCase(XMLstring), "<wing>" & LCase(Trim(wing)) & "</wing>")
         If i = 0 Then
             i = InStr(XMLstring, "<wingvalues>")
             XMLstring = Mid(XMLstring, 1, i - 1) & "<wingvalues><wing>" & UCase(Trim(wing)) & "</wing><launch></launch><ELT></ELT><AC></AC><sortie></sortie><area></area><enroute></enroute><total></total><pers></pers></wingvalues>" & Mid(XMLstring, i, Len(XMLstring) - i + 1)
@@ -95,11 +95,15 @@ Partial Module SystemCommon1
                     keys = keys & ", model"
                     values = values & ", '" & fixTic(DR.Item("model")) & "'"
 
-                    keys = keys & ", owner"
-                    values = values & ", " & DR.Item("owner")
+                    If Not checkNull(DR.Item("owner")) Then
+                        keys = keys & ", owner"
+                        values = values & ", " & DR.Item("owner")
+                    End If
 
-                    keys = keys & ", seats"
-                    values = values & ", " & DR.Item("seats")
+                    If Not checkNull(DR.Item("seats")) Then
+                        keys = keys & ", seats"
+                        values = values & ", " & DR.Item("seats")
+                    End If
 
                     keys = keys & ", capComm"
                     If DR.Item("capComm") <> 0 Then
@@ -108,7 +112,7 @@ Partial Module SystemCommon1
                         values = values & ", FALSE"
                     End If
 
-                    If Not checkNull(DR.Item("radioCall")) Then
+                    If Not checkNull(DR.Item("radioCall")) AndAlso getTextNumber(DR.Item("radioCall")) <> "" Then
                         keys = keys & ", radioCall"
                         values = values & ", " & getTextNumber(DR.Item("radioCall"))
                     End If
@@ -231,14 +235,18 @@ Partial Module SystemCommon1
                         keys = keys & ", agncy"
                         values = values & ", '" & tickText(tR2.Item("agncy")) & "'"
 
-                        keys = keys & ", capid"
-                        values = values & ", " & tR2.Item("capid")
+                        If Not checkNull(tR2.Item("capid")) Then
+                            keys = keys & ", capid"
+                            values = values & ", " & tR2.Item("capid")
+                        End If
 
                         keys = keys & ", name"
                         values = values & ", '" & fixTic(tR2.Item("Name")) & "'"
 
-                        keys = keys & ", persnl"
-                        values = values & ", " & tR2.Item("persnl")
+                        If Not checkNull(tR2.Item("persnl")) Then
+                            keys = keys & ", persnl"
+                            values = values & ", " & tR2.Item("persnl")
+                        End If
 
                         keys = keys & ", homebase"
                         values = values & ", '" & fixTic(tR2.Item("HomeBase")) & "'"
@@ -264,8 +272,10 @@ Partial Module SystemCommon1
                         keys = keys & ", wmirsWing"
                         values = values & ", '" & tickText(tR2.Item("wmirsWing")) & "'"
 
-                        keys = keys & ", age"
-                        values = values & ", " & tR2.Item("age")
+                        If Not checkNull(tR2.Item("age")) Then
+                            keys = keys & ", age"
+                            values = values & ", " & tR2.Item("age")
+                        End If
 
                         keys = keys & ", checkin"
                         values = values & ", '" & Format(DateAdd(DateInterval.Minute, -30, startTime), "HH:mm MM/dd/yyyy") & "'"
