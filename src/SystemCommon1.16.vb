@@ -50,7 +50,7 @@ Partial Module SystemCommon1
                     content = content & "<?xml version=" & Chr(34) & "1.0" & Chr(34) & " encoding=" & Chr(34) & "UTF-8" & Chr(34) & "?>" & vbLf
                     content = content & "<kml xmlns=" & Chr(34) & "http://earth.google.com/kml/2.2" & Chr(34) & ">" & vbLf
                     content = content & "<Document>" & vbLf
-                    content = content & "<name>" & shortName & "</name>" & vbLf
+                    content = content & "<name>" & FixXML(shortName) & "</name>" & vbLf
                     content = content & "<open>1</open>" & vbLf
 
                     content = content & "<Style id=" & Chr(34) & "GridOutline" & Chr(34) & ">" & vbLf
@@ -77,7 +77,7 @@ Partial Module SystemCommon1
                     content = content & "    </IconStyle>" & vbLf
                     content = content & "</Style>" & vbLf
                     content = content & "<Placemark>" & vbLf
-                    content = content & "   <name>" & shortName & "</name>" & vbLf
+                    content = content & "   <name>" & FixXML(shortName) & "</name>" & vbLf
                     content = content & "   <LineString>" & vbLf
                     content = content & "      <extrude>0</extrude>" & vbLf
                     content = content & "      <tessellate>0</tessellate>" & vbLf
@@ -157,7 +157,7 @@ Partial Module SystemCommon1
                     content = content + "   </LineString>" & vbLf
                     content = content + "</Placemark>" & vbLf
                     content = content + "<Placemark>" & vbLf
-                    content = content + " <name>" + shortName + " Entry</name>" & vbLf
+                    content = content + " <name>" + FixXML(shortName) + " Entry</name>" & vbLf
                     content = content + "   <styleUrl>#noIcon</styleUrl>" & vbLf
                     content = content + "   <Point>" & vbLf
                     content = content + "      <coordinates>" + startCoord + "</coordinates>" & vbLf
@@ -211,6 +211,7 @@ Partial Module SystemCommon1
         Dim streamReaderObj As StreamReader
 
         streamWriterObj1 = New StreamWriter(path215RTF)
+        Try
 
         SQLquery("SELECT * FROM ICS211 WHERE wing='" + MySqlHelper.EscapeString(Trim(WingID)) + "' AND incident='" + MySqlHelper.EscapeString(If(incident_Numbers(0), "")) + "' and incidentdate='" + MYSQLdate(Incident_Date) + "' ORDER BY stagingArea, name")
 
@@ -314,7 +315,9 @@ Partial Module SystemCommon1
             streamReaderObj = Nothing
         Next
         streamWriterObj1.WriteLine(outString)
-        streamWriterObj1.Close()
+        Finally
+            streamWriterObj1.Close()
+        End Try
         streamWriterObj1 = Nothing
 
         printICS215 = path215RTF
