@@ -94,8 +94,8 @@ Partial Module SystemCommon1
         Dim rVal As String = rawText
 
         foundStart = InStr(rawText, "[")
-        foundEnd = InStr(rawText, "]")
-        If foundStart Then
+        foundEnd = InStr(foundStart + 1, rawText, "]")
+        If foundStart > 0 AndAlso foundEnd > 0 Then
             rVal = Mid(rawText, foundStart + 1, foundEnd - foundStart - 1)
         End If
         Return rVal
@@ -115,7 +115,7 @@ Partial Module SystemCommon1
         Dim skipColumn As String = "SSN"
 
         If startTime = CDate("1/1/1900") Then
-            queryString = "delete FROM natMember"
+            queryString = "delete FROM member"
             If Distribution Then
                 SQLexecute((queryString))
             Else
@@ -133,7 +133,7 @@ Partial Module SystemCommon1
             updateMax = rs.Tables(0).Rows.Count
             For Each dr In rs.Tables(0).Rows
                 If startTime > ("1/2/1900") Then
-                    queryString = "delete FROM natMember WHERE capid=" & dr("capid")
+                    queryString = "delete FROM member WHERE capid=" & dr("capid")
                     If Distribution Then
                         SQLexecute(queryString)
                     Else
