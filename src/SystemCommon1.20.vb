@@ -102,7 +102,7 @@ Partial Module SystemCommon1
                 Dim fullname As String
                 fullname = nameLast & ", " & nameFirst
                 If nameMiddle <> "" Then fullname = fullname & " " & Mid(nameMiddle, 1, 1)
-                If nameSuffix <> "" Then fullname = fullname & " " & Mid(nameMiddle, 1, 1)
+                If nameSuffix <> "" Then fullname = fullname & " " & nameSuffix
                 mbrCAPIDs.Add(fullname, capid)
             Catch ex As Exception
             End Try
@@ -115,25 +115,25 @@ Partial Module SystemCommon1
         If dataEOF(dsICS211) AndAlso capid <> "999999" Then   ' make new 211 entry
 
             valuelist = "incident"
-            fieldlist = "'" & fixTic(incident_Number) & "'"
+            fieldlist = "'" & fixTic(sortieMissionNumber) & "'"
             valuelist += ", incidentDate"
             fieldlist += ", '" & MYSQLdate(sdate) & "'"
             valuelist += ", wing"
             fieldlist += ", '" & Trim(WingID) & "'"
             valuelist += ", homeBase"
             If Not HomeBase = "" Then
-                fieldlist += ", 'CAP BASE'"
+                fieldlist += ", '" & fixTic(HomeBase) & "'"
             Else
                 fieldlist += ", 'UNKNOWN'"
             End If
             valuelist += ", checkin"
-            If IsDate(checkInTime) Then
+            If checkInTime <> #12:00:00 AM# Then
                 fieldlist += ", '" & Format(checkInTime, "HH:mm MM/dd/yyyy") & "'"
             Else
                 fieldlist += ", '" & sdate & "'"
             End If
             valuelist += ", checkout"
-            If IsDate(checkInTime) Then
+            If checkInTime <> #12:00:00 AM# Then
                 If IsDate(checkOutTime) Then
                     If checkOutTime <> CDate("12:00:00 AM") Then
                         fieldlist += ", '" & Format(checkOutTime, "HH:mm MM/dd/yyyy") & "'"
@@ -180,7 +180,7 @@ Partial Module SystemCommon1
                 Dim fullname As String
                 fullname = nameLast & ", " & nameFirst
                 If nameMiddle <> "" Then fullname = fullname & " " & Mid(nameMiddle, 1, 1)
-                If nameSuffix <> "" Then fullname = fullname & " " & Mid(nameMiddle, 1, 1)
+                If nameSuffix <> "" Then fullname = fullname & " " & nameSuffix
                 mbrCAPIDs.Add(fullname, capid)
             Catch ex As Exception
             End Try
@@ -212,8 +212,9 @@ Partial Module SystemCommon1
         Dim hr As Integer
         Dim mn As Double
         Dim minutes As String
-        hr = Int(decimalTime)
-        mn = (decimalTime - hr) * 60
+        mn = Round(decimalTime * 60)
+        hr = Int(mn / 60)
+        mn = mn - hr * 60
         Decimal2HRS = hr
         ' PATCH FIX 4110  (Need to fill with 0's)
         If Len(Decimal2HRS) < 2 Then Decimal2HRS = "0" & Decimal2HRS
@@ -383,6 +384,7 @@ Partial Module SystemCommon1
         Dim pointer, startpoint As Integer
         getHTMLvalue = ""
         pointer = InStr(formText, "name=" & fieldName)
+        If pointer = 0 Then Exit Function
         startpoint = pointer
         Do While Mid(formText, pointer, 1) <> "<"
             pointer = pointer - 1
@@ -391,7 +393,7 @@ Partial Module SystemCommon1
         If pointer < startpoint Then
             If Asc(Mid(formText, pointer + 6, 1)) = 34 Then
                 startpoint = InStr(pointer, formText, Chr(34) & " ")
-                getHTMLvalue = Mid(formText, pointer + 7, startpoint - pointer - 6)
+                getHTMLvalue = Mid(formText, pointer + 7, startpoint - pointer - 7)
             Else
                 startpoint = InStr(pointer, formText, " ")
                 getHTMLvalue = Mid(formText, pointer + 6, startpoint - pointer - 6)
@@ -402,6 +404,7 @@ Partial Module SystemCommon1
         Dim pointer, startpoint, endpoint As Integer
         getHTMLselector = ""
         pointer = InStr(formText, "name=" & fieldName)
+        If pointer = 0 Then Exit Function
         endpoint = InStr(pointer, LCase(formText), "</select>")
         startpoint = InStr(pointer, formText, "selected value=")
         '-- CHANGES for BUILD4090
@@ -451,12 +454,12 @@ Partial Module SystemCommon1
             x = InStr(x, formText, "value=")
             If Asc(Mid(formText, x + 6, 1)) = 34 Then
                 startPoint = InStr(x, formText, Chr(34) & " ")
-                value = Mid(formText, x + 7, startPoint - x - 6)
+                value = Mid(formText, x + 7, startPoint - x - 7)
             Else
                 startPoint = InStr(x, formText, " ")
                 value = Mid(formText, x + 6, startPoint - x - 6)
             End If
-            If InStr(Mid(formText, startPoint, endPoint - startPoint), " CHECKED ") > 0 Then
+            If InStr(Mid(formText, Min(startPoint, endPoint), Abs(endPoint - startPoint)), " CHECKED ") > 0 Then
                 getHTMLcheckbox = getHTMLcheckbox & value & " "
             End If
             x = InStr(endPoint + 5, formText, "name=" & fieldName)
