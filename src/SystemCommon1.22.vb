@@ -453,10 +453,11 @@ Partial Module SystemCommon1
             End If
         Catch ex As Exception
             IncidentFolder = 1
+            sPath = ""
+            MsgBox("Unable to create the ICS 302 form: " & ex.Message, MsgBoxStyle.Exclamation)
         End Try
-        ' Returns "" when no lead matches fid or when a failure occurs before the path is built.
-        ' After that point the path is returned even if writing failed, so the return value alone
-        ' does not prove the file exists.
+        ' Returns "" when no lead matches fid or when any failure occurs while building or
+        ' writing the form; a failure is also reported in a message box.
         Return sPath
     End Function
 #End Region
