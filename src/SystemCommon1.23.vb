@@ -414,7 +414,7 @@ Partial Module SystemCommon1
 
         ' greySide stays False when no CAPF109 row was found, so no update runs then.
         If greySide Then
-            SQLexecute("UPDATE CAPF109 SET wmirsSortie=" & extractNumber(Stmp) & " WHERE ID='" & EscapeSql(sortieLocator) & "'")
+            SQLexecute("UPDATE CAPF109 SET wmirsSortie=" & extractNumber(Stmp) & " WHERE fid='" & EscapeSql(sortieLocator) & "'")
         End If
 
 
