@@ -69,7 +69,7 @@ Partial Module SystemCommon1
                 ' updated.
                 Return ""
             End If
-        Else
+        ElseIf dr IsNot Nothing Then
             ' The number is padded to four digits and prefixed with A, so 12 becomes "A0012".
             wmirsSortie = dr("wmirssortie")
             Do While Len(wmirsSortie) < 4
@@ -135,7 +135,7 @@ Partial Module SystemCommon1
         If WMIRSjunk And MsgVerifyWMIRS = False Then MsgVerifyWMIRS = False
 
         ' sortie is an Integer, so it is placed in the query without quotes.
-        dre = SQLquery("SELECT  msnwing, wmirsWing, status, capid_1, wingPay, wmirsSortie, id, incident, incidentDate, sortie, vehicle_number, name_1, etd, shortDesc, destination FROM CAPF109 " _
+        dre = SQLquery("SELECT  fid, msnwing, wmirsWing, status, capid_1, wingPay, wmirsSortie, id, incident, incidentDate, sortie, vehicle_number, name_1, etd, shortDesc, destination FROM CAPF109 " _
                        & "WHERE incident='" & MySqlHelper.EscapeString(stripIncident(mission)) & "' AND incidentDate='" & MYSQLdate(msnDate) & "' AND sortie=" & sortie)
 
         If Not dataEOF(dre) Then
@@ -219,7 +219,7 @@ Partial Module SystemCommon1
                         dro = SQLquery(cmd)
                         If Not dataEOF(dro) Then
                             Dim missionsymbol As Object
-                            Dim passedWMIRSsortie As String
+                            Dim passedWMIRSsortie As String = wmirsSortie
                             missionsymbol = dro.Tables(0).Rows.Item(0)
                             If wmirsSortie <> "" Then
                                 LogWMIRS("Returned " & passedWMIRSsortie)
@@ -287,7 +287,6 @@ Partial Module SystemCommon1
             WordTemplate = AllTasking & "\" & Microsoft.VisualBasic.Format(Incident_Date, "yyMMdd") & "DOS CAPF99 " & incident_Numbers.Item(0) & ".xml"
 
             Dim nasite As New StreamReader(xml)
-            S1 = New StreamWriter(WordTemplate)
             tmp = nasite.ReadToEnd()
             nasite.Close()
 
@@ -425,6 +424,7 @@ Partial Module SystemCommon1
 
             bigbody = bigbody.Replace("*#003", myMission)
 
+            S1 = New StreamWriter(WordTemplate)
             S1.WriteLine(bigbody)
 
             S1.Close()
