@@ -16,7 +16,7 @@ Partial Module SystemCommon1
                 Dim selectstr As String
                 Dim insertstr As String
                 'drop member
-                SQLexecute("delete from natMember WHERE capid=" & rw("capid"))
+                SQLexecute("delete from member WHERE capid=" & rw("capid"))
                 'add member
                 selectstr = ""
                 insertStr = ""
@@ -228,7 +228,7 @@ Partial Module SystemCommon1
             pPos = InStr(rawName, " ")
             If InStr(pPos + 1, rawName, " ") > 0 Then
                 Dim spacePos As Integer = InStr(pPos + 1, rawName, " ")
-                Dim fn As String = Mid(rawName, spacePos + 2, Len(rawName) - spacePos)
+                Dim fn As String = Mid(rawName, spacePos + 1, Len(rawName) - spacePos)
                 Dim ln As String = Mid(rawName, 1, spacePos - 1)
                 OrderName = fn & ", " & ln
             Else
@@ -237,7 +237,7 @@ Partial Module SystemCommon1
         End If
     End Function
     Function CreateID(ByVal rawName As String) As String
-        Dim newID As String = Asc(Mid(rawName, 1, 1)).ToString & Asc(Mid(rawName, 2, 1)).ToString & Asc(Mid(rawName, 3, 1)).ToString
+        Dim newID As String = Asc(Mid(rawName & "   ", 1, 1)).ToString & Asc(Mid(rawName & "   ", 2, 1)).ToString & Asc(Mid(rawName & "   ", 3, 1)).ToString
         Do While Mid(newID, 1, 1) = "0"
             newID = Mid(newID, 2, Len(newID) - 1)
         Loop
@@ -257,7 +257,7 @@ Partial Module SystemCommon1
         Else
             psngrID = CreateID(psngrName)
         End If
-        sql = "SELECT capid from natMember WHERE capid=" & psngrID
+        sql = "SELECT capid from member WHERE capid=" & psngrID
         reader = SQLquery(sql)
         Dim nameLast As String
         Dim nameFirst As String
@@ -298,8 +298,7 @@ Partial Module SystemCommon1
             sql = "INSERT INTO member (" & fldList & ") VALUES (" & dataList & ")"
             SQLexecute(sql)
         End If
-        reader = SQLquery(sql)
-        If dataEOF(reader) Then
+        If situationQuery("SELECT capid FROM ICS211 WHERE capid=@p0 AND incident=@p1", psngrID, stripIncident(incident_Number)).Rows.Count = 0 Then
             Dim fldList As String = "incident"
             Dim dataList As String = "'" & stripIncident(incident_Number) & "'"
             fldList &= ", incidentDate"
