@@ -99,10 +99,10 @@ Partial Module SystemCommon1
 
         Dim ff As New FillinForm
 
-        Dim opMDY As Date = CDate(OpsPeriod)
+        Dim opMDY As Date = If(OpsPeriod <> "", CDate(OpsPeriod), CDate(Incident_Date))
         Dim toMDY As Date = DateAdd(DateInterval.Hour, opPeriodHours, opMDY)
 
-        ds = SQLquery("SELECT * FROM ICS202 WHERE facility='" & fixTic(facility) & "' AND incident='" & fixTic(myMissionName) & "' AND incidentDate>='" & MYSQLdate(OpsPeriod) & "'")
+        ds = SQLquery("SELECT * FROM ICS202 WHERE facility='" & fixTic(facility) & "' AND incident='" & fixTic(myMissionName) & "' AND incidentDate>='" & MYSQLdate(opMDY) & "'")
         If Not dataEOF(ds) Then
             idx = Int(ds.Tables(0).Rows.Count / 12)
             If (ds.Tables(0).Rows.Count Mod 12) > 0 Then idx += 1
