@@ -31,7 +31,7 @@ Partial Module SystemCommon1
                 End While
                 If Len(rawTime) > 4 Then rawTime = Microsoft.VisualBasic.Right(rawTime, 4)
                 rawTime = Mid(rawTime, 1, 2) & ":" & Mid(rawTime, 3)
-                tempTime = Format(CDate(rawTime), "HH:mm")
+                If IsDate(rawTime) Then tempTime = Format(CDate(rawTime), "HH:mm")
             ElseIf InStr(LCase(rawTime), "p") > 0 Or InStr(LCase(rawTime), "a") > 0 Then
                 Dim TempStr As String = extractNumbers(rawTime)
                 While Len(TempStr) < 4
@@ -153,7 +153,7 @@ Partial Module SystemCommon1
             cs.FlushFinalBlock()
             Return Convert.ToBase64String(ms.ToArray())
         Catch ex As Exception
-            Return ex.Message
+            Return ""
         End Try
     End Function
 
@@ -173,7 +173,7 @@ Partial Module SystemCommon1
             Dim encoding As System.Text.Encoding = System.Text.Encoding.UTF8
             Return encoding.GetString(ms.ToArray())
         Catch ex As Exception
-            Return ex.Message
+            Return ""
         End Try
     End Function
     Public Function FixXML(ByVal rawXML As String) As String
@@ -277,6 +277,7 @@ Partial Module SystemCommon1
                         End If
                         tCount += 1
                         PODstr = Int(myRow("pod"))
+                        If idCount > PODtemp.GetUpperBound(0) Then ReDim Preserve PODtemp(idCount)
                         PODtemp(idCount) = 1 - (Int(myRow("pod")) / 100.0)
                         idCount += 1
                         POD0 = PODtemp(idCount - 1)
@@ -335,11 +336,13 @@ Partial Module SystemCommon1
             Try
                 BuildMultiPagePDF(pdfList, StrKey)
             Catch ex As Exception
+                MsgBox(StrKey & Environment.NewLine & ex.Message, Title:="Incident Mnagement System")
+                Return Nothing
 
             End Try
 
 
-            For idCount = 0 To pdfList.GetUpperBound(0) - 1
+            For idCount = 0 To pdfList.GetUpperBound(0)
                 Try
                     File.Delete(pdfList(idCount))
                 Catch ex As Exception
@@ -349,8 +352,7 @@ Partial Module SystemCommon1
             Next
             If showPDF = True Then
                 Dim proc As Process = Process.Start(StrKey)
-                proc.WaitForExit()
-                proc.Dispose()
+                If proc IsNot Nothing Then proc.Dispose()
             End If
 
 
