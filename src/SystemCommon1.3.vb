@@ -614,8 +614,9 @@ Partial Module SystemCommon1
             objective = "Not Specified"
         End If
 
-        ' Item numbers restart at 1 for vehicles.
+        ' Item numbers restart at 1 for vehicles, and the sortie type label starts again at Other.
         rows = 1
+        sortieType = "Other"
 
         recordSet = SQLquery("SELECT * FROM CAPF109 WHERE incident='" & fixTic(incident) & "' ORDER BY incidentDate, sortie")
 
@@ -623,10 +624,10 @@ Partial Module SystemCommon1
             For Each row In recordSet.Tables(0).Rows
 
                 ' Vehicle sorties use their own type names (area search, investigation,
-                ' communications, transport). There is no Case Else here and no a3, a7 or a99, so
-                ' under those or any other symbol sortieType keeps its last value, which may come
-                ' from the aircraft section. Under "n/a" the stored type is printed, while
-                ' aircraft rows print "Training".
+                ' communications, transport). There is no Case Else here, so under any symbol
+                ' not listed sortieType keeps the value of the previous vehicle row, or "Other"
+                ' on the first row. Under a3, a7, a99 and "n/a" the stored type is printed, while
+                ' aircraft rows under "n/a" print "Training".
                 Select Case LCase(sessionMissionSymbol)
 
                     Case "a1"
@@ -734,6 +735,13 @@ Partial Module SystemCommon1
                             Case Else
                                 sortieType = row("sortieType")
                         End Select
+
+                    Case "a3", "a7", "a99"
+
+                        If checkNull(row("sortieType")) Then
+                            Exit Select
+                        End If
+                        sortieType = row("sortieType")
 
                     Case "n/a"
 
