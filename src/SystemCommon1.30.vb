@@ -27,7 +27,7 @@ Partial Module SystemCommon1
 
             ' Any taskType other than exactly "Aircrew" is treated as a ground sortie, and that
             ' includes an empty value.
-            If rec("taskType") = "Aircrew" Then outputFields.Add("AirSortie", "On") Else outputFields.Add("GroundSortie", "On")
+            If rec("taskType").ToString = "Aircrew" Then outputFields.Add("AirSortie", "On") Else outputFields.Add("GroundSortie", "On")
 
             If rec("safety").ToString() <> "" Then
                 outputFields.Add("ApprovedbySafety", "On")
@@ -59,7 +59,7 @@ Partial Module SystemCommon1
             proceduresRS = SQLquery("SELECT * FROM ICSprocedures WHERE startTime>='" & Incident_Date & "' AND endTime<'" & DateAdd(DateInterval.Hour, opPeriodHours, Incident_Date) & "' AND wing='" & fixTic(Trim(WingID)) & "' AND incident='" & fixTic(incident_Number) & "' ORDER BY endTime DESC")
             If dataEOF(proceduresRS) = False Then
                 For Each proceduresRow In proceduresRS.Tables(0).Rows
-                    If rec("taskType") = "Aircrew" Then
+                    If rec("taskType").ToString = "Aircrew" Then
                         If proceduresRow("AirCom").ToString <> "" Then
                             myComms = proceduresRow("AirCom")
                         End If
@@ -287,9 +287,9 @@ Partial Module SystemCommon1
 
         'Now print the pdf file to screen or printer
         Try
-            ' The source file is removed before the PDF is opened. Failures from either step are
-            ' shown in a message box, not raised.
-            File.Delete(FileName)
+            ' The source file is removed before the PDF is opened, unless it is the PDF itself.
+            ' Failures from either step are shown in a message box, not raised.
+            If pdfFileName <> FileName Then File.Delete(FileName)
             If showReport Then Process.Start(pdfFileName)
         Catch EX As Exception
             MsgBox(EX.Message)
