@@ -23,10 +23,10 @@ Partial Module SystemCommon1
             Dim iRow As DataRow = dSet.Tables(0).Rows(0)
 
             fields.Add("Incident Name", incident_Number)
-            fields.Add("DateFrom", Format(Incident_Date, "MM/dd/yyyy"))
-            fields.Add("DateTo", Format(Incident_Date, "HH:mm"))
-            Dim periodEnd As Date = DateAdd(DateInterval.Hour, opPeriodHours, Incident_Date)
-            fields.Add("TimeFrom", Format(periodEnd, "MM/dd/yyyy"))
+            Dim periodEnd As Date = DateAdd(DateInterval.Hour, opPeriodHours, myPeriod)
+            fields.Add("DateFrom", Format(myPeriod, "MM/dd/yyyy"))
+            fields.Add("DateTo", Format(periodEnd, "MM/dd/yyyy"))
+            fields.Add("TimeFrom", Format(myPeriod, "HH:mm"))
             fields.Add("TimeTo", Format(periodEnd, "HH:mm"))
 
             fields.Add("PreparedBy", iRow("preparedBy").ToString)
@@ -169,13 +169,16 @@ Partial Module SystemCommon1
 
         Dim ms As IO.MemoryStream = New IO.MemoryStream
         img.Save(ms, img.RawFormat)
-        param.SqlValue = ms.GetBuffer
+        param.SqlValue = ms.ToArray
 
         command.Parameters.Add(param)
         command.Parameters.AddWithValue("@targetName", targetname)
         connection.Open()
-        command.ExecuteNonQuery()
-        connection.Close()
+        Try
+            command.ExecuteNonQuery()
+        Finally
+            connection.Close()
+        End Try
     End Sub
 
     Public Function Load_Pic_Sql(id As Integer) As Image
@@ -185,10 +188,15 @@ Partial Module SystemCommon1
         Dim sql As String = "select img from picture where id = " & id
         Dim command As SqlCommand = New SqlCommand(sql, connection)
         connection.Open()
-        Dim reader As SqlDataReader = command.ExecuteReader
-        reader.Read()
-        Dim imageData() As Byte = reader.GetValue(0)
-        connection.Close()
+        Dim imageData() As Byte = Nothing
+        Try
+            Using reader As SqlDataReader = command.ExecuteReader
+                reader.Read()
+                imageData = reader.GetValue(0)
+            End Using
+        Finally
+            connection.Close()
+        End Try
         Return Image.FromStream(New IO.MemoryStream(imageData))
     End Function
 
@@ -294,7 +302,7 @@ Partial Module SystemCommon1
         Using DbConnection As New SqlClient.SqlConnection("Data Source=sqlserver.example,1450;Initial Catalog=16_wingInfo;User Id=<user>;Password=<password>;")
             DbConnection.Open()
             Dim theDoc As String = PDFpointer
-            Using command As SqlClient.SqlCommand = New SqlClient.SqlCommand("Insert Into " & tableName & " pdfTable (incident, incidentDate, docName, value) Values (@incident, @incidentDate, @docName, @value)", DbConnection)
+            Using command As SqlClient.SqlCommand = New SqlClient.SqlCommand("Insert Into " & tableName & " (incident, incidentDate, docName, value) Values (@incident, @incidentDate, @docName, @value)", DbConnection)
                 command.Parameters.AddWithValue("@incident", incident_Numbers(0))
                 command.Parameters.AddWithValue("@incidentDate", MYSQLdate(incidentPeriod))
                 command.Parameters.AddWithValue("@docName", theDoc)
@@ -320,12 +328,15 @@ Partial Module SystemCommon1
             DbConnection.Close()
         End Using
 
+        If result Is Nothing Then Exit Sub
+
         '? Write the file on disk
         fileName = System.IO.Path.GetTempFileName
         System.IO.File.Move(fileName, System.IO.Path.ChangeExtension(fileName, ".pdf"))
         fileName = System.IO.Path.ChangeExtension(fileName, ".pdf")
         Dim dlg As New Action(Of String)(AddressOf OpenPDFFile)
         IO.File.WriteAllBytes(fileName, result)
+        If targetName <> "" Then IO.File.WriteAllBytes(targetName, result)
         dlg.BeginInvoke(fileName, Nothing, Nothing)
     End Sub
 
