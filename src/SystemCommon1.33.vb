@@ -39,6 +39,7 @@ Partial Module SystemCommon1
         ' with "?" in fullAddress.
         Dim myString As String = New ASCIIEncoding().GetString(myBytes)
         Dim k = InStr(myString, "formatted_address")
+        If k = 0 Then Return New Lat_Long
         k = InStr(k, myString, ":")
         Dim L As Integer = InStr(k, myString, vbLf)
         ' Offsets assume each value sits on its own line. k+3 skips the colon, space and opening
@@ -204,10 +205,12 @@ Partial Module SystemCommon1
         ' The whole file is read into memory before the upload starts.
         Dim fileContent() As Byte = File.ReadAllBytes(fileToUpload)
         Dim writer As Stream = request.GetRequestStream()
-
-        writer.Write(fileContent, 0, fileContent.Length)
-        writer.Close()
-        writer.Dispose()
+        Try
+            writer.Write(fileContent, 0, fileContent.Length)
+        Finally
+            writer.Close()
+            writer.Dispose()
+        End Try
         ' A failed delete is ignored and the local file stays.
         If deletePhoto Then
             Try
@@ -263,12 +266,12 @@ Partial Module SystemCommon1
     ''' </summary>
     Public Sub AddImageToPDF1(ByVal inputPDF As String, ByVal imagePath As String, ByVal outputPDF As String, Optional ByVal xpos As Integer = 65, Optional ByVal yPos As Integer = 250, Optional ByVal y As Integer = 590, Optional ByVal x As Integer = 400)
         Dim fsIn As New System.IO.FileStream(inputPDF, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
-        Dim fsImage As New System.IO.FileStream(imagePath, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
-        ' The output is opened for writing while the input is still open read-only, so outputPDF
-        ' must not be the same file as inputPDF.
-        Dim fsOUT As New System.IO.FileStream(outputPDF, IO.FileMode.Create, IO.FileAccess.Write, IO.FileShare.None)
         Using fsIn
+            Dim fsImage As New System.IO.FileStream(imagePath, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
             Using fsImage
+                ' The output is opened for writing while the input is still open read-only, so outputPDF
+                ' must not be the same file as inputPDF.
+                Dim fsOUT As New System.IO.FileStream(outputPDF, IO.FileMode.Create, IO.FileAccess.Write, IO.FileShare.None)
                 Using fsOUT
                     Dim reader As New iTextSharp.text.pdf.PdfReader(fsIn)
                     Dim stamper As New iTextSharp.text.pdf.PdfStamper(reader, fsOUT)
