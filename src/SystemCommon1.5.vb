@@ -75,7 +75,7 @@ Partial Module SystemCommon1
             For Each row3 In D.Tables(0).Rows
                 thisIncident = row3("incident")
 
-                If InStr(incidentList, sqlText104(thisIncident)) = 0 Then
+                If InStr(incidentList, "incident='" & sqlText104(thisIncident) & "'") = 0 Then
                     incidentList = incidentList & " OR incident='" & sqlText104(thisIncident) & "'"
                 End If
             Next
@@ -206,9 +206,10 @@ Partial Module SystemCommon1
                 FILLIN.Add("*#001", row("trackingNo"))
 
                 FILLIN.Add("*#002", expandIncident(row("incident")))
-                ' The date is taken from the operational period of the ETD. That date also chooses
+                ' The date is taken from the operational period of the ETD, or of Incident_Date
+                ' when there is no ETD. That date also chooses
                 ' the output folder, so this key must be added before targetFile is built.
-                FILLIN.Add("*#005", Format(CDate(curPeriod2Date(GetOperationalPeriod(CDate(row("etd"))).currentPeriod)), "MM/dd/yy"))
+                FILLIN.Add("*#005", Format(CDate(curPeriod2Date(GetOperationalPeriod(CDate(IIf(checkNull(row("etd")), Incident_Date, row("etd")))).currentPeriod)), "MM/dd/yy"))
 
                 ' For example, sortie "12-3" becomes "<folder>\CAPF104_12-3.pdf". Any earlier file
                 ' with that name is replaced when the PDF is written.
@@ -328,7 +329,7 @@ Partial Module SystemCommon1
                 ' Fuel is stored as a time of day and converted to decimal hours. For example,
                 ' 02:30 gives 2 + 30/60 = 2.5, printed to one decimal.
                 If IsDate(row("fuel")) Then
-                    fuel = Format(row("fuel"), "hh:mm")
+                    fuel = Format(row("fuel"), "HH:mm")
                     FILLIN.Add("*#020", FormatNumber(CDbl(Int(Left(fuel, 2)) + Int(Right(fuel, 2)) / 60), 1, TriState.True, TriState.UseDefault, TriState.UseDefault))
                 End If
 
@@ -456,7 +457,7 @@ Partial Module SystemCommon1
                 ' that exact text as processed. row4 here must be the Taskings row selected just
                 ' above, because only that query returns "instructions". The separator is Chr(10)
                 ' followed by Chr(13).
-                If FILLIN("*#063") = "See Tasking Detail - Special instructions" Then
+                If FILLIN("*#063") = "See Tasking Detail - Special instructions" AndAlso Not dataEOF(G) Then
                     FILLIN("*#076") = FILLIN("*#076") & Chr(10) & Chr(13) & fixNull(row4("instructions"))
                 End If
                 FILLIN.Add("*#077", fixNull(row("crewNotes")))
