@@ -107,6 +107,10 @@ Partial Module SystemCommon1
                 ' The first word becomes the first name and the last word becomes the last name,
                 ' so any middle words are dropped.
                 spacePos = InStr(fullName, " ")
+                If spacePos = 0 Then
+                    myReturn = fullName
+                    Exit Do
+                End If
                 firstName = Mid(fullName, 1, spacePos - 1)
                 MI = ""
                 fullName = fullName.Replace(lastname, "")
@@ -241,9 +245,9 @@ Partial Module SystemCommon1
         mC110Set = SQLquery("SELECT * FROM CAPF110 WHERE station='" & fixTic(stationName) & "' AND mission='" & fixTic(msn) & "' AND incidentDate='" & MYSQLdate(CDate(useDate)) & "' ORDER BY ztime")
 
         If Not dataEOF(mC110Set) Then
-            ' Pages are rounded up. For example, 50 rows give Int(2.17) = 2, plus 1, so 3 pages.
-            pagesNeeded = Int(mC110Set.Tables(0).Rows.Count / 23)
-            If mC110Set.Tables(0).Rows.Count Mod 23 > 0 Then pagesNeeded = pagesNeeded + 1
+            ' Pages are rounded up. For example, 50 rows give Int(2.08) = 2, plus 1, so 3 pages.
+            pagesNeeded = Int(mC110Set.Tables(0).Rows.Count / 24)
+            If mC110Set.Tables(0).Rows.Count Mod 24 > 0 Then pagesNeeded = pagesNeeded + 1
 
             count = 0
             mC110Row = mC110Set.Tables(0).Rows(0)
@@ -306,12 +310,14 @@ Partial Module SystemCommon1
                 ' row 5 fills F150–F153.
                 htCAPF110.Add("F" & ThreeDigits(CStr((count * 10 + 100))), useString)
 
+                useString = ""
                 If Not checkNull(mC110Row("call")) Then
                     useString = mC110Row("call")
                 End If
                 htCAPF110.Add("F" & ThreeDigits(CStr((count * 10 + 101))), useString)
 
                 'Frequency
+                useString = ""
                 If Not checkNull(mC110Row("frequency")) Then
                     ' Only the first character of the frequency is printed.
                     useString = Mid(mC110Row("Frequency"), 1, 1)
@@ -319,8 +325,9 @@ Partial Module SystemCommon1
                 htCAPF110.Add("F" & ThreeDigits(CStr((count * 10 + 102))), useString)
 
                 'remarks
+                useString = ""
                 If Not checkNull(mC110Row("remarks")) Then
-                    useString = fixTic(mC110Row("remarks"))
+                    useString = mC110Row("remarks")
                 End If
                 htCAPF110.Add("F" & ThreeDigits(CStr((count * 10 + 103))), useString)
                 count = count + 1
@@ -378,10 +385,11 @@ Partial Module SystemCommon1
         Dim replaceme As String
         Dim replaceTag As Integer
         Dim usetext As String = ""
+        Dim sw As StreamWriter = Nothing
 
         Try
             Dim sr As StreamReader = New StreamReader(rawfile)
-            Dim sw As StreamWriter = New StreamWriter(PrintFile)
+            sw = New StreamWriter(PrintFile)
             Tfile = sr.ReadToEnd()
             sr.Close()
 
@@ -493,6 +501,8 @@ Partial Module SystemCommon1
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Print Error")
+        Finally
+            If sw IsNot Nothing Then sw.Close()
         End Try
         ' The path is returned whether or not a matching message was found.
         Return PrintFile
