@@ -153,9 +153,9 @@ Partial Module SystemCommon1
 
                     ' checkin is converted without an IsDate check. A null or non-date checkin
                     ' therefore raises into the outer Catch and ends the whole print.
-                    ics218Data.Add("Incident Start Date and TimeRow" & rownum, Format(CDate(currentMission("checkin")), "MM/dd/yy HH: mm"))
+                    ics218Data.Add("Incident Start Date and TimeRow" & rownum, Format(CDate(currentMission("checkin")), "MM/dd/yy HH:mm"))
                     If IsDate(currentMission("checkOut")) = True Then
-                        ics218Data.Add("Incident Release Date and TimeRow" & rownum, Format(CDate(currentMission("checkOut")), "MM/dd/yy HH: mm"))
+                        ics218Data.Add("Incident Release Date and TimeRow" & rownum, Format(CDate(currentMission("checkOut")), "MM/dd/yy HH:mm"))
                     End If
                     rownum = rownum + 1
                     ' rownum passes 11 only after Row11 is filled, so each page carries eleven
@@ -297,10 +297,10 @@ Partial Module SystemCommon1
             filefillin = New FillinForm
             Dim assetCount As Integer = 1
             If aircraft = True Then
-                sqlText = "SELECT * FROM ICS218 WHERE aircraft<>0 AND incident='" & sqlEscape(myMission) & "' AND incidentDate='" & MYSQLdate(iDate) & "' AND checkin>='" & sqlEscape(iDate) & "'"
+                sqlText = "SELECT * FROM ICS218 WHERE aircraft<>0 AND incident='" & sqlEscape(myMission) & "' AND incidentDate='" & MYSQLdate(iDate) & "' AND checkin>='" & MYSQLdate(iDate) & "'"
 
             Else
-                sqlText = "SELECT * FROM ICS218 WHERE aircraft=0 AND incident='" & sqlEscape(myMission) & "' AND incidentDate='" & MYSQLdate(iDate) & "' AND checkin>='" & sqlEscape(iDate) & "'"
+                sqlText = "SELECT * FROM ICS218 WHERE aircraft=0 AND incident='" & sqlEscape(myMission) & "' AND incidentDate='" & MYSQLdate(iDate) & "' AND checkin>='" & MYSQLdate(iDate) & "'"
             End If
             SQLquery = Module1.SQLquery(sqlText)
             If dataEOF(SQLquery) = False Then
