@@ -52,10 +52,12 @@ Partial Module SystemCommon1
         ' When no date is passed, Incident_Date is used, formatted like "03/14/2020 09:05".
         If useDate = "" Then
             useDate = Format(Incident_Date, "MM/dd/yyyy HH:mm")
+            mStartDate = Incident_Date
+        Else
+            mStartDate = CDate(useDate)
         End If
 
-        ' The report date and the target folder always come from Incident_Date, not from useDate.
-        mStartDate = Incident_Date
+        ' The report date and the target folder come from useDate when passed, else from Incident_Date.
         targetPDFFolder = BuildTargetPDFfolder(mStartDate)
 
         ' The template and the output share the name ICS209.pdf. Any earlier output in the target
@@ -84,7 +86,7 @@ Partial Module SystemCommon1
             ic = 1
             ' The Date is concatenated with its default string conversion, so Missiondate must
             ' match that text form for a row to be found.
-            ds = SQLquery("SELECT multiwing FROM CAPF122 WHERE mission='" & MySqlHelper.EscapeString(myMission) & "' AND Missiondate='" & mStartDate & "' AND wing='" & MySqlHelper.EscapeString(Trim(WingID)) & "'")
+            ds = SQLquery("SELECT * FROM CAPF122 WHERE mission='" & MySqlHelper.EscapeString(myMission) & "' AND Missiondate='" & mStartDate & "' AND wing='" & MySqlHelper.EscapeString(Trim(WingID)) & "'")
 
             ' With no row, MC4_Z0 stays 0 and myWings(0, 0) stays empty, so the merge loop below
             ' runs once with an empty wing name.
@@ -194,9 +196,9 @@ Partial Module SystemCommon1
             Next
 
             ' The record is looked up by incident_Numbers(0), while MISSION NUMBER on the form
-            ' prints myMission. The date matches the first query because mStartDate was set from
-            ' Incident_Date.
-            ds = SQLquery("SELECT * FROM CAPF122 WHERE mission='" & MySqlHelper.EscapeString(incident_Numbers(0)) & "' AND Missiondate='" & Incident_Date & "' AND wing='" & MySqlHelper.EscapeString(Trim(WingID)) & "'")
+            ' prints myMission. The date matches the first query because both use
+            ' mStartDate.
+            ds = SQLquery("SELECT * FROM CAPF122 WHERE mission='" & MySqlHelper.EscapeString(incident_Numbers(0)) & "' AND Missiondate='" & mStartDate & "' AND wing='" & MySqlHelper.EscapeString(Trim(WingID)) & "'")
             If Not dataEOF(ds) Then
                 ic = 0
                 myFields = New Collections.Hashtable
@@ -223,28 +225,28 @@ Partial Module SystemCommon1
                     myFields.Add("xx", myWings(0, 1))
                     ' Each b9xx value prints as its first six characters, a space, the seventh, a
                     ' space, then everything from the ninth on, so the eighth is dropped. For
-                    ' example "123456A-7890" becomes "123456 A 7890". A value shorter than seven
-                    ' characters gives Mid a negative length and throws.
-                    If Not checkNull(rec("b901")) Then myFields.Add("fill_40.0", Mid(rec("b901"), 1, 6) & " " & Mid(rec("b901"), 7, 1) & " " & Mid(rec("b901"), 9, Len(rec("b901")) - 8))
-                    If Not checkNull(rec("b902")) Then myFields.Add("fill_41.0", Mid(rec("b902"), 1, 6) & " " & Mid(rec("b902"), 7, 1) & " " & Mid(rec("b902"), 9, Len(rec("b902")) - 8))
-                    If Not checkNull(rec("b903")) Then myFields.Add("fill_42.0", Mid(rec("b903"), 1, 6) & " " & Mid(rec("b903"), 7, 1) & " " & Mid(rec("b903"), 9, Len(rec("b903")) - 8))
-                    If Not checkNull(rec("b904")) Then myFields.Add("fill_43.0", Mid(rec("b904"), 1, 6) & " " & Mid(rec("b904"), 7, 1) & " " & Mid(rec("b904"), 9, Len(rec("b904")) - 8))
-                    If Not checkNull(rec("b905")) Then myFields.Add("fill_44.0", Mid(rec("b905"), 1, 6) & " " & Mid(rec("b905"), 7, 1) & " " & Mid(rec("b905"), 9, Len(rec("b905")) - 8))
-                    If Not checkNull(rec("b906")) Then myFields.Add("fill_40.1", Mid(rec("b906"), 1, 6) & " " & Mid(rec("b906"), 7, 1) & " " & Mid(rec("b906"), 9, Len(rec("b906")) - 8))
-                    If Not checkNull(rec("b907")) Then myFields.Add("fill_41.1", Mid(rec("b907"), 1, 6) & " " & Mid(rec("b907"), 7, 1) & " " & Mid(rec("b907"), 9, Len(rec("b907")) - 8))
-                    If Not checkNull(rec("b908")) Then myFields.Add("fill_42.1", Mid(rec("b908"), 1, 6) & " " & Mid(rec("b908"), 7, 1) & " " & Mid(rec("b908"), 9, Len(rec("b908")) - 8))
-                    If Not checkNull(rec("b909")) Then myFields.Add("fill_43.1", Mid(rec("b909"), 1, 6) & " " & Mid(rec("b909"), 7, 1) & " " & Mid(rec("b909"), 9, Len(rec("b909")) - 8))
-                    If Not checkNull(rec("b910")) Then myFields.Add("fill_44.1", Mid(rec("b910"), 1, 6) & " " & Mid(rec("b910"), 7, 1) & " " & Mid(rec("b910"), 9, Len(rec("b910")) - 8))
-                    If Not checkNull(rec("b911")) Then myFields.Add("fill_40.2", Mid(rec("b911"), 1, 6) & " " & Mid(rec("b911"), 7, 1) & " " & Mid(rec("b911"), 9, Len(rec("b911")) - 8))
-                    If Not checkNull(rec("b912")) Then myFields.Add("fill_41.2", Mid(rec("b912"), 1, 6) & " " & Mid(rec("b912"), 7, 1) & " " & Mid(rec("b912"), 9, Len(rec("b912")) - 8))
-                    If Not checkNull(rec("b913")) Then myFields.Add("fill_42.2", Mid(rec("b913"), 1, 6) & " " & Mid(rec("b913"), 7, 1) & " " & Mid(rec("b913"), 9, Len(rec("b913")) - 8))
-                    If Not checkNull(rec("b914")) Then myFields.Add("fill_43.2", Mid(rec("b914"), 1, 6) & " " & Mid(rec("b914"), 7, 1) & " " & Mid(rec("b914"), 9, Len(rec("b914")) - 8))
-                    If Not checkNull(rec("b915")) Then myFields.Add("fill_44.2", Mid(rec("b915"), 1, 6) & " " & Mid(rec("b915"), 7, 1) & " " & Mid(rec("b915"), 9, Len(rec("b915")) - 8))
-                    If Not checkNull(rec("b916")) Then myFields.Add("fill_40.3", Mid(rec("b916"), 1, 6) & " " & Mid(rec("b916"), 7, 1) & " " & Mid(rec("b916"), 9, Len(rec("b916")) - 8))
-                    If Not checkNull(rec("b917")) Then myFields.Add("fill_41.3", Mid(rec("b917"), 1, 6) & " " & Mid(rec("b917"), 7, 1) & " " & Mid(rec("b917"), 9, Len(rec("b917")) - 8))
-                    If Not checkNull(rec("b918")) Then myFields.Add("fill_42.3", Mid(rec("b918"), 1, 6) & " " & Mid(rec("b918"), 7, 1) & " " & Mid(rec("b918"), 9, Len(rec("b918")) - 8))
-                    If Not checkNull(rec("b919")) Then myFields.Add("fill_43.3", Mid(rec("b919"), 1, 6) & " " & Mid(rec("b919"), 7, 1) & " " & Mid(rec("b919"), 9, Len(rec("b919")) - 8))
-                    If Not checkNull(rec("b920")) Then myFields.Add("fill_44.3", Mid(rec("b920"), 1, 6) & " " & Mid(rec("b920"), 7, 1) & " " & Mid(rec("b920"), 9, Len(rec("b920")) - 8))
+                    ' example "123456A-7890" becomes "123456 A 7890". A shorter value prints
+                    ' whichever of those parts it has.
+                    If Not checkNull(rec("b901")) Then myFields.Add("fill_40.0", Mid(rec("b901"), 1, 6) & " " & Mid(rec("b901"), 7, 1) & " " & Mid(rec("b901"), 9))
+                    If Not checkNull(rec("b902")) Then myFields.Add("fill_41.0", Mid(rec("b902"), 1, 6) & " " & Mid(rec("b902"), 7, 1) & " " & Mid(rec("b902"), 9))
+                    If Not checkNull(rec("b903")) Then myFields.Add("fill_42.0", Mid(rec("b903"), 1, 6) & " " & Mid(rec("b903"), 7, 1) & " " & Mid(rec("b903"), 9))
+                    If Not checkNull(rec("b904")) Then myFields.Add("fill_43.0", Mid(rec("b904"), 1, 6) & " " & Mid(rec("b904"), 7, 1) & " " & Mid(rec("b904"), 9))
+                    If Not checkNull(rec("b905")) Then myFields.Add("fill_44.0", Mid(rec("b905"), 1, 6) & " " & Mid(rec("b905"), 7, 1) & " " & Mid(rec("b905"), 9))
+                    If Not checkNull(rec("b906")) Then myFields.Add("fill_40.1", Mid(rec("b906"), 1, 6) & " " & Mid(rec("b906"), 7, 1) & " " & Mid(rec("b906"), 9))
+                    If Not checkNull(rec("b907")) Then myFields.Add("fill_41.1", Mid(rec("b907"), 1, 6) & " " & Mid(rec("b907"), 7, 1) & " " & Mid(rec("b907"), 9))
+                    If Not checkNull(rec("b908")) Then myFields.Add("fill_42.1", Mid(rec("b908"), 1, 6) & " " & Mid(rec("b908"), 7, 1) & " " & Mid(rec("b908"), 9))
+                    If Not checkNull(rec("b909")) Then myFields.Add("fill_43.1", Mid(rec("b909"), 1, 6) & " " & Mid(rec("b909"), 7, 1) & " " & Mid(rec("b909"), 9))
+                    If Not checkNull(rec("b910")) Then myFields.Add("fill_44.1", Mid(rec("b910"), 1, 6) & " " & Mid(rec("b910"), 7, 1) & " " & Mid(rec("b910"), 9))
+                    If Not checkNull(rec("b911")) Then myFields.Add("fill_40.2", Mid(rec("b911"), 1, 6) & " " & Mid(rec("b911"), 7, 1) & " " & Mid(rec("b911"), 9))
+                    If Not checkNull(rec("b912")) Then myFields.Add("fill_41.2", Mid(rec("b912"), 1, 6) & " " & Mid(rec("b912"), 7, 1) & " " & Mid(rec("b912"), 9))
+                    If Not checkNull(rec("b913")) Then myFields.Add("fill_42.2", Mid(rec("b913"), 1, 6) & " " & Mid(rec("b913"), 7, 1) & " " & Mid(rec("b913"), 9))
+                    If Not checkNull(rec("b914")) Then myFields.Add("fill_43.2", Mid(rec("b914"), 1, 6) & " " & Mid(rec("b914"), 7, 1) & " " & Mid(rec("b914"), 9))
+                    If Not checkNull(rec("b915")) Then myFields.Add("fill_44.2", Mid(rec("b915"), 1, 6) & " " & Mid(rec("b915"), 7, 1) & " " & Mid(rec("b915"), 9))
+                    If Not checkNull(rec("b916")) Then myFields.Add("fill_40.3", Mid(rec("b916"), 1, 6) & " " & Mid(rec("b916"), 7, 1) & " " & Mid(rec("b916"), 9))
+                    If Not checkNull(rec("b917")) Then myFields.Add("fill_41.3", Mid(rec("b917"), 1, 6) & " " & Mid(rec("b917"), 7, 1) & " " & Mid(rec("b917"), 9))
+                    If Not checkNull(rec("b918")) Then myFields.Add("fill_42.3", Mid(rec("b918"), 1, 6) & " " & Mid(rec("b918"), 7, 1) & " " & Mid(rec("b918"), 9))
+                    If Not checkNull(rec("b919")) Then myFields.Add("fill_43.3", Mid(rec("b919"), 1, 6) & " " & Mid(rec("b919"), 7, 1) & " " & Mid(rec("b919"), 9))
+                    If Not checkNull(rec("b920")) Then myFields.Add("fill_44.3", Mid(rec("b920"), 1, 6) & " " & Mid(rec("b920"), 7, 1) & " " & Mid(rec("b920"), 9))
                     If Not checkNull(rec("b9rte")) Then
                         ' line has not been assigned yet on this pass. VB compares an unassigned
                         ' string as equal to "", so the Else branch takes b9rte alone.
@@ -268,14 +270,14 @@ Partial Module SystemCommon1
                     If Not checkNull(rec("d3")) Then myFields.Add("TIME ELT LOCATED", rec("d3"))
                     If Not checkNull(rec("d3b")) Then myFields.Add("Coordinates N.0", rec("d3b"))
                     If Not checkNull(rec("d3d")) Then myFields.Add("Coordinates W", rec("d3d"))
-                    If Not checkNull(rec("d3b")) Then myFields.Add("ELT Silenced", rec("d3d") & vbCrLf & rec("d3d").ToString)
+                    If Not checkNull(rec("d3b")) Then myFields.Add("ELT Silenced", rec("d3b") & vbCrLf & rec("d3d").ToString)
                     If Not checkNull(rec("d4")) Then
                         msg = rec("d4")
                         ' d4 holds two values split at the first "|": the text before it goes to
                         ' TERRAIN and the text after it to ELT BY SILENCED. For example
-                        ' "Wooded|Owner" gives "Wooded" and "Owner". A d4 without "|" makes InStr
-                        ' return 0 and Mid throws.
-                        line = Mid(msg, 1, InStr(msg, "|") - 1)
+                        ' "Wooded|Owner" gives "Wooded" and "Owner". A d4 without "|" goes whole
+                        ' to both fields.
+                        line = Mid(msg, 1, InStr(msg & "|", "|") - 1)
                         myFields.Add("TERRAIN", line)
                     End If
                     If Not checkNull(rec("d4")) Then
