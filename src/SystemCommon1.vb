@@ -75,7 +75,7 @@ Partial Module SystemCommon1
     Public waitForUserResponse As Boolean = False
     Public PostServerAvailable As Boolean = False
     Public r As New CSettings(True) ' settings object
-    Private Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Private Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
     Public meAlive As DateTime
     Public WMIRSready As Boolean
     Public WMIRSxfer As String
@@ -109,7 +109,7 @@ Partial Module SystemCommon1
     ''' The Alias selects the ANSI version of the registry call, so lpSubKey is passed as an ANSI
     ''' string.
     ''' </summary>
-    Public Declare Function RegCreateKey Lib "advapi32.dll" Alias "RegCreateKeyA" (ByVal hkey As Long, ByVal lpSubKey As String, ByVal phkResult As Long) As Long
+    Public Declare Function RegCreateKey Lib "advapi32.dll" Alias "RegCreateKeyA" (ByVal hkey As Integer, ByVal lpSubKey As String, ByRef phkResult As Integer) As Integer
     Public Const HKEY_CLASSES_ROOT = &H80000000
     Public Const HKEY_LOCAL_MACHINE = &H80000002
     Public Declare Function SetSystemTime Lib "kernel32" Alias "SetSystemTime" (ByRef lpSystemTime As SYSTEMTIME) As Integer
@@ -249,8 +249,8 @@ Partial Module SystemCommon1
     Public Const ge_completed As String = "4000ff00" 'green
     Public Const ge_signedIn As String = "4000ff00" 'green
     Public Const ge_inProgress As String = "ff0000ff" 'red
-    Public Const ge_NMC As String = "7ffffffff" 'white
-    Public Const ge_white As String = "7ffffffff" 'white
+    Public Const ge_NMC As String = "7fffffff" 'white
+    Public Const ge_white As String = "7fffffff" 'white
     Public demoAlias As New Dictionary(Of String, aircraftAlias)
     Public demoActive As New Hashtable
     ''' <summary>
@@ -515,8 +515,9 @@ Partial Module SystemCommon1
                 hoffset += 1
             Loop
             ' This gives the column within the row. 140 Mod 24 = 20. When voffset is an exact
-            ' multiple of SN the result is 0.
+            ' multiple of SN the Mod gives 0, which is taken as the last column, SN.
             woffset = voffset Mod SN
+            If woffset = 0 Then woffset = SN
             ' Rows step down a quarter degree from maxlat, and adding 1/8 moves to mid-cell. Row 6
             ' gives maxlat - 1.5 + 0.125 = maxlat - 1.375.
             Pnt.latitude = CDbl(row("maxlat")) - hoffset * 1 / 4 + 1 / 8

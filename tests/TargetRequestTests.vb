@@ -118,6 +118,9 @@ Public Class TargetRequestTests
         f.GridNumber.Text = "006"
         Assert.Equal("39", f.latDegrees.Text)
         Assert.Equal("37.5000", f.latMinutes.Text)
+        f.GridNumber.Text = "004"
+        Assert.Equal("119", f.longDegrees.Text)
+        Assert.Equal("07.5000", f.longMinutes.Text)
         Assert.True(f.Button1.Enabled)
         f.SAR.Checked = False : f.Photo.Checked = True
         f.latDegrees.Text = "38.75" : f.latMinutes.Text = "" : f.longDegrees.Text = "77.5" : f.longMinutes.Text = ""
