@@ -38,11 +38,12 @@ Partial Public Class TargetRequest
 
                 ' Field and value lists are built in parallel and must stay in the same order.
                 SQLexecute("INSERT INTO Instructions (" & Ftext & ") VALUES (" & vtext & ")")
+                Deliveryinstructions.Text = f.instructions.Text
             Else
                 ' Cancelling clears the selection so "New ..." does not stay chosen.
                 deliverySelector.SelectedIndex = -1
+                clearForm()
             End If
-            clearForm()
             TargetselectorLock = False
             f.Dispose()
         Else
@@ -68,17 +69,17 @@ Partial Public Class TargetRequest
             buildTargetLine = sr.ReadToEnd()
 
         End Using
-        buildTargetLine = buildTargetLine.Replace("PhotoID", photoName)
-        buildTargetLine = buildTargetLine.Replace("DisplayName", photoName)
+        buildTargetLine = buildTargetLine.Replace("PhotoID", FixXML(photoName))
+        buildTargetLine = buildTargetLine.Replace("DisplayName", FixXML(photoName))
         ' KML colours are aabbggrr, so ff00ffff is opaque yellow.
         buildTargetLine = buildTargetLine.Replace("PhotoStatus", "ff00ffff")
         buildTargetLine = buildTargetLine.Replace("labelColor", "ff00ffff")
         buildTargetLine = buildTargetLine.Replace("kmlIcon", "camera.png")
         buildTargetLine = buildTargetLine.Replace("PhotoScale", "1.0")
-        ' Trim turns the Double into text using the current culture's number format.
-        buildTargetLine = buildTargetLine.Replace("Longitude", Trim(photoLongitude))
-        buildTargetLine = buildTargetLine.Replace("Latitude", Trim(photoLatitude).ToString)
-        buildTargetLine = buildTargetLine.Replace("Objective", photoDesc)
+        ' The Double is turned into text using the invariant culture's number format.
+        buildTargetLine = buildTargetLine.Replace("Longitude", photoLongitude.ToString(Globalization.CultureInfo.InvariantCulture))
+        buildTargetLine = buildTargetLine.Replace("Latitude", photoLatitude.ToString(Globalization.CultureInfo.InvariantCulture))
+        buildTargetLine = buildTargetLine.Replace("Objective", FixXML(photoDesc))
 
     End Function
 End Class

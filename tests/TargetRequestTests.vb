@@ -93,6 +93,7 @@ Public Class TargetRequestTests
     <Fact>
     Public Sub NewDeliveryInstructionsAreStoredAndChosenOnesFillTheForm()
         Dim f = OpenRequests()
+        f.Address.Text = "2001 E Plumb Ln"
         Using New FormAnswerer(Sub(d)
                                    CType(d, newTarget).NewName.Text = "Drop box"
                                    CType(d, newTarget).instructions.Text = "Upload to the drop box"
@@ -100,6 +101,10 @@ Public Class TargetRequestTests
             f.deliverySelector.Text = "New ..."
         End Using
         Assert.Equal("Upload to the drop box", Scalar("SELECT Instructions FROM Instructions WHERE incident='" & incident & "' AND title='Drop box'"))
+        Assert.Equal("2001 E Plumb Ln", f.Address.Text)
+        Assert.Equal("Upload to the drop box", f.Deliveryinstructions.Text)
+        f.deliverySelector.SelectedIndex = -1
+        f.Deliveryinstructions.Text = ""
         f.deliverySelector.Text = "Drop box"
         Assert.Equal("Upload to the drop box", f.Deliveryinstructions.Text)
         f.Close()
