@@ -116,7 +116,8 @@ Partial Public Class TargetRequest
                 ' record exists
                 dr = ds.Tables(0).Rows(0)
                 targetFID.Text = dr.Item("fid")
-                Dim setFields As String = "received='" & SystemCommon1.MYSQLdate(CDate(Received.Text)) & "'"
+                Dim setFields As String = "received=NULL"
+                If IsDate(Received.Text) Then setFields = "received='" & SystemCommon1.MYSQLdate(CDate(Received.Text)) & "'"
                 If AirResource.Checked = True Then
                     setFields = setFields & ", resource='Air'"
                 Else
@@ -563,7 +564,7 @@ Partial Public Class TargetRequest
                 lat2 = Trim(lat2)
                 lat2 = Mid$(coords, 1, sp - 1)
                 sp = sp + 1
-                [long] = Mid$(coords, sp, Len(coords) - (sp + 1))
+                [long] = Mid$(coords, sp, InStr(coords, "W") - sp)
                 [long] = Trim([long])
 
                 For Each r As DataRow In geDataTable.Rows
@@ -601,8 +602,8 @@ Partial Public Class TargetRequest
             End If
             Dim wLat As Double
             Dim wLong As Double
-            wLat = Format(Int(latDegrees.Text) + (latMinutes.Text / 60), "00.0000")
-            wLong = Format(Int(longDegrees.Text) + (longMinutes.Text / 60), "00.0000")
+            wLat = Format(Int(latDegrees.Text) + (If(IsNumeric(latMinutes.Text), CDbl(latMinutes.Text), 0) / 60), "00.0000")
+            wLong = Format(Int(longDegrees.Text) + (If(IsNumeric(longMinutes.Text), CDbl(longMinutes.Text), 0) / 60), "00.0000")
             outputSheet = outputSheet & TargetSelector.Text & "," & "Air" & "," & "Photo" & "," & """" & Address.Text & """" & "," & """" & City.Text & """" & "," & State.Text & "," & """" & Customerselector.Text & """" & "," & Priority.Text & "," & wLat & "," & wLong & "," & Sector.Text & "," & """" & objective.Text & """" & "," & accuracy.Text & "," & Desired.Text & vbCrLf
             If SAR.Checked = True Then
                 Dim targetQuadCoord(8) As Double

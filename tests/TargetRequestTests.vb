@@ -57,6 +57,12 @@ Public Class TargetRequestTests
         Using s = getImageFromFTP(fid)
             Assert.Equal(640, Image.FromStream(s).Width)
         End Using
+        f.TargetSelector.Text = "Water tower"
+        f.Received.Text = "" : f.Contact.Text = "Kim"
+        Using New FormAnswerer()
+            f.Button1.PerformClick()
+        End Using
+        Assert.Equal("Kim", Scalar("SELECT contact FROM Targets WHERE fid='" & fid & "' AND received IS NULL"))
         f.Close()
     End Sub
 
