@@ -126,12 +126,12 @@ Partial Public Class TargetRequest
 
                 End Try
 
+                If xlApp IsNot Nothing Then xlApp.Dispose()
                 If System.IO.File.Exists(csvFile) Then
                     Exit Do
                 Else
                     MsgBox("You did not save the spreadsheet as a .CSV file")
                 End If
-                If xlApp IsNot Nothing Then xlApp.Dispose()
             Loop
             photoQualMessage = ""
 
@@ -160,6 +160,7 @@ Partial Public Class TargetRequest
             Dim pleaseWait As New waitForm
             pleaseWait.Label1.Text = "Please wait while we import the Requests. It may take a minute or so..." + vbCrLf + vbCrLf + "   DO NOT TOUCH THE GOOGLE EARTH FORM DURING THIS TIME!!"
             pleaseWait.Show()
+            Dim boldFont As Font = New Font(Me.Font.FontFamily, 8, FontStyle.Bold)
             ' The form stays disabled and TargetselectorLock stays set until every row has been
             ' processed.
             Me.Enabled = False
@@ -200,7 +201,11 @@ Partial Public Class TargetRequest
                 geDataTable.Clear()
                 With fm.Grid
                     Do While Not MyReader.EndOfData
-                        currentRow = MyReader.ReadFields()
+                        Try
+                            currentRow = MyReader.ReadFields()
+                        Catch ex As FileIO.MalformedLineException
+                            Continue Do
+                        End Try
                         ' A row whose first field is empty ends the import, so any rows after it
                         ' are never read.
                         If currentRow(0) = "" Then Exit Do
@@ -237,6 +242,7 @@ Partial Public Class TargetRequest
                                 Dim fieldno As Integer = 0
                                 Dim fieldValue As Integer = 0
                                 For Each thisfield In currentRow
+                                    If fieldno >= fm.Grid.Rows.Count Then Exit For
                                     ' The mapper grid has one row per header column in file order,
                                     ' so grid row fieldno describes field fieldno of every data
                                     ' row. A mapping of N/A gives -1, which no Case matches, so
@@ -271,7 +277,6 @@ Partial Public Class TargetRequest
                                             End If
 
                                             pleaseWait.TextBox1.Text = "Processing: " + newName
-                                            Dim boldFont As Font = New Font(Me.Font.FontFamily, 8, FontStyle.Bold)
                                             pleaseWait.TextBox1.Font = boldFont
                                             pleaseWait.TextBox1.Visible = True
                                             thisfield = newName
@@ -391,6 +396,7 @@ Partial Public Class TargetRequest
 
             End Using
             pleaseWait.Dispose()
+            boldFont.Dispose()
             TargetselectorLock = False
             Me.Enabled = True
             Me.WindowState = FormWindowState.Normal
