@@ -116,6 +116,7 @@ Partial Public Class TaskingObjects
 
     Private Sub grid_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grid.CellClick
         Dim rowNum As Integer = e.RowIndex
+        If e.RowIndex < 0 Then Exit Sub
         rowSelect = e.RowIndex
         If e.RowIndex = grid.RowCount - 1 Then
             GroupBox10.Enabled = True
