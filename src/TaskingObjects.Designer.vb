@@ -967,7 +967,7 @@ Partial Class TaskingObjects
         'CircleLineWidth
         '
         Me.CircleLineWidth.Location = New System.Drawing.Point(375, 64)
-        Me.CircleLineWidth.MaxLength = 2
+        Me.CircleLineWidth.MaxLength = 3
         Me.CircleLineWidth.Name = "CircleLineWidth"
         Me.CircleLineWidth.Size = New System.Drawing.Size(43, 20)
         Me.CircleLineWidth.TabIndex = 4
