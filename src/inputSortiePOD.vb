@@ -18,6 +18,10 @@ Public Class inputSortiePOD
 
     End Sub
 
+    Private Sub Selector_Enter(sender As Object, e As EventArgs) Handles chartSelector.Enter, gridSelector.Enter
+        keystring = ""
+    End Sub
+
     Private Sub Customer_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles chartSelector.KeyPress, gridSelector.KeyPress
 
         Dim i As Integer
@@ -80,8 +84,11 @@ Public Class inputSortiePOD
         If chartSelector.Text = "" Then
             Exit Sub
         End If
-        data = SQLquery("SELECT maxLong, minLong, maxLat, minLat FROM charts WHERE ident='" & chartSelector.Text & "'")
+        data = SQLquery("SELECT maxLong, minLong, maxLat, minLat FROM charts WHERE ident='" & fixTic(chartSelector.Text) & "'")
         gridSelector.Items.Clear()
+        If dataEOF(data) Then
+            Exit Sub
+        End If
         drow = data.Tables(0).Rows(0)
         maxCol = Int((CDbl(drow("maxLong")) - CDbl(drow("minLong"))) * 4)
         maxRow = Int((CDbl(drow("maxLat")) - CDbl(drow("minLat"))) * 4)
@@ -143,10 +150,10 @@ Public Class inputSortiePOD
             values = values & ", '" & incDate & "'"
 
             fields = fields & ", chart"
-            values = values & ", '" & chartSelector.Text & "'"
+            values = values & ", '" & fixTic(chartSelector.Text) & "'"
 
             fields = fields & ", grid"
-            values = values & ", '" & gridSelector.Text & "'"
+            values = values & ", '" & fixTic(gridSelector.Text) & "'"
 
             fields = fields & ", sectionID"
             values = values & ", '" & secSWitch(i) & "'"
