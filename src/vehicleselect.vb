@@ -216,7 +216,7 @@ Public Class vehicleselect
                         ' checked. Otherwise both are omitted from the insert.
                         If vehicleFrm.Aprv.Checked Then
                             cols = cols & ", approved, expiration"
-                            vals = vals & ", TRUE, '" & expire & "'"
+                            vals = vals & ", TRUE, '" & MYSQLdate(expire) & "'"
                         End If
 
                         If vehicleFrm.fa.Checked Then
@@ -363,16 +363,12 @@ Public Class vehicleselect
                             localCol = localCol & ", df=FALSE"
                         End If
 
-                        ' When approval is unchecked, approved is cleared only if expire is less
-                        ' than one month from now. For example, with a stored expiration six
-                        ' months ahead, unchecking the box writes nothing for approved and the
-                        ' stored value stays.
+                        ' When approval is unchecked, approved is cleared and the stored
+                        ' expiration is left as it is.
                         If vehicleFrm.Aprv.Checked Then
-                            localCol = localCol & ", approved=TRUE, expiration='" & expire & "'"
+                            localCol = localCol & ", approved=TRUE, expiration='" & MYSQLdate(expire) & "'"
                         Else
-                            If expire < DateAdd(DateInterval.Month, 1, Now()) Then
-                                localCol = localCol & ", approved=FALSE"
-                            End If
+                            localCol = localCol & ", approved=FALSE"
                         End If
                         ' recordNum is an Integer, so it goes into the WHERE clause without
                         ' quotes.
@@ -559,9 +555,9 @@ Public Class vehicleselect
 
                         If IsNumeric(acftFrm.cruise.Text) Then
                             cols = cols & ", cruise"
-                            ' Cruise is added unquoted here and quoted in the update. Both rely on
+                            ' Cruise is added quoted here, as in the update. Both rely on
                             ' the IsNumeric check to keep the literal numeric.
-                            vals = vals & ", " & acftFrm.cruise.Text
+                            vals = vals & ", '" & acftFrm.cruise.Text & "'"
                         End If
 
                         ' Range is stored only when the text passes IsDate, so a time such as
@@ -745,8 +741,8 @@ Public Class vehicleselect
                         SQLexecute("INSERT INTO aircraft (" & cols & ") VALUES (" & vals & ")")
 
                     Else
-                        ' The SET list never includes tail. The WHERE clause uses the tail text as
-                        ' it stands on the form when the dialog closes.
+                        ' The SET list never includes tail. The WHERE clause uses the tail read
+                        ' from the stored row when the form was filled.
                         localCol = "type='" & MySqlHelper.EscapeString(acftFrm.model.Text) & "'"
 
                         If IsNumeric(acftFrm.seats.Text) Then
@@ -919,7 +915,7 @@ Public Class vehicleselect
                         Next
                         ' Equipment flags are all written in the same statement as the specs, so
                         ' one UPDATE carries the whole form.
-                        SQLexecute("UPDATE aircraft SET " & localCol & " WHERE tail='" & MySqlHelper.EscapeString(acftFrm.tail.Text) & "'")
+                        SQLexecute("UPDATE aircraft SET " & localCol & " WHERE tail='" & MySqlHelper.EscapeString(tail) & "'")
 
                     End If
                 End If
