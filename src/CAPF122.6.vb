@@ -187,7 +187,7 @@ Partial Public Class CAPF122
     Private Sub B901A_LostFocus(sender As Object, e As EventArgs) Handles B901A.LostFocus
         If c122Value = B901A.Text Or Not IsNumeric(ID.Text) Then Exit Sub
         B901A.Text = UCase(B901A.Text)
-        If Not Len(B901.Text) = 6 Or B901A.Text = "" Or Not IsNumeric(B901B.Text) Then
+        If Not Len(B901.Text) = 6 Or B901A.Text = "" Or Not IsNumeric(B901B.Text) Or (B901A.Text <> "A" And B901A.Text <> "B" And B901A.Text <> "C" And B901A.Text <> "D") Then
             If B901A.Text = "" Then
                 B901.Text = "" : B901B.Text = ""
             ElseIf B901A.Text <> "A" And B901A.Text <> "B" And B901A.Text <> "C" And B901A.Text <> "D" Then
@@ -209,10 +209,10 @@ Partial Public Class CAPF122
 
     Private Sub B901B_LostFocus(sender As Object, e As EventArgs) Handles B901B.LostFocus
         If c122Value = B901B.Text Or Not IsNumeric(ID.Text) Then Exit Sub
-        If Not Len(B901.Text) = 6 Or B901A.Text = "" Or Not IsNumeric(B901B.Text) Then
+        If Not Len(B901.Text) = 6 Or B901A.Text = "" Or Not IsNumeric(B901B.Text) OrElse CDbl(B901B.Text) < 0 OrElse CDbl(B901B.Text) > 99 Then
             If B901B.Text = "" Then
                 B901.Text = "" : B901A.Text = ""
-            ElseIf Not IsNumeric(B901B.Text) Then
+            ElseIf Not IsNumeric(B901B.Text) OrElse CDbl(B901B.Text) < 0 OrElse CDbl(B901B.Text) > 99 Then
                 MsgBox("The Grid POD entry must be a number between 0 and 99", MsgBoxStyle.Exclamation, "Entry Error") : Exit Sub
             End If
         End If
@@ -255,7 +255,7 @@ Partial Public Class CAPF122
     Private Sub B902A_LostFocus(sender As Object, e As EventArgs) Handles B902A.LostFocus
         If c122Value = B902A.Text Or Not IsNumeric(ID.Text) Then Exit Sub
         B902A.Text = UCase(B902A.Text)
-        If Not Len(B902.Text) = 6 Or B902A.Text = "" Or Not IsNumeric(B902B.Text) Then
+        If Not Len(B902.Text) = 6 Or B902A.Text = "" Or Not IsNumeric(B902B.Text) Or (B902A.Text <> "A" And B902A.Text <> "B" And B902A.Text <> "C" And B902A.Text <> "D") Then
             If B902A.Text = "" Then
                 B902.Text = "" : B902B.Text = ""
             ElseIf B902A.Text <> "A" And B902A.Text <> "B" And B902A.Text <> "C" And B902A.Text <> "D" Then
@@ -277,10 +277,10 @@ Partial Public Class CAPF122
 
     Private Sub B902B_LostFocus(sender As Object, e As EventArgs) Handles B902B.LostFocus
         If c122Value = B902B.Text Or Not IsNumeric(ID.Text) Then Exit Sub
-        If Not Len(B902.Text) = 6 Or B902A.Text = "" Or Not IsNumeric(B902B.Text) Then
+        If Not Len(B902.Text) = 6 Or B902A.Text = "" Or Not IsNumeric(B902B.Text) OrElse CDbl(B902B.Text) < 0 OrElse CDbl(B902B.Text) > 99 Then
             If B902B.Text = "" Then
                 B902.Text = "" : B902A.Text = ""
-            ElseIf Not IsNumeric(B902B.Text) Then
+            ElseIf Not IsNumeric(B902B.Text) OrElse CDbl(B902B.Text) < 0 OrElse CDbl(B902B.Text) > 99 Then
                 MsgBox("The Grid POD entry must be a number between 0 and 99", MsgBoxStyle.Exclamation, "Entry Error") : Exit Sub
             End If
         End If
@@ -323,7 +323,7 @@ Partial Public Class CAPF122
     Private Sub B903A_LostFocus(sender As Object, e As EventArgs) Handles B903A.LostFocus
         If c122Value = B903A.Text Or Not IsNumeric(ID.Text) Then Exit Sub
         B903A.Text = UCase(B903A.Text)
-        If Not Len(B903.Text) = 6 Or B903A.Text = "" Or Not IsNumeric(B903B.Text) Then
+        If Not Len(B903.Text) = 6 Or B903A.Text = "" Or Not IsNumeric(B903B.Text) Or (B903A.Text <> "A" And B903A.Text <> "B" And B903A.Text <> "C" And B903A.Text <> "D") Then
             If B903A.Text = "" Then
                 B903.Text = "" : B903B.Text = ""
             ElseIf B903A.Text <> "A" And B903A.Text <> "B" And B903A.Text <> "C" And B903A.Text <> "D" Then
@@ -345,10 +345,10 @@ Partial Public Class CAPF122
 
     Private Sub B903B_LostFocus(sender As Object, e As EventArgs) Handles B903B.LostFocus
         If c122Value = B903B.Text Or Not IsNumeric(ID.Text) Then Exit Sub
-        If Not Len(B903.Text) = 6 Or B903A.Text = "" Or Not IsNumeric(B903B.Text) Then
+        If Not Len(B903.Text) = 6 Or B903A.Text = "" Or Not IsNumeric(B903B.Text) OrElse CDbl(B903B.Text) < 0 OrElse CDbl(B903B.Text) > 99 Then
             If B903B.Text = "" Then
                 B903.Text = "" : B903A.Text = ""
-            ElseIf Not IsNumeric(B903B.Text) Then
+            ElseIf Not IsNumeric(B903B.Text) OrElse CDbl(B903B.Text) < 0 OrElse CDbl(B903B.Text) > 99 Then
                 MsgBox("The Grid POD entry must be a number between 0 and 99", MsgBoxStyle.Exclamation, "Entry Error") : Exit Sub
             End If
         End If

@@ -52,13 +52,13 @@ Partial Public Class CAPF122
     ''' </summary>
     Private Sub B904B_LostFocus(sender As Object, e As EventArgs) Handles B904B.LostFocus
         If c122Value <> B904B.Text And IsNumeric(ID.Text) Then
-            If Len(B904.Text) <> 6 Or B904A.Text = "" Or Not IsNumeric(B904B.Text) Then
+            If Len(B904.Text) <> 6 Or B904A.Text = "" Or Not IsNumeric(B904B.Text) OrElse CDbl(B904B.Text) < 0 OrElse CDbl(B904B.Text) > 99 Then
                 ' Emptying the POD also clears the grid and section, which leads to a NULL write
                 ' below.
                 If B904B.Text = "" Then
                     B904.Text = ""
                     B904A.Text = ""
-                ElseIf Not IsNumeric(B904B.Text) Then
+                ElseIf Not IsNumeric(B904B.Text) OrElse CDbl(B904B.Text) < 0 OrElse CDbl(B904B.Text) > 99 Then
                     MsgBox("The Grid POD entry must be a number between 0 and 99", MsgBoxStyle.Exclamation, "Entry Error")
                     Exit Sub
                 End If
@@ -114,7 +114,7 @@ Partial Public Class CAPF122
     Private Sub B905A_LostFocus(sender As Object, e As EventArgs) Handles B905A.LostFocus
         If c122Value <> B905A.Text And IsNumeric(ID.Text) Then
             B905A.Text = UCase(B905A.Text)
-            If Len(B905.Text) <> 6 Or B905A.Text = "" Or Not IsNumeric(B905B.Text) Then
+            If Len(B905.Text) <> 6 Or B905A.Text = "" Or Not IsNumeric(B905B.Text) Or (B905A.Text <> "A" And B905A.Text <> "B" And B905A.Text <> "C" And B905A.Text <> "D") Then
                 If B905A.Text = "" Then
                     B905.Text = ""
                     B905B.Text = ""
@@ -141,11 +141,11 @@ Partial Public Class CAPF122
     ''' </summary>
     Private Sub B905B_LostFocus(sender As Object, e As EventArgs) Handles B905B.LostFocus
         If c122Value <> B905B.Text And IsNumeric(ID.Text) Then
-            If Len(B905.Text) <> 6 Or B905A.Text = "" Or Not IsNumeric(B905B.Text) Then
+            If Len(B905.Text) <> 6 Or B905A.Text = "" Or Not IsNumeric(B905B.Text) OrElse CDbl(B905B.Text) < 0 OrElse CDbl(B905B.Text) > 99 Then
                 If B905B.Text = "" Then
                     B905.Text = ""
                     B905A.Text = ""
-                ElseIf Not IsNumeric(B905B.Text) Then
+                ElseIf Not IsNumeric(B905B.Text) OrElse CDbl(B905B.Text) < 0 OrElse CDbl(B905B.Text) > 99 Then
                     MsgBox("The Grid POD entry must be a number between 0 and 99", MsgBoxStyle.Exclamation, "Entry Error")
                     Exit Sub
                 End If
@@ -198,7 +198,7 @@ Partial Public Class CAPF122
     Private Sub B906A_LostFocus(sender As Object, e As EventArgs) Handles B906A.LostFocus
         If c122Value <> B906A.Text And IsNumeric(ID.Text) Then
             B906A.Text = UCase(B906A.Text)
-            If Len(B906.Text) <> 6 Or B906A.Text = "" Or Not IsNumeric(B906B.Text) Then
+            If Len(B906.Text) <> 6 Or B906A.Text = "" Or Not IsNumeric(B906B.Text) Or (B906A.Text <> "A" And B906A.Text <> "B" And B906A.Text <> "C" And B906A.Text <> "D") Then
                 If B906A.Text = "" Then
                     B906.Text = ""
                     B906B.Text = ""
@@ -224,11 +224,11 @@ Partial Public Class CAPF122
     ''' </summary>
     Private Sub B906B_LostFocus(sender As Object, e As EventArgs) Handles B906B.LostFocus
         If c122Value <> B906B.Text And IsNumeric(ID.Text) Then
-            If Len(B906.Text) <> 6 Or B906A.Text = "" Or Not IsNumeric(B906B.Text) Then
+            If Len(B906.Text) <> 6 Or B906A.Text = "" Or Not IsNumeric(B906B.Text) OrElse CDbl(B906B.Text) < 0 OrElse CDbl(B906B.Text) > 99 Then
                 If B906B.Text = "" Then
                     B906.Text = ""
                     B906A.Text = ""
-                ElseIf Not IsNumeric(B906B.Text) Then
+                ElseIf Not IsNumeric(B906B.Text) OrElse CDbl(B906B.Text) < 0 OrElse CDbl(B906B.Text) > 99 Then
                     MsgBox("The Grid POD entry must be a number between 0 and 99", MsgBoxStyle.Exclamation, "Entry Error")
                     Exit Sub
                 End If
@@ -280,7 +280,7 @@ Partial Public Class CAPF122
     Private Sub B907A_LostFocus(sender As Object, e As EventArgs) Handles B907A.LostFocus
         If c122Value <> B907A.Text And IsNumeric(ID.Text) Then
             B907A.Text = UCase(B907A.Text)
-            If Len(B907.Text) <> 6 Or B907A.Text = "" Or Not IsNumeric(B907B.Text) Then
+            If Len(B907.Text) <> 6 Or B907A.Text = "" Or Not IsNumeric(B907B.Text) Or (B907A.Text <> "A" And B907A.Text <> "B" And B907A.Text <> "C" And B907A.Text <> "D") Then
                 If B907A.Text = "" Then
                     B907.Text = ""
                     B907B.Text = ""
@@ -306,11 +306,11 @@ Partial Public Class CAPF122
     ''' </summary>
     Private Sub B907B_LostFocus(sender As Object, e As EventArgs) Handles B907B.LostFocus
         If c122Value <> B907B.Text And IsNumeric(ID.Text) Then
-            If Len(B907.Text) <> 6 Or B907A.Text = "" Or Not IsNumeric(B907B.Text) Then
+            If Len(B907.Text) <> 6 Or B907A.Text = "" Or Not IsNumeric(B907B.Text) OrElse CDbl(B907B.Text) < 0 OrElse CDbl(B907B.Text) > 99 Then
                 If B907B.Text = "" Then
                     B907.Text = ""
                     B907A.Text = ""
-                ElseIf Not IsNumeric(B907B.Text) Then
+                ElseIf Not IsNumeric(B907B.Text) OrElse CDbl(B907B.Text) < 0 OrElse CDbl(B907B.Text) > 99 Then
                     MsgBox("The Grid POD entry must be a number between 0 and 99", MsgBoxStyle.Exclamation, "Entry Error")
                     Exit Sub
                 End If
@@ -362,7 +362,7 @@ Partial Public Class CAPF122
     Private Sub B908A_LostFocus(sender As Object, e As EventArgs) Handles B908A.LostFocus
         If c122Value <> B908A.Text And IsNumeric(ID.Text) Then
             B908A.Text = UCase(B908A.Text)
-            If Len(B908.Text) <> 6 Or B908A.Text = "" Or Not IsNumeric(B908B.Text) Then
+            If Len(B908.Text) <> 6 Or B908A.Text = "" Or Not IsNumeric(B908B.Text) Or (B908A.Text <> "A" And B908A.Text <> "B" And B908A.Text <> "C" And B908A.Text <> "D") Then
                 If B908A.Text = "" Then
                     B908.Text = ""
                     B908B.Text = ""
@@ -388,11 +388,11 @@ Partial Public Class CAPF122
     ''' </summary>
     Private Sub B908B_LostFocus(sender As Object, e As EventArgs) Handles B908B.LostFocus
         If c122Value <> B908B.Text And IsNumeric(ID.Text) Then
-            If Len(B908.Text) <> 6 Or B908A.Text = "" Or Not IsNumeric(B908B.Text) Then
+            If Len(B908.Text) <> 6 Or B908A.Text = "" Or Not IsNumeric(B908B.Text) OrElse CDbl(B908B.Text) < 0 OrElse CDbl(B908B.Text) > 99 Then
                 If B908B.Text = "" Then
                     B908.Text = ""
                     B908A.Text = ""
-                ElseIf Not IsNumeric(B908B.Text) Then
+                ElseIf Not IsNumeric(B908B.Text) OrElse CDbl(B908B.Text) < 0 OrElse CDbl(B908B.Text) > 99 Then
                     MsgBox("The Grid POD entry must be a number between 0 and 99", MsgBoxStyle.Exclamation, "Entry Error")
                     Exit Sub
                 End If

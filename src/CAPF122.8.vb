@@ -118,7 +118,7 @@ Partial Class CAPF122
     Private Sub B910A_LostFocus(sender As Object, e As EventArgs) Handles B910A.LostFocus
         If c122Value <> B910A.Text And IsNumeric(ID.Text) Then
             B910A.Text = UCase(B910A.Text)
-            If Not Len(B910.Text) = 6 Or B910A.Text = "" Or Not IsNumeric(B910B.Text) Then
+            If Not Len(B910.Text) = 6 Or B910A.Text = "" Or Not IsNumeric(B910B.Text) Or (B910A.Text <> "A" And B910A.Text <> "B" And B910A.Text <> "C" And B910A.Text <> "D") Then
                 If B910A.Text = "" Then
                     B910.Text = ""
                     B910B.Text = ""
@@ -146,11 +146,11 @@ Partial Class CAPF122
     ''' </summary>
     Private Sub B910B_LostFocus(sender As Object, e As EventArgs) Handles B910B.LostFocus
         If c122Value <> B910B.Text And IsNumeric(ID.Text) Then
-            If Not Len(B910.Text) = 6 Or B910A.Text = "" Or Not IsNumeric(B910B.Text) Then
+            If Not Len(B910.Text) = 6 Or B910A.Text = "" Or Not IsNumeric(B910B.Text) OrElse CDbl(B910B.Text) < 0 OrElse CDbl(B910B.Text) > 99 Then
                 If B910B.Text = "" Then
                     B910.Text = ""
                     B910A.Text = ""
-                ElseIf Not IsNumeric(B910B.Text) Then
+                ElseIf Not IsNumeric(B910B.Text) OrElse CDbl(B910B.Text) < 0 OrElse CDbl(B910B.Text) > 99 Then
                     MsgBox("The Grid POD entry must be a number between 0 and 99", 48, "Entry Error")
                     Exit Sub
                 End If
@@ -204,7 +204,7 @@ Partial Class CAPF122
     Private Sub B911A_LostFocus(sender As Object, e As EventArgs) Handles B911A.LostFocus
         If c122Value <> B911A.Text And IsNumeric(ID.Text) Then
             B911A.Text = UCase(B911A.Text)
-            If Not Len(B911.Text) = 6 Or B911A.Text = "" Or Not IsNumeric(B911B.Text) Then
+            If Not Len(B911.Text) = 6 Or B911A.Text = "" Or Not IsNumeric(B911B.Text) Or (B911A.Text <> "A" And B911A.Text <> "B" And B911A.Text <> "C" And B911A.Text <> "D") Then
                 If B911A.Text = "" Then
                     B911.Text = ""
                     B911B.Text = ""
@@ -232,11 +232,11 @@ Partial Class CAPF122
     ''' </summary>
     Private Sub B911B_LostFocus(sender As Object, e As EventArgs) Handles B911B.LostFocus
         If c122Value <> B911B.Text And IsNumeric(ID.Text) Then
-            If Not Len(B911.Text) = 6 Or B911A.Text = "" Or Not IsNumeric(B911B.Text) Then
+            If Not Len(B911.Text) = 6 Or B911A.Text = "" Or Not IsNumeric(B911B.Text) OrElse CDbl(B911B.Text) < 0 OrElse CDbl(B911B.Text) > 99 Then
                 If B911B.Text = "" Then
                     B911.Text = ""
                     B911A.Text = ""
-                ElseIf Not IsNumeric(B911B.Text) Then
+                ElseIf Not IsNumeric(B911B.Text) OrElse CDbl(B911B.Text) < 0 OrElse CDbl(B911B.Text) > 99 Then
                     MsgBox("The Grid POD entry must be a number between 0 and 99", 48, "Entry Error")
                     Exit Sub
                 End If
@@ -290,7 +290,7 @@ Partial Class CAPF122
     Private Sub B912A_LostFocus(sender As Object, e As EventArgs) Handles B912A.LostFocus
         If c122Value <> B912A.Text And IsNumeric(ID.Text) Then
             B912A.Text = UCase(B912A.Text)
-            If Not Len(B912.Text) = 6 Or B912A.Text = "" Or Not IsNumeric(B912B.Text) Then
+            If Not Len(B912.Text) = 6 Or B912A.Text = "" Or Not IsNumeric(B912B.Text) Or (B912A.Text <> "A" And B912A.Text <> "B" And B912A.Text <> "C" And B912A.Text <> "D") Then
                 If B912A.Text = "" Then
                     B912.Text = ""
                     B912B.Text = ""
@@ -318,11 +318,11 @@ Partial Class CAPF122
     ''' </summary>
     Private Sub B912B_LostFocus(sender As Object, e As EventArgs) Handles B912B.LostFocus
         If c122Value <> B912B.Text And IsNumeric(ID.Text) Then
-            If Not Len(B912.Text) = 6 Or B912A.Text = "" Or Not IsNumeric(B912B.Text) Then
+            If Not Len(B912.Text) = 6 Or B912A.Text = "" Or Not IsNumeric(B912B.Text) OrElse CDbl(B912B.Text) < 0 OrElse CDbl(B912B.Text) > 99 Then
                 If B912B.Text = "" Then
                     B912.Text = ""
                     B912A.Text = ""
-                ElseIf Not IsNumeric(B912B.Text) Then
+                ElseIf Not IsNumeric(B912B.Text) OrElse CDbl(B912B.Text) < 0 OrElse CDbl(B912B.Text) > 99 Then
                     MsgBox("The Grid POD entry must be a number between 0 and 99", 48, "Entry Error")
                     Exit Sub
                 End If
@@ -376,7 +376,7 @@ Partial Class CAPF122
     Private Sub B913A_LostFocus(sender As Object, e As EventArgs) Handles B913A.LostFocus
         If c122Value <> B913A.Text And IsNumeric(ID.Text) Then
             B913A.Text = UCase(B913A.Text)
-            If Not Len(B913.Text) = 6 Or B913A.Text = "" Or Not IsNumeric(B913B.Text) Then
+            If Not Len(B913.Text) = 6 Or B913A.Text = "" Or Not IsNumeric(B913B.Text) Or (B913A.Text <> "A" And B913A.Text <> "B" And B913A.Text <> "C" And B913A.Text <> "D") Then
                 If B913A.Text = "" Then
                     B913.Text = ""
                     B913B.Text = ""
@@ -404,11 +404,11 @@ Partial Class CAPF122
     ''' </summary>
     Private Sub B913B_LostFocus(sender As Object, e As EventArgs) Handles B913B.LostFocus
         If c122Value <> B913B.Text And IsNumeric(ID.Text) Then
-            If Not Len(B913.Text) = 6 Or B913A.Text = "" Or Not IsNumeric(B913B.Text) Then
+            If Not Len(B913.Text) = 6 Or B913A.Text = "" Or Not IsNumeric(B913B.Text) OrElse CDbl(B913B.Text) < 0 OrElse CDbl(B913B.Text) > 99 Then
                 If B913B.Text = "" Then
                     B913.Text = ""
                     B913A.Text = ""
-                ElseIf Not IsNumeric(B913B.Text) Then
+                ElseIf Not IsNumeric(B913B.Text) OrElse CDbl(B913B.Text) < 0 OrElse CDbl(B913B.Text) > 99 Then
                     MsgBox("The Grid POD entry must be a number between 0 and 99", 48, "Entry Error")
                     Exit Sub
                 End If

@@ -8,7 +8,7 @@ Partial Public Class CAPF122
 	Private Sub B914A_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles B914A.LostFocus
 		If c122Value <> B914A.Text And IsNumeric(ID.Text) Then
 			B914A.Text = UCase(B914A.Text)
-			If (Len(B914.Text) = 6 And B914A.Text <> "" And IsNumeric(B914B.Text)) = False Then
+			If (Len(B914.Text) = 6 And B914A.Text <> "" And IsNumeric(B914B.Text)) = False Or (B914A.Text <> "A" And B914A.Text <> "B" And B914A.Text <> "C" And B914A.Text <> "D") Then
 				If B914A.Text = "" Then
 					B914.Text = ""
 					B914B.Text = ""
@@ -34,12 +34,12 @@ Partial Public Class CAPF122
     End Sub
 	Private Sub B914B_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles B914B.LostFocus
 		If c122Value <> B914B.Text And IsNumeric(ID.Text) Then
-			If (Len(B914.Text) = 6 And B914A.Text <> "" And IsNumeric(B914B.Text)) = False Then
+			If (Len(B914.Text) = 6 And B914A.Text <> "" And IsNumeric(B914B.Text)) = False OrElse CDbl(B914B.Text) < 0 OrElse CDbl(B914B.Text) > 99 Then
 				If B914B.Text = "" Then
 					B914.Text = ""
 					B914A.Text = ""
 				Else
-					If Not IsNumeric(B914B.Text) Then
+					If Not IsNumeric(B914B.Text) OrElse CDbl(B914B.Text) < 0 OrElse CDbl(B914B.Text) > 99 Then
 						MsgBox("The Grid POD entry must be a number between 0 and 99", MsgBoxStyle.Exclamation, "Entry Error")
 						Exit Sub
 					End If
@@ -88,7 +88,7 @@ Partial Public Class CAPF122
 	Private Sub B915A_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles B915A.LostFocus
 		If c122Value <> B915A.Text And IsNumeric(ID.Text) Then
 			B915A.Text = UCase(B915A.Text)
-			If (Len(B915.Text) = 6 And B915A.Text <> "" And IsNumeric(B915B.Text)) = False Then
+			If (Len(B915.Text) = 6 And B915A.Text <> "" And IsNumeric(B915B.Text)) = False Or (B915A.Text <> "A" And B915A.Text <> "B" And B915A.Text <> "C" And B915A.Text <> "D") Then
 				If B915A.Text = "" Then
 					B915.Text = ""
 					B915B.Text = ""
@@ -113,12 +113,12 @@ Partial Public Class CAPF122
 	End Sub
 	Private Sub B915B_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles B915B.LostFocus
 		If c122Value <> B915B.Text And IsNumeric(ID.Text) Then
-			If (Len(B915.Text) = 6 And B915A.Text <> "" And IsNumeric(B915B.Text)) = False Then
+			If (Len(B915.Text) = 6 And B915A.Text <> "" And IsNumeric(B915B.Text)) = False OrElse CDbl(B915B.Text) < 0 OrElse CDbl(B915B.Text) > 99 Then
 				If B915B.Text = "" Then
 					B915.Text = ""
 					B915A.Text = ""
 				Else
-					If Not IsNumeric(B915B.Text) Then
+					If Not IsNumeric(B915B.Text) OrElse CDbl(B915B.Text) < 0 OrElse CDbl(B915B.Text) > 99 Then
 						MsgBox("The Grid POD entry must be a number between 0 and 99", MsgBoxStyle.Exclamation, "Entry Error")
 						Exit Sub
 					End If

@@ -86,6 +86,10 @@ Public Class CAPF122Tests
         Assert.Contains("POD entry must be a number", Edit(f, "B901B", "x").Single)
         Assert.Empty(Edit(f, "B901B", "50"))
         Assert.Equal("SEA123A,50", Column(f, "b901"))
+        Assert.Contains("A, B, C, or D", Edit(f, "B901A", "E").Single)
+        f.B901A.Text = "A"
+        Assert.Contains("between 0 and 99", Edit(f, "B901B", "150").Single)
+        Assert.Equal("SEA123A,50", Column(f, "b901"))
         f.Close()
     End Sub
 
