@@ -54,23 +54,23 @@ Partial Public Class IAP
         ' This folder scan runs only while the box is checked; any file name
         ' containing "ICS209_" counts as found.
         If IncludeICS209.Checked Then
-        Dim f As New IO.DirectoryInfo(BuildTargetPDFfolder(Incident_Date))
-        Dim InFiles = f.GetFiles
-        Dim bFound As Boolean = False
-        For Each fFile In InFiles
-            Dim index As Integer
-            index = InStr(fFile.Name, "ICS209_")
-            If index > 0 Then
-                bFound = True
-                Exit For
+            Dim f As New IO.DirectoryInfo(BuildTargetPDFfolder(Incident_Date))
+            Dim InFiles = f.GetFiles
+            Dim bFound As Boolean = False
+            For Each fFile In InFiles
+                Dim index As Integer
+                index = InStr(fFile.Name, "ICS209_")
+                If index > 0 Then
+                    bFound = True
+                    Exit For
+                End If
+            Next
+            If Not bFound Then
+                If MsgBox("The is no printed ICS 209 document in the archive for the operational period. ",
+                                      MsgBoxStyle.OkCancel +
+                                      MsgBoxStyle.Information,
+                                      "ICS 208") <> MsgBoxResult.Ok Then IncludeICS209.Checked = False
             End If
-        Next
-        If Not bFound Then
-            If MsgBox("The is no printed ICS 209 document in the archive for the operational period. ",
-                                  MsgBoxStyle.OkCancel +
-                                  MsgBoxStyle.Information,
-                                  "ICS 208") <> MsgBoxResult.Ok Then IncludeICS209.Checked = False
-        End If
         End If
         Button1.Enabled = ItemIsChecked()
     End Sub
