@@ -213,108 +213,108 @@ Partial Module SystemCommon1
         streamWriterObj1 = New StreamWriter(path215RTF)
         Try
 
-        SQLquery("SELECT * FROM ICS211 WHERE wing='" + MySqlHelper.EscapeString(Trim(WingID)) + "' AND incident='" + MySqlHelper.EscapeString(If(incident_Numbers(0), "")) + "' and incidentdate='" + MYSQLdate(Incident_Date) + "' ORDER BY stagingArea, name")
+            SQLquery("SELECT * FROM ICS211 WHERE wing='" + MySqlHelper.EscapeString(Trim(WingID)) + "' AND incident='" + MySqlHelper.EscapeString(If(incident_Numbers(0), "")) + "' and incidentdate='" + MYSQLdate(Incident_Date) + "' ORDER BY stagingArea, name")
 
-        For pageNo = 1 To 1
-            temp215 = System.Windows.Forms.Application.StartupPath + "\ics215.txt"
-            streamReaderObj = New StreamReader(temp215)
-            strB = streamReaderObj.ReadToEnd()
+            For pageNo = 1 To 1
+                temp215 = System.Windows.Forms.Application.StartupPath + "\ics215.txt"
+                streamReaderObj = New StreamReader(temp215)
+                strB = streamReaderObj.ReadToEnd()
 
-            ' Each field is a five-character marker: "*%" followed by a three-digit code.
-            pointerPos = InStr(strB, "*%")
-            Do While pointerPos > 0 And Not bEmpty
-                ' The hundreds digit picks the row and the last two digits pick the field; 210 is
-                ' row 2, column 0, field 5.
-                fileNo = Val(Mid(strB, pointerPos + 2, 3))
-                temp215 = ""
-                ' When dFlag is False every marker is replaced by empty text, giving a blank form.
-                If dFlag Then
-
-                    rowPos = Int(fileNo / 100)
-                    If (fileNo Mod 100) < 32 Then
-                        colP = 0
-                    ElseIf (fileNo Mod 100) < 57 Then
-                        colP = 1
-                    Else
-                        colP = 2
-                    End If
-                    ' Codes 82, 83 and 84 go to columns 0, 1 and 2, overriding the ranges above.
-                    If (fileNo Mod 100) = 82 Then colP = 0
-                    If (fileNo Mod 100) = 83 Then colP = 1
-                    If (fileNo Mod 100) = 84 Then colP = 2
-
-                    pos = (fileNo Mod 100)
-                    If pos < 32 Then
-                        colCPos = (fileNo Mod 100) - 5
-                    ElseIf pos < 57 Then
-                        colCPos = (fileNo Mod 100) - 30
-                    Else
-                        colCPos = (fileNo Mod 100) - 55
-                    End If
-                    ' Codes 82 to 84 all use field 22 of their column.
-                    If pos = 82 Or pos = 83 Or pos = 84 Then
-                        colCPos = 22
-                    End If
-                    ' The last five codes of each column range shift one field on, so 27 maps to
-                    ' field 23 and does not collide with codes 82 to 84.
-                    If (pos >= 27 And pos <= 31) Or (pos >= 52 And pos <= 56) Or (pos >= 77 And pos <= 81) Then
-                        colCPos = colCPos + 1
-                    End If
-
-                    ' Codes 0 to 2 come from module state and opPeriod. Code 3 stays blank. Fields
-                    ' 4 and 5 of rows 0 to 6 come from tMatrix. All other codes come from matrix
-                    ' through fix215.
-                    Select Case fileNo
-                        Case 3
-                        Case 0
-                            temp215 = incident_Numbers(0)
-                        Case 1
-                            temp215 = Format(Incident_Date, "MM/dd/yyyy")
-                        Case 2
-                            temp215 = opPeriod
-                        Case 4
-                            temp215 = tMatrix(0, 0)
-                        Case 5
-                            temp215 = tMatrix(0, 1)
-                        Case 104
-                            temp215 = tMatrix(1, 0)
-                        Case 105
-                            temp215 = tMatrix(1, 1)
-                        Case 204
-                            temp215 = tMatrix(2, 0)
-                        Case 205
-                            temp215 = tMatrix(2, 1)
-                        Case 304
-                            temp215 = tMatrix(3, 0)
-                        Case 305
-                            temp215 = tMatrix(3, 1)
-                        Case 404
-                            temp215 = tMatrix(4, 0)
-                        Case 405
-                            temp215 = tMatrix(4, 1)
-                        Case 504
-                            temp215 = tMatrix(5, 0)
-                        Case 505
-                            temp215 = tMatrix(5, 1)
-                        Case 604
-                            temp215 = tMatrix(6, 0)
-                        Case 605
-                            temp215 = tMatrix(6, 1)
-                        Case Else
-                            temp215 = fix215(matrix(rowPos, colP, colCPos))
-                    End Select
-
-                End If
-                ' Cuts out the five marker characters and splices in the value. The search
-                ' restarts at the top of the text, so markers are filled in order of appearance.
-                strB = Mid(strB, 1, pointerPos - 1) + temp215 + Mid(strB, pointerPos + 5, Len(strB) - pointerPos - 4)
+                ' Each field is a five-character marker: "*%" followed by a three-digit code.
                 pointerPos = InStr(strB, "*%")
-            Loop
-            outString = outString + strB
-            streamReaderObj.Close()
-            streamReaderObj = Nothing
-        Next
-        streamWriterObj1.WriteLine(outString)
+                Do While pointerPos > 0 And Not bEmpty
+                    ' The hundreds digit picks the row and the last two digits pick the field; 210 is
+                    ' row 2, column 0, field 5.
+                    fileNo = Val(Mid(strB, pointerPos + 2, 3))
+                    temp215 = ""
+                    ' When dFlag is False every marker is replaced by empty text, giving a blank form.
+                    If dFlag Then
+
+                        rowPos = Int(fileNo / 100)
+                        If (fileNo Mod 100) < 32 Then
+                            colP = 0
+                        ElseIf (fileNo Mod 100) < 57 Then
+                            colP = 1
+                        Else
+                            colP = 2
+                        End If
+                        ' Codes 82, 83 and 84 go to columns 0, 1 and 2, overriding the ranges above.
+                        If (fileNo Mod 100) = 82 Then colP = 0
+                        If (fileNo Mod 100) = 83 Then colP = 1
+                        If (fileNo Mod 100) = 84 Then colP = 2
+
+                        pos = (fileNo Mod 100)
+                        If pos < 32 Then
+                            colCPos = (fileNo Mod 100) - 5
+                        ElseIf pos < 57 Then
+                            colCPos = (fileNo Mod 100) - 30
+                        Else
+                            colCPos = (fileNo Mod 100) - 55
+                        End If
+                        ' Codes 82 to 84 all use field 22 of their column.
+                        If pos = 82 Or pos = 83 Or pos = 84 Then
+                            colCPos = 22
+                        End If
+                        ' The last five codes of each column range shift one field on, so 27 maps to
+                        ' field 23 and does not collide with codes 82 to 84.
+                        If (pos >= 27 And pos <= 31) Or (pos >= 52 And pos <= 56) Or (pos >= 77 And pos <= 81) Then
+                            colCPos = colCPos + 1
+                        End If
+
+                        ' Codes 0 to 2 come from module state and opPeriod. Code 3 stays blank. Fields
+                        ' 4 and 5 of rows 0 to 6 come from tMatrix. All other codes come from matrix
+                        ' through fix215.
+                        Select Case fileNo
+                            Case 3
+                            Case 0
+                                temp215 = incident_Numbers(0)
+                            Case 1
+                                temp215 = Format(Incident_Date, "MM/dd/yyyy")
+                            Case 2
+                                temp215 = opPeriod
+                            Case 4
+                                temp215 = tMatrix(0, 0)
+                            Case 5
+                                temp215 = tMatrix(0, 1)
+                            Case 104
+                                temp215 = tMatrix(1, 0)
+                            Case 105
+                                temp215 = tMatrix(1, 1)
+                            Case 204
+                                temp215 = tMatrix(2, 0)
+                            Case 205
+                                temp215 = tMatrix(2, 1)
+                            Case 304
+                                temp215 = tMatrix(3, 0)
+                            Case 305
+                                temp215 = tMatrix(3, 1)
+                            Case 404
+                                temp215 = tMatrix(4, 0)
+                            Case 405
+                                temp215 = tMatrix(4, 1)
+                            Case 504
+                                temp215 = tMatrix(5, 0)
+                            Case 505
+                                temp215 = tMatrix(5, 1)
+                            Case 604
+                                temp215 = tMatrix(6, 0)
+                            Case 605
+                                temp215 = tMatrix(6, 1)
+                            Case Else
+                                temp215 = fix215(matrix(rowPos, colP, colCPos))
+                        End Select
+
+                    End If
+                    ' Cuts out the five marker characters and splices in the value. The search
+                    ' restarts at the top of the text, so markers are filled in order of appearance.
+                    strB = Mid(strB, 1, pointerPos - 1) + temp215 + Mid(strB, pointerPos + 5, Len(strB) - pointerPos - 4)
+                    pointerPos = InStr(strB, "*%")
+                Loop
+                outString = outString + strB
+                streamReaderObj.Close()
+                streamReaderObj = Nothing
+            Next
+            streamWriterObj1.WriteLine(outString)
         Finally
             streamWriterObj1.Close()
         End Try
