@@ -30,7 +30,7 @@ Partial Public Class CAPF122
         S = SQLquery("SELECT name FROM ICS211 WHERE capid=" & userCAPID & " AND incident='" & fixTic(SystemCommon1.incident_Numbers(0)) & "' AND incidentDate='" & MYSQLdate(Incident_Date) & "'")
         ' Keeps only the part of the stored name before the first comma (or the whole name when
         ' it has none), then appends the wing suffix.
-        If Not dataEOF(S) Then r = S.Tables(0).Rows(0) : reportedBy.Text = If(InStr(r("name"), ",") > 0, Mid(r("name"), 1, InStr(r("name"), ",") - 1), Mid(r("name"), 1)) & "/" & Trim(WingID) & "WNG-CAP"
+        If Not dataEOF(S) Then r = S.Tables(0).Rows(0) : reportedBy.Text = If(InStr(r("name"), ",") > 0, Mid(r("name"), 1, InStr(r("name"), ",") - 1), r("name")) & "/" & Trim(WingID) & "WNG-CAP"
         WingSelector.Items.Clear()
         WingSelector.Items.Add(Trim(WingID))
         ' Wings from ICS211 and ICS218 are merged without case-sensitive duplicates. The own wing
