@@ -50,7 +50,7 @@ Partial Module SystemCommon1
             If IsDate(opPeriod) Then
                 ' Keeps sorties with etd in the window from opPeriod up to, but not including,
                 ' opPeriod plus opPeriodHours.
-                incidentQuery = " AND CAPF104.etd>='" & MySqlHelper.EscapeString(opPeriod) & "' AND  CAPF104.etd<'" & DateAdd(DateInterval.Hour, opPeriodHours, CDate(opPeriod)).ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "'"
+                incidentQuery = " AND CAPF104.etd>='" & MySqlHelper.EscapeString(opPeriod) & "' AND  CAPF104.etd<'" & MYSQLdate(DateAdd(DateInterval.Hour, opPeriodHours, CDate(opPeriod))) & "'"
                 periodTitle = " - Op Period " & opPeriod
 
             Else
