@@ -11,10 +11,6 @@ Partial Public Class SituationUnitManager
             "[Not Assigned]" & "   " & "At Base" & "   "
         Dim Tasking As String = vehType.Text & " " & _
                 VehStatus.Text & " [" & VehAssignment.Text & "]"
-        ' deciLat and deciLong are decimal degrees to four places; 45 degrees 30 minutes gives
-        ' 45.5000.
-        Dim deciLat As String = If(IsNumeric(VehLatMin.Text) AndAlso IsNumeric(VehLatDeg.Text), FormatNumber(CDbl(VehLatMin.Text) / 60 + CDbl(VehLatDeg.Text), 4, True, , ), "")
-        Dim deciLong As String = If(IsNumeric(VehLongMin.Text) AndAlso IsNumeric(VehLongDeg.Text), FormatNumber(CDbl(VehLongMin.Text) / 60 + CDbl(VehLongDeg.Text), 4, True, , ), "")
 
         Dim lat As Double = 0
         Dim lon As Double = 0
