@@ -260,10 +260,11 @@ Public Class ICS206
         ' showForm runs after clearForm, so fields with no stored value stay blank instead of
         ' keeping the previous base's data.
         showForm()
-        GroupBox1.Enabled = (medFacilityName.Text <> "New ...")
-        GroupBox2.Enabled = (medFacilityName.Text <> "New ...")
-        GroupBox4.Enabled = (medFacilityName.Text <> "New ...")
-        Procedures.Enabled = (medFacilityName.Text <> "New ...")
+        Dim facilityChosen As Boolean = medFacilityName.Text <> "New ..."
+        GroupBox1.Enabled = facilityChosen
+        GroupBox2.Enabled = facilityChosen
+        GroupBox4.Enabled = facilityChosen
+        Procedures.Enabled = facilityChosen
     End Sub
 
     Private Sub AidName1_GotFocus(sender As Object, e As EventArgs) Handles AidName1.GotFocus, AidLoc1.GotFocus, _
