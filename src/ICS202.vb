@@ -212,6 +212,7 @@ Public Class ICS202
             Dim eventID As String = Now.ToFileTimeUtc.ToString
             start &= ", '" & eventID & "'"
             comm = "INSERT INTO ICS202 (" & em & ") VALUES (" & start & ")"
+            id.Text = eventID
         End If
         SQLexecute(comm)
         ICS202PDF(ICPname.Text, myMissionName, thisEventTime, False)

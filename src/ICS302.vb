@@ -85,6 +85,7 @@ Public Class ICS302
     Private Sub leads_SelectedIndexChanged(sender As Object, e As EventArgs) Handles leads.SelectedIndexChanged
         If leads.Text = "New ..." Then
             leadRecieved.Text = Now
+            leadClosed.Text = ""
             LeadType.Enabled = True
             leadRecieved.Enabled = True
             LeadType.Select()

@@ -171,6 +171,8 @@ Public Class ICSFormsTests
             f.ICS202Objective.Text = "LOCATE THE AIRCRAFT"
             f.F012.Checked = True
             CallPrivate(f, "ICS202Enter_Click")
+            ' Saved again in the same sitting, it updates the row it stored.
+            CallPrivate(f, "ICS202Enter_Click")
         End Using
         Assert.Equal(#12/14/2026 6:00:00 AM#, CDate(Scalar("SELECT startTime FROM ICS202 WHERE incident='" & mission & "'")))
         Using f = NewICS202()
@@ -357,6 +359,14 @@ Public Class ICSFormsTests
         Assert.Equal({"ICS302_1_Smoke.pdf", "New ..."}, f.leads.Items.Cast(Of String))
         f.showOpen.Checked = True
         Assert.Equal({"ICS302_2_Sound.pdf", "New ..."}, f.leads.Items.Cast(Of String))
+        ' A new lead saved after viewing a closed one is stored open.
+        f.showAll.Checked = True
+        Try
+            f.leads.Text = "ICS302_1_Smoke.pdf"
+        Catch ex As ComponentModel.Win32Exception
+        End Try
+        SaveLead(f, "Sound")
+        Assert.True(IsDBNull(Scalar("SELECT leadclosed FROM leads WHERE incident='" & incident & "' AND leadNumber=3")))
         CallPrivate(f, "ExitToolStripMenuItem_Click")
         Assert.Equal(Color.Lime, CType(f.callButton, Button).BackColor)
     End Sub
