@@ -70,6 +70,7 @@ Partial Public Class CAPF122
             B915.Text = ""
             B915A.Text = ""
             B915B.Text = ""
+            G1.Text = ""
         Else
             clear122()
         End If

@@ -58,7 +58,11 @@ Public Class CAPF122Tests
     Public Sub RefreshRecountsAndSwitchingWingShowsItsCounts()
         Dim f = Open122(DialogResult.Yes)
         SQLexecute("INSERT INTO ICS211 (fid, capid, name, incident, incidentDate, wing, wmirsWing) VALUES ('r1', 1, 'Roe, Ann', '" & incident_Numbers(0) & "', '" & MYSQLdate(Today) & "', 'NV', NULL), ('r2', 2, 'Poe, Bo', '" & incident_Numbers(0) & "', '" & MYSQLdate(Today) & "', 'NV', 'CA')")
+        SQLexecute("INSERT INTO leads (fid, type, resolution, incident, incidentDate, closed) VALUES ('L7', 'Smoke', 'Campfire', '" & incident_Numbers(0) & "', '" & MYSQLdate(Today) & "', 1)")
         CallPrivate(f, "MenuItem2_Click")
+        CallPrivate(f, "MenuItem2_Click")
+        ' The closed lead is listed once, however often the report is refreshed.
+        Assert.Equal(2, Split(Column(f, "g1").ToString, "Lead L7 - Smoke").Length)
         Assert.Equal("1", f.B8.Text)
         Assert.Contains("|pers^1|/pers^", Column(f, "multiWing").ToString)
         f.WingSelector.Text = "CA"
