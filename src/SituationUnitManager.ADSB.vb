@@ -471,7 +471,10 @@ Partial Public Class SituationUnitManager
 
                 Dim whereThey As String = ""
                 For Each bar As DataRow In ds.Tables(0).Rows
-
+                    ' Each sortie's records go to its own aircraft.
+                    Dim barSortie As DataTable = situationQuery("SELECT * FROM SortieList WHERE " & fixIncidentNumbers("Incident") & " AND sortieNumber=@p0", bar("sortie"))
+                    If barSortie.Rows.Count = 0 Then Continue For
+                    sortieRecord = barSortie.Rows(0) : comTail = sortieRecord("tailNo")
 
                     whereThey = ""
 

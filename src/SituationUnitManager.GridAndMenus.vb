@@ -309,8 +309,8 @@ Partial Public Class SituationUnitManager
         Dim SQLcommand2 As String = ""
         Dim SQLcmd As String = ""
 
-        If IsNumeric(grid.Item(3, rowSelect).Value) Then
-            ' update the existing flag
+        If IsNumeric(grid.Item(3, rowSelect).Value) AndAlso grid.Item(0, rowSelect).Value = "Pin" Then
+            ' update the existing flag; any other selected object is left as it is
             SQLcmd = "V00=" & fixBlank(FlagName.Text)
             SQLcmd &= ", V01=" & fixBlank(FlagRadius.Text)
             SQLcmd &= ", V02=" & fixBlank(FlagColor.Text)

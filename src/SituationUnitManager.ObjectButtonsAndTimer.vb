@@ -508,9 +508,9 @@ Partial Public Class SituationUnitManager
         Dim myIn As Integer = InStr(viewpointText, lookfor)
         ' The first closing tag after the opening one marks the end of the value.
         Dim myOut As Integer = InStr(myIn, viewpointText, "</")
-        Dim laLo As latLong = toDegrees(Mid$(viewpointText, myIn + Len(lookfor), myOut - myIn - Len(lookfor)), 3)
-        ' Degrees are negated for display, while minutes are shown unchanged.
-        viewLongDeg.Text = -CDbl(laLo.degrees)
+        ' The western longitude is negated before it is split, so degrees and minutes both count west.
+        Dim laLo As latLong = toDegrees(-CDbl(Mid$(viewpointText, myIn + Len(lookfor), myOut - myIn - Len(lookfor))), 3)
+        viewLongDeg.Text = laLo.degrees
         viewLongMin.Text = laLo.minutes
 
         lookfor = "<latitude>"

@@ -181,18 +181,19 @@ Partial Module SystemCommon1
             ds2 = SQLquery("SELECT latitude, longitude FROM PUBARPTS WHERE ident='" & fixTic(stageArea) &
                            "'")
 
+            ' Every vehicle has its own entry, placed at its staging area where that is found.
+            ReDim Preserve VehTable(vehCount + 1)
+            VehTable(vehCount).tail = oneRec("asset").ToString
+            VehTable(vehCount).type = oneRec("vehtype").ToString
+            VehTable(vehCount).fid = fid
+
             'write a location reference for most recent report
             If Not dataEOF(ds2) Then
                 twoRec = ds2.Tables(0).Rows(0)
-                ReDim Preserve VehTable(vehCount + 1)
-
-                VehTable(vehCount).tail = oneRec("asset").ToString
-                VehTable(vehCount).type = oneRec("vehtype").ToString
                 VehTable(vehCount).latitude = CDbl(twoRec("latitude"))
                 VehTable(vehCount).longitude = CDbl(twoRec("longitude"))
                 VehTable(vehCount).callSign = ""
                 VehTable(vehCount).lastTime = Incident_Date.ToString
-                VehTable(vehCount).fid = fid
 
                 q1 &= ", V05"
                 q2 &= ", " & Int(twoRec("latitude"))

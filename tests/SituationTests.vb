@@ -77,8 +77,18 @@ Public Class SituationTests
         CallPrivate(console, "grid_CellClick", console.grid, New DataGridViewCellEventArgs(0, console.grid.RowCount - 1))
         console.FlagName.Text = "Base camp" : console.FlagLatitudeDeg.Text = "40" : console.FlagLongitudeDeg.Text = "111"
         CallPrivate(console, "Button2_Click_1")
+        SQLexecute("INSERT INTO SituationObjects (incidentName, objType, V00, fid) VALUES ('" & myMissionName & "', 'Circle', 'Search ring', '77')")
+        CallPrivate(console, "fillGrid")
         CallPrivate(console, "grid_CellClick", console.grid, New DataGridViewCellEventArgs(0, RowOf(console.grid, "Pin")))
         Assert.Equal("Base camp", console.FlagName.Text)
+        ' The pin's form stays open when a circle, which has no form, is chosen; saving stores a
+        ' new pin and leaves the circle as it is.
+        CallPrivate(console, "grid_CellClick", console.grid, New DataGridViewCellEventArgs(0, RowOf(console.grid, "Circle")))
+        Assert.True(console.FlagObject.Visible)
+        console.FlagName.Text = "Water point"
+        CallPrivate(console, "Button2_Click_1")
+        Assert.Equal(2L, SQLquery("SELECT COUNT(*) FROM SituationObjects WHERE objType='Pin' AND V00 IN ('Base camp', 'Water point') AND incidentName='" & myMissionName & "'").Tables(0).Rows(0)(0))
+        Assert.Equal("Search ring", SQLquery("SELECT V00 FROM SituationObjects WHERE fid='77'").Tables(0).Rows(0)(0))
         console.Close()
     End Sub
 
@@ -170,6 +180,15 @@ Public Class SituationTests
         Dim row = SQLquery("SELECT V05, V07 FROM SituationObjects WHERE `group`='Master' AND V00='N9876C'").Tables(0).Rows(0)
         Assert.Equal("38 77", row(0) & " " & row(1))
         Assert.Contains("-77.040200,38.851200", File.ReadAllText(DropBoxPath & "/Aircraft - N9876C.kml"))
+        ' Position reports of two sorties in one pull each move their own aircraft.
+        For Each s In {"7|40.25|-111.5", "8|41.5|-112.5"}
+            Dim v = s.Split("|"c)
+            SQLexecute("INSERT INTO SortieList (wing, incident, sortieNumber, tailNo, status, estDeparture) VALUES ('" & WingID & "', '99M0001', 'S1" & v(0) & "', 'N" & v(0) & "000A', 'Active', '" & MYSQLdate(Now) & "')")
+            SQLexecute("INSERT INTO CAPF110 (mission, sortie, mType, latitude, longitude, ztime) VALUES ('99M0001', 'S1" & v(0) & "', 'Position', " & v(1) & ", " & v(2) & ", '" & MYSQLdate(Now) & "')")
+        Next
+        CallPrivate(console, "fillGrid")
+        CallPrivate(console, "ADSBToolStripMenuItem_Click")
+        Assert.Equal({"N7000A 40", "N8000A 41"}, SQLquery("SELECT V00, V05 FROM SituationObjects WHERE `group`='Master' AND V00 IN ('N7000A', 'N8000A') ORDER BY V00").Tables(0).Rows.Cast(Of DataRow).Select(Function(g) g(0) & " " & g(1)))
         console.Close()
     End Sub
     <Fact>
@@ -189,13 +208,29 @@ Public Class SituationTests
     End Sub
 
     <Fact>
+    Public Sub VehiclesAreDrawnFromTheirTrackerWhenTheirStagingAreaIsUnknown()
+        Dim console = OpenConsole()
+        GoogleDelayTime = 0
+        For Each asset In {"GT-1", "GT-2", "GT-3"}
+            SQLexecute("INSERT INTO ICS218 (wing, incident, incidentDate, aircraft, asset, number, vehType, stagingArea) VALUES ('" & WingID & "', '" & incident_Number & "', '" & MYSQLdate(Incident_Date) & "', 0, '" & asset & "', '1', 'Ground Team', 'NOWHERE')")
+        Next
+        SQLexecute("INSERT INTO APRS (id, latitude, longitude, eventTimeStamp) VALUES ('GT-3', 39.5, 119.75, '" & MYSQLdate(Now) & "')")
+        showVehicleLocation()
+        Dim row = SQLquery("SELECT V05, V07 FROM SituationObjects WHERE V00='GT-3' AND incidentName='" & myMissionName & "'").Tables(0).Rows(0)
+        Assert.Equal("39 119", row(0) & " " & row(1))
+        console.Close()
+    End Sub
+
+    <Fact>
     Public Sub ViewpointIsReadEditedAndWrittenAndCrashSitesAreWritten()
         Dim console = OpenConsole()
         CallPrivate(console, "ViewpointToolStripMenuItem_Click")
         Assert.Equal("39", console.viewLatDeg.Text)
+        Assert.Equal("98 30.000", console.viewLongDeg.Text & " " & console.viewLongMin.Text)
         console.viewMiles.Text = "100"
         CallPrivate(console, "Button8_Click")
         Assert.Contains("<altitude>160934<", File.ReadAllText(DropBoxPath & "/viewpoint.kml"))
+        Assert.Contains("<longitude>-98.5<", File.ReadAllText(DropBoxPath & "/viewpoint.kml"))
         Dim remarks = Guid.NewGuid.ToString("N")
         SQLexecute("INSERT INTO CrashLocator (wing, latitude, longitude, remarks) VALUES ('" & WingID & "', 39.5, -119.75, '" & remarks & "')")
         GoogleDelayTime = 0
