@@ -377,7 +377,7 @@ Partial Public Class IAP
             Dim MyTest As DataSet
             Dim notOK As Boolean = False
             Dim NewDocument As ICS202
-            MyTest = SQLquery("SELECT id FROM ICS202 WHERE  facility='" & fixTic(ICPName.Text) & "' AND incident='" & fixTic(myMissionName) & "' AND incidentDate='" & MYSQLdate(Incident_Date) & "'")
+            MyTest = SQLquery("SELECT id FROM ICS202 WHERE  facility='" & fixTic(ICPName.Text) & "' AND incident='" & fixTic(myMissionName) & "' AND startTime='" & MYSQLdate(CDate(Mid(PeriodSelector.Text, 1, 14))) & "'")
             If dataEOF(MyTest) Then notOK = True
             If notOK Then
                 ' MsgBox returns 1 for OK. Cancel unchecks the box.
@@ -401,6 +401,8 @@ Partial Public Class IAP
                 Else
                     IncludeICS202.Checked = False
                 End If
+            Else
+                ICS202PDF(ICPName.Text, myMissionName, CDate(Mid(PeriodSelector.Text, 1, 14)), False)
             End If
         End If
         ' Recomputed after every change, whether the box was checked or unchecked.

@@ -61,6 +61,10 @@ Public Class IAPTests
             Assert.Contains("internet connection is required", w.Messages(3))
         End Using
         Assert.True(IO.File.Exists(Folder() & "ICS203.pdf") AndAlso IO.File.Exists(Folder() & "ICS207.pdf"))
+        ' The period's ICS 202, found in the archive, is printed for the plan.
+        SQLexecute("INSERT INTO ICS202 (facility, incident, incidentDate, startTime, objectives, fid) VALUES ('NORTH ICP', '" & myMissionName & "', '2026-12-14 06:00:00', '2026-12-14 06:00:00', 'LOCATE THE AIRCRAFT', '" & myMissionName & "')")
+        f.IncludeICS202.Checked = True
+        Assert.True(f.IncludeICS202.Checked AndAlso IO.File.Exists(Folder() & "ICS202.pdf"))
         Assert.False(f.IncludeICS201.Checked Or f.IncludeICS205.Checked Or f.includeICS208.Checked Or f.IncludeWeather.Checked)
         Assert.Equal({"ST MARY"}, f.MedFacilities.Items.Cast(Of Object))
         f.EditMedicalPlanICS206ToolStripMenuItem.PerformClick()
