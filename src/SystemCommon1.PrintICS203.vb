@@ -350,9 +350,7 @@ Partial Module SystemCommon1
                         End Try
                     Case "DOSC"
                         Try
-                            ' DOSC writes Chief_3, the same key LSC uses, so only whichever of the
-                            ' two rows comes first reaches the form.
-                            pp.Add("Chief_3", dr.Item("leader"))
+                            pp.Add("Deputy_6", dr.Item("leader"))
                         Catch ex As Exception
 
                         End Try

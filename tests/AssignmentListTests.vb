@@ -67,7 +67,7 @@ Public Class AssignmentListTests
     <Fact>
     Public Sub PrintFillsTheICS203Form()
         Dim mission = NewAssignmentMission()
-        For Each row In {"IC,ADA ABLE", "DOBD2,BEN BAKER", "OBD3,ADA ABLE", "LO,BEN BAKER"}
+        For Each row In {"IC,ADA ABLE", "DOBD2,BEN BAKER", "OBD3,ADA ABLE", "LO,BEN BAKER", "DOSC,CAL COOK", "LSC,DEE DANE"}
             SQLexecute("INSERT INTO ICS203 (facility, incident, incidentDate, unitType, mySection, leader) VALUES ('NORTH ICP', '" & mission & "', '2026-12-14 06:00:00', 'ICS203', '" & row.Split(","c)(0) & "', '" & row.Split(","c)(1) & "')")
         Next
         Dim f As New AssignmentList
@@ -85,6 +85,7 @@ Public Class AssignmentListTests
         Assert.Equal("BEN BAKER", fields.GetField("Liaison Officer"))
         Assert.Equal("BEN BAKER", fields.GetField("DOBD2"))
         Assert.Equal("ADA ABLE", fields.GetField("ODB3"))
+        Assert.Equal({"CAL COOK", "DEE DANE"}, {fields.GetField("Deputy_6"), fields.GetField("Chief_3")})
         pdf.Close()
     End Sub
 End Class
