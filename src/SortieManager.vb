@@ -132,6 +132,7 @@ Public Class SortieManager
                         Else
                             theWhere &= ", trackingNo=NULL"
                         End If
+                        SQLexecute("UPDATE sorties SET " & theWhere & " WHERE id=" & sr.Item("id"))
 
                     Else
                         Application.DoEvents()
@@ -180,6 +181,7 @@ Public Class SortieManager
                             fldLIst &= ", trackingNo"
                             valList &= ", '" & fixTic(rw.Item("trackingNo").ToString) & "'"
                         End If
+                        SQLexecute("INSERT INTO sorties (" & fldLIst & ") VALUES (" & valList & ")")
 
                     End If
 

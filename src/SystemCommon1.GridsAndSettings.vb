@@ -293,7 +293,7 @@ Partial Module SystemCommon1
 
     End Function
 
-    Function copy104Record(ByVal fid As String, ByVal airport As String, ByVal ata As Date) As Integer
+    Function copy104Record(ByVal fid As String, ByVal airport As String, ByVal ata As Date) As String
         Dim varChange As Integer
         Dim MySystemFields As String
         Dim fieldName As String, Value As String, dataType As String
