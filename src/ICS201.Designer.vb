@@ -678,7 +678,7 @@ Partial Class ICS201
         '
         'SqlConnection1
         '
-        Me.SqlConnection1.ConnectionString = "Data Source=db.example,1450;Initial Catalog=16_wingInfo;User Id=<db-user>;Password=<db-password>;"
+        Me.SqlConnection1.ConnectionString = r.GetSetting("ICS Toolbox", "SQL Server", "WingInfo", "Data Source=db.example,1450;Initial Catalog=16_wingInfo;User Id=<db-user>;Password=<db-password>;")
         Me.SqlConnection1.FireInfoMessageEventOnUserErrors = False
         '
         'SqlDataAdapter1

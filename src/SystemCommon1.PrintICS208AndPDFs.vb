@@ -162,7 +162,7 @@ Partial Module SystemCommon1
         ' add the image to the SQL database
         Dim connection As SqlConnection = New SqlConnection()
 
-        connection.ConnectionString = "Data Source=sqlserver.example,1450;Initial Catalog=16_wingInfo;User Id=<user>;Password=<password>;"
+        connection.ConnectionString = r.GetSetting("ICS Toolbox", "SQL Server", "WingInfo", "Data Source=sqlserver.example,1450;Initial Catalog=16_wingInfo;User Id=<user>;Password=<password>;")
         Dim sql As String = "INSERT INTO targets(targetName, photo) VALUES(@targetName, @photo)"
         Dim command As SqlCommand = New SqlCommand(sql, connection)
         Dim param As SqlParameter = New SqlParameter("@photo", SqlDbType.Image)
@@ -184,7 +184,7 @@ Partial Module SystemCommon1
     Public Function Load_Pic_Sql(id As Integer) As Image
 
         Dim connection As SqlConnection = New SqlConnection()
-        connection.ConnectionString = "Data Source=datasource;Initial Catalog=LoadTest;Persist Security Info=True;User ID=<user>;Password=<password>"
+        connection.ConnectionString = r.GetSetting("ICS Toolbox", "SQL Server", "LoadTest", "Data Source=datasource;Initial Catalog=LoadTest;Persist Security Info=True;User ID=<user>;Password=<password>")
         Dim sql As String = "select img from picture where id = " & id
         Dim command As SqlCommand = New SqlCommand(sql, connection)
         connection.Open()
@@ -299,7 +299,7 @@ Partial Module SystemCommon1
         End If
     End Sub
     Public Sub copyPDFtoDatabase(tableName As String, incidentPeriod As Date, PDFpointer As String)
-        Using DbConnection As New SqlClient.SqlConnection("Data Source=sqlserver.example,1450;Initial Catalog=16_wingInfo;User Id=<user>;Password=<password>;")
+        Using DbConnection As New SqlClient.SqlConnection(r.GetSetting("ICS Toolbox", "SQL Server", "WingInfo", "Data Source=sqlserver.example,1450;Initial Catalog=16_wingInfo;User Id=<user>;Password=<password>;"))
             DbConnection.Open()
             Dim theDoc As String = PDFpointer
             Using command As SqlClient.SqlCommand = New SqlClient.SqlCommand("Insert Into " & tableName & " (incident, incidentDate, docName, value) Values (@incident, @incidentDate, @docName, @value)", DbConnection)
@@ -316,7 +316,7 @@ Partial Module SystemCommon1
         Dim fileName As String = targetName
         Dim result As Byte()
         '? Retrieve file
-        Using DbConnection As New SqlClient.SqlConnection("Data Source=sqlserver.example,1450;Initial Catalog=16_wingInfo;User Id=<user>;Password=<password>;")
+        Using DbConnection As New SqlClient.SqlConnection(r.GetSetting("ICS Toolbox", "SQL Server", "WingInfo", "Data Source=sqlserver.example,1450;Initial Catalog=16_wingInfo;User Id=<user>;Password=<password>;"))
             DbConnection.Open()
 
             Using command As SqlClient.SqlCommand = New SqlClient.SqlCommand("Select Top 1 value From " & tableName & " WHERE incident=@incident AND incidentDate=@incidentDate AND docName=@docName", DbConnection)

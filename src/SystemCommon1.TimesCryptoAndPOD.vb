@@ -364,7 +364,7 @@ Partial Module SystemCommon1
         'generates the insert commands for the microsoft access tables for periodic update of ICS table data
         Dim cn As SqlConnection = New SqlConnection()
         Dim cn2 As New OleDbConnection
-        cn.ConnectionString = "Data Source=sqlhost.example,1450;Initial Catalog=infoDB;User Id=sql_user;Password=PASSWORD_PLACEHOLDER;"
+        cn.ConnectionString = r.GetSetting("ICS Toolbox", "SQL Server", "InfoDB", "Data Source=sqlhost.example,1450;Initial Catalog=infoDB;User Id=sql_user;Password=PASSWORD_PLACEHOLDER;")
         cn2.ConnectionString = connectionString
         NewDBpath = cn2.ConnectionString
         Dim da As SqlDataAdapter = New SqlDataAdapter(sql1, cn)

@@ -749,7 +749,7 @@ Partial Class TargetRequest
         '
         'SqlConnection1
         '
-        Me.SqlConnection1.ConnectionString = "Data Source=db.example,1450;Initial Catalog=16_wingInfo;User Id=<DB_USER>;Password=<DB_PASSWORD>;"
+        Me.SqlConnection1.ConnectionString = r.GetSetting("ICS Toolbox", "SQL Server", "WingInfo", "Data Source=db.example,1450;Initial Catalog=16_wingInfo;User Id=<DB_USER>;Password=<DB_PASSWORD>;")
         Me.SqlConnection1.FireInfoMessageEventOnUserErrors = False
         '
         'SqlDataAdapter1
