@@ -70,7 +70,6 @@ Partial Public Class CAPF122
             B915.Text = ""
             B915A.Text = ""
             B915B.Text = ""
-            G1.Text = ""
         Else
             clear122()
         End If
@@ -538,7 +537,8 @@ Partial Public Class CAPF122
                             line = line & Environment.NewLine
                     End Select
                 Next
-                G1.Text = G1.Text & line
+                ' Leads already listed, as an earlier refresh left them, are not added again.
+                If InStr(G1.Text, line) = 0 Then G1.Text = G1.Text & line
             End If
             If G1.Text <> "" Then
                 cmdText = cmdText & ", g1='" & fixTic(G1.Text) & "'"

@@ -60,9 +60,12 @@ Public Class CAPF122Tests
         SQLexecute("INSERT INTO ICS211 (fid, capid, name, incident, incidentDate, wing, wmirsWing) VALUES ('r1', 1, 'Roe, Ann', '" & incident_Numbers(0) & "', '" & MYSQLdate(Today) & "', 'NV', NULL), ('r2', 2, 'Poe, Bo', '" & incident_Numbers(0) & "', '" & MYSQLdate(Today) & "', 'NV', 'CA')")
         SQLexecute("INSERT INTO leads (fid, type, resolution, incident, incidentDate, closed) VALUES ('L7', 'Smoke', 'Campfire', '" & incident_Numbers(0) & "', '" & MYSQLdate(Today) & "', 1)")
         CallPrivate(f, "MenuItem2_Click")
+        Edit(f, "G1", f.G1.Text & "Ground team out")
         CallPrivate(f, "MenuItem2_Click")
-        ' The closed lead is listed once, however often the report is refreshed.
+        ' The closed lead is listed once, however often the report is refreshed, beside the
+        ' remarks typed there.
         Assert.Equal(2, Split(Column(f, "g1").ToString, "Lead L7 - Smoke").Length)
+        Assert.Contains("Ground team out", Column(f, "g1").ToString)
         Assert.Equal("1", f.B8.Text)
         Assert.Contains("|pers^1|/pers^", Column(f, "multiWing").ToString)
         f.WingSelector.Text = "CA"
