@@ -87,8 +87,8 @@ Public Class SituationTests
         Assert.True(console.FlagObject.Visible)
         console.FlagName.Text = "Water point"
         CallPrivate(console, "Button2_Click_1")
-        Assert.Equal(2L, SQLquery("SELECT COUNT(*) FROM SituationObjects WHERE objType='Pin' AND V00 IN ('Base camp', 'Water point') AND incidentName='" & myMissionName & "'").Tables(0).Rows(0)(0))
-        Assert.Equal("Search ring", SQLquery("SELECT V00 FROM SituationObjects WHERE fid='77'").Tables(0).Rows(0)(0))
+        Assert.Equal(2L, Scalar("SELECT COUNT(*) FROM SituationObjects WHERE objType='Pin' AND V00 IN ('Base camp', 'Water point') AND incidentName='" & myMissionName & "'"))
+        Assert.Equal("Search ring", Scalar("SELECT V00 FROM SituationObjects WHERE fid='77'"))
         console.Close()
     End Sub
 
