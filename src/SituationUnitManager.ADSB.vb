@@ -466,8 +466,8 @@ Partial Public Class SituationUnitManager
             cmdText = "SELECT * FROM SortieList WHERE " & fixIncidentNumbers("Incident") & " AND sortieNumber='" & ds.Tables(0).Rows(0)(0) & "'"
             Dim sortieList As DataSet = SQLquery(cmdText)
             If dataEOF(sortieList) = False Then
-                Dim sortieRecord As DataRow = sortieList.Tables(0).Rows(0)
-                comTail = sortieRecord("tailNo")
+                ' The first sortie's row only opens the pass; each sortie's own row is read below.
+                Dim sortieRecord As DataRow
 
                 Dim whereThey As String = ""
                 For Each bar As DataRow In ds.Tables(0).Rows
