@@ -353,7 +353,7 @@ Partial Public Class CAPF122
                         oldCol = dr("chart") & dr("Grid") & dr("sectionID")
                     End If
                     If Not checkNull(dr("pod")) Then
-                        podCalc = (podCalc ^ 2 + dr("pod") ^ 2) ^ 0.5
+                        podCalc = 100 - (100 - podCalc) * (100 - dr("pod")) / 100
                     End If
                 Next
                 ''''''''''''''''''''''''''''

@@ -431,7 +431,7 @@ Public Class ICS201
 
 
     Private Sub ResourceGrid_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles ResourceGrid.CellValidating
-        If lastValue <> e.FormattedValue Then
+        If ResourceGrid(e.ColumnIndex, e.RowIndex).FormattedValue <> e.FormattedValue Then
             Dim rowIndex As String = e.RowIndex
             If Len(rowIndex) < 2 Then
                 rowIndex = "0" & rowIndex

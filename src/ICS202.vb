@@ -60,6 +60,12 @@ Public Class ICS202
         F015.Text = ""
         F016.Text = ""
         F018.Text = ""
+        F009.Text = ""
+        F019.Text = ""
+        F020.Text = ""
+        F021.Text = ""
+        F022.Text = ""
+        F011.Checked = False
         F012.Checked = False
         F024.Checked = False
         F027.Checked = False
@@ -70,6 +76,10 @@ Public Class ICS202
         F028.Checked = False
         F031.Checked = False
         F034.Checked = False
+        F026.Checked = False
+        F029.Checked = False
+        F032.Checked = False
+        F023.Checked = False
         ICApproval.Checked = False
 
     End Sub

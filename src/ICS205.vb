@@ -324,7 +324,7 @@ Public Class ICS205
             If Specialinstructions.Text <> "" Then command3 = command3 & ", specialinstructions='" & fixTic(Specialinstructions.Text) & "'" Else command3 = command3 & ", specialinstructions=NULL"
             SQLexecute("UPDATE ICS205 SET " & command3 & " WHERE fid='" & id.Text & "'")
         Else
-            TimePrepared.Text = Format(Now.ToUniversalTime, "HH:mm MM/dd/yyyy")
+            TimePrepared.Text = Format(Now, "HH:mm MM/dd/yyyy")
 
             command1 = "Incident"
             command2 = "'" & fixTic(myMissionName) & "'"

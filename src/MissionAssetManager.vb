@@ -77,8 +77,8 @@ Public Class MissionAssetManager
                 If Len(AssetHomeBase.Text) = 4 And Mid(AssetHomeBase.Text, 1, 1) = "K" Then AssetHomeBase.Text = Mid(AssetHomeBase.Text, 2, 3)
 
                 Dim rsBase As DataSet = SQLquery("Select * FROM PUBARPTS WHERE ident='" & fixTic(AssetHomeBase.Text) & "'")
-                Dim pubLat As Double = 0.0
-                Dim pubLon As Double = 0.0
+                Dim pubLat As Double = Val(latitude.Text)
+                Dim pubLon As Double = Val(longitude.Text)
                 If Not dataEOF(rsBase) Then
                     With rsBase.Tables(0).Rows(0)
                         pubLat = .Item("latitude")
@@ -136,8 +136,8 @@ Public Class MissionAssetManager
         End If
 
         Dim rsUpdateBase As DataSet = SQLquery("SELECT * FROM PUBARPTS WHERE ident='" & fixTic(AssetHomeBase.Text) & "'")
-        Dim updateLat As Double = 0.0
-        Dim updateLon As Double = 0.0
+        Dim updateLat As Double = Val(latitude.Text)
+        Dim updateLon As Double = Val(longitude.Text)
         If Not dataEOF(rsUpdateBase) Then
             With rsUpdateBase.Tables(0).Rows(0)
                 updateLat = .Item("latitude")

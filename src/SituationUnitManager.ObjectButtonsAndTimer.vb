@@ -163,6 +163,8 @@ Partial Public Class SituationUnitManager
         rs = SQLquery("SELECT id FROM SituationObjects WHERE incidentName='" & fixTic(myMissionName) & "' AND v00='" & fixTic(RouteName.Text) & "' AND objType='Route'")
         If Not dataEOF(rs) Then ' IF WE ALREADY HAVE IT IN DA SHOP, WE WANT TO UPDATE IT!
             sqlUpdate = "V04='" & fixTic(RouteStartLatMin.Text) & "'"
+            sqlUpdate = sqlUpdate & ", V03='" & fixTic(RouteStartLatDeg.Text) & "'"
+            sqlUpdate = sqlUpdate & ", V02='" & fixTic(RouteStatus.Text) & "'"
             sqlUpdate = sqlUpdate & ", V05='" & fixTic(RouteStartLongDeg.Text) & "'"
             sqlUpdate = sqlUpdate & ", V06='" & fixTic(RouteStartLongMin.Text) & "'"
             sqlUpdate = sqlUpdate & ", V07='" & fixTic(RouteEndLatDeg.Text) & "'"
@@ -302,9 +304,8 @@ Partial Public Class SituationUnitManager
                 sql = "INSERT INTO SituationObjects (" & sqlFields & ") VALUES (" & sqlValues & ")"
             End If
             SQLexecute(sql)
-            ' Int on text that is not a number raises an exception. The Grid table is touched only
-            ' when POD is above zero.
-            If Int(GridPOD.Text) > 0 Then
+            ' The Grid table is touched only when POD is a number above zero.
+            If IsNumeric(GridPOD.Text) AndAlso Int(GridPOD.Text) > 0 Then
                 ' If the dump site has previously been dumped (pod>0) then we should note that in the GRID table.
                 sqlFields = "incident"
                 sqlValues = "'" & fixTic(myMissionName) & "'"

@@ -465,12 +465,12 @@ Partial Public Class SituationUnitManager
             Dim latitudeString As String = 0
 
             ' Degrees alone are accepted when minutes are blank or not numeric. With minutes,
-            ' whole degrees are kept and the minutes added as a fraction, so 39 and 30.6 give
-            ' 39.51.
+            ' whole degrees are kept and the minutes added as a fraction away from zero, so 39 and
+            ' 30.6 give 39.51, and -39 and 30.6 give -39.51.
             If IsNumeric(AssetLocationTool.LatDegrees.Text) And Not IsNumeric(AssetLocationTool.LatMinutes.Text) Then
                 latitudeString = AssetLocationTool.LatDegrees.Text
             ElseIf IsNumeric(AssetLocationTool.LatDegrees.Text) And IsNumeric(AssetLocationTool.LatMinutes.Text) Then
-                latitudeString = (CDbl(Int(AssetLocationTool.LatDegrees.Text)) + CDbl(AssetLocationTool.LatMinutes.Text) / 60).ToString
+                latitudeString = (CDbl(Int(AssetLocationTool.LatDegrees.Text)) + If(CDbl(AssetLocationTool.LatDegrees.Text) < 0, -1, 1) * CDbl(AssetLocationTool.LatMinutes.Text) / 60).ToString
             Else
                 MsgBox("You did not enter a valid Latitude!")
                 Exit Sub
@@ -480,7 +480,7 @@ Partial Public Class SituationUnitManager
             If IsNumeric(AssetLocationTool.LongDegrees.Text) And Not IsNumeric(AssetLocationTool.LongMinutes.Text) Then
                 longitudeString = AssetLocationTool.LongDegrees.Text
             ElseIf IsNumeric(AssetLocationTool.LongDegrees.Text) And IsNumeric(AssetLocationTool.LongMinutes.Text) Then
-                longitudeString = (CDbl(Int(AssetLocationTool.LongDegrees.Text)) + CDbl(AssetLocationTool.LongMinutes.Text) / 60).ToString
+                longitudeString = (CDbl(Int(AssetLocationTool.LongDegrees.Text)) + If(CDbl(AssetLocationTool.LongDegrees.Text) < 0, -1, 1) * CDbl(AssetLocationTool.LongMinutes.Text) / 60).ToString
             Else
                 MsgBox("You did not enter a valid Longitude!")
                 Exit Sub
@@ -556,7 +556,7 @@ Partial Public Class SituationUnitManager
                               & ", tasking='" & "Sortie: " & SqlText(sortieNumber) _
                               & "',  modified='" & Now().ToFileTimeUtc.ToString _
                               & "', V05=" & degree2degMin(AcLat, False) & ",  V06=" & degree2degMin(AcLat, True) _
-                              & ",  V07=" & degree2degMin(-AcLong, False) & ",  V08=" & degree2degMin(AcLong, True) _
+                              & ",  V07=" & degree2degMin(AcLong, False) & ",  V08=" & degree2degMin(AcLong, True) _
                               & " WHERE `group`='Situation' AND V00='" & incidentNumber & "'")
 
                 Else

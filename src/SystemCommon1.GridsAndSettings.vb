@@ -297,7 +297,7 @@ Partial Module SystemCommon1
         Dim varChange As Integer
         Dim MySystemFields As String
         Dim fieldName As String, Value As String, dataType As String
-        Dim sortFieldName As String = "ID"
+        Dim sortFieldName As String = "fid"
         Dim edt As String = Format(Now(), "yyMMddHHmmss")
         Dim form As String = ""
         Dim newFID As Integer

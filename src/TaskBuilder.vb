@@ -165,6 +165,7 @@ Public Class TaskBuilder
         Grid.Enabled = False
         sortieType.Enabled = False
         earlyDate = DateAdd(DateInterval.Month, 1, Now)
+        dueList.Clear()
         PrintToolStripMenuItem.Visible = False
     End Sub
     Public Sub fillCustomers()
@@ -369,7 +370,7 @@ Public Class TaskBuilder
             End Try
 
             Try
-                dueList.Add("due", r("desired"))
+                dueList("due") = r("desired")
             Catch ex As Exception
 
             End Try
@@ -472,7 +473,7 @@ Public Class TaskBuilder
         Else
             'add new Task Request
             Dim taskCount As Integer = 1
-            strSQL = "SELECT count(id) AS tcnt FROM TaskRequests Where incident='" & fixTic(MissionNumber.Text) & "'"
+            strSQL = "SELECT IFNULL(MAX(taskno), 0) AS tcnt FROM TaskRequests Where incident='" & fixTic(MissionNumber.Text) & "'"
             rsTemp = SQLquery(strSQL)
             If Not dataEOF(rsTemp) Then
                 taskCount = rsTemp.Tables(0).Rows(0).Item(0)
@@ -691,7 +692,7 @@ Public Class TaskBuilder
                     End If
                 Next
                 Try
-                    dueList.Add("due", r("desired"))
+                    dueList("due") = r("desired")
                 Catch ex As Exception
 
                 End Try
@@ -1031,7 +1032,7 @@ Public Class TaskBuilder
                             strSQL = "SELECT desired FROM Targets WHERE incident='" & fixTic(MissionNumber.Text) & "' AND targetName='" & fixTic(r("v00")) & "'"
                             Dim desiredRow As DataRow = SQLquery(strSQL).Tables(0).Rows(0)
                             Try
-                                dueList.Add("due", desiredRow("desired"))
+                                dueList("due") = desiredRow("desired")
                             Catch ex As Exception
                             End Try
 
@@ -1126,7 +1127,7 @@ Public Class TaskBuilder
                             Dim desiredSet As DataSet = SQLquery(strSQL)
                             Try
                                 Dim desiredRow As DataRow = desiredSet.Tables(0).Rows(0)
-                                dueList.Add("due", desiredRow("desired"))
+                                dueList("due") = desiredRow("desired")
                             Catch ex As Exception
                             End Try
 
@@ -1256,7 +1257,7 @@ Public Class TaskBuilder
 
                 Try
                     r = rsTemp.Tables(0).Rows(0)
-                    dueList.Add("due", r("desired"))
+                    dueList("due") = r("desired")
                 Catch ex As Exception
                 End Try
 

@@ -214,7 +214,7 @@ Public Class TaskingBuilder
             Dim q As String = "'" & fixTic(MissionNumber.Text) & "'"
             Dim incident_TNum As Integer = 1
 
-            temp = SQLquery("SELECT count(id) AS tcnt FROM TaskRequests Where incident='" & fixTic(MissionNumber.Text) & "'")
+            temp = SQLquery("SELECT IFNULL(MAX(taskno), 0) AS tcnt FROM TaskRequests Where incident='" & fixTic(MissionNumber.Text) & "'")
 
             If dataEOF(temp) = False Then 'should never be eof
                 incident_TNum = temp.Tables(0).Rows(0)(0)

@@ -189,6 +189,12 @@ Public Class AssetsTests
         f.AssetModel.Text = "C182"
         CallPrivate(f, "AddAsset_Click")
         Assert.Equal("C182", Scalar("SELECT model FROM Assets WHERE assetID='" & tail & "'"))
+        ' A home base that is not in the airport table keeps the coordinates typed for it.
+        row = f.Grid.Rows.Cast(Of DataGridViewRow).Single(Function(g) CStr(g.Cells(0).Value) = tail)
+        CallPrivate(f, "Grid_CellClick", f.Grid, New DataGridViewCellEventArgs(0, row.Index))
+        f.AssetHomeBase.Text = "Ranch strip" : f.latitude.Text = "40.25" : f.longitude.Text = "118.5"
+        CallPrivate(f, "AddAsset_Click")
+        Assert.Equal("40.25 118.5", Scalar("SELECT CONCAT(latitude, ' ', longitude) FROM Assets WHERE assetID='" & tail & "'"))
 
         row = f.Grid.Rows.Cast(Of DataGridViewRow).Single(Function(g) CStr(g.Cells(0).Value) = tail)
         CallPrivate(f, "Grid_CellClick", f.Grid, New DataGridViewCellEventArgs(0, row.Index))

@@ -59,7 +59,12 @@ Public Class CAPF122Tests
         Dim f = Open122(DialogResult.Yes)
         SQLexecute("INSERT INTO ICS211 (fid, capid, name, incident, incidentDate, wing, wmirsWing) VALUES ('r1', 1, 'Roe, Ann', '" & incident_Numbers(0) & "', '" & MYSQLdate(Today) & "', 'NV', NULL), ('r2', 2, 'Poe, Bo', '" & incident_Numbers(0) & "', '" & MYSQLdate(Today) & "', 'NV', 'CA')")
         SQLexecute("INSERT INTO leads (fid, type, resolution, incident, incidentDate, closed) VALUES ('L7', 'Smoke', 'Campfire', '" & incident_Numbers(0) & "', '" & MYSQLdate(Today) & "', 1)")
+        ' A section searched twice at 80: each search misses a fifth, so 96 is found in all.
+        For Each fid In {"71", "72"}
+            SQLexecute("INSERT INTO Grid (fid, chart, Grid, sectionID, pod, incident, incidentDate) VALUES ('" & fid & "', 'SEA', '012', 'A', 80, '" & incident_Numbers(0) & "', '" & MYSQLdate(Today) & "')")
+        Next
         CallPrivate(f, "MenuItem2_Click")
+        Assert.Equal("96", f.B901B.Text)
         Edit(f, "G1", f.G1.Text & "Ground team out")
         CallPrivate(f, "MenuItem2_Click")
         ' The closed lead is listed once, however often the report is refreshed, beside the

@@ -47,7 +47,15 @@ Public Class ICSFormsTests
             f.GeoAreaRow1.Text = "NORTH"
             f.AssignmentRow1.Text = "ALL"
             f.frequency2.Text = "155.175"
-            CallPrivate(f, "ICS205Enter_Click")
+            ' Saved on a machine east of Greenwich, the time prepared is still stored as UTC.
+            Dim zone As String = Environment.GetEnvironmentVariable("TZ")
+            Environment.SetEnvironmentVariable("TZ", "Asia/Tokyo") : TimeZoneInfo.ClearCachedData()
+            Try
+                CallPrivate(f, "ICS205Enter_Click")
+            Finally
+                Environment.SetEnvironmentVariable("TZ", zone) : TimeZoneInfo.ClearCachedData()
+            End Try
+            Assert.InRange((CDate(Scalar("SELECT timePrepared FROM ICS205 WHERE incident='" & mission & "'")) - Date.UtcNow).TotalMinutes, -2, 2)
             Assert.Contains(w.Messages, Function(m) m.Contains("The ICS 205 has been updated"))
             Assert.Equal("NORTH", Scalar("SELECT GeoAreaRow FROM ICS205detail WHERE incident='" & mission & "' AND FunctionRow='COMMAND'"))
             Dim pdf As String = BuildTargetPDFfolder("2026-12-14 06:00:00") & "\ICS205-TEST ICP.pdf"
@@ -91,6 +99,14 @@ Public Class ICSFormsTests
             CallPrivate(f, "Situation_LostFocus", f.Situation, EventArgs.Empty)
             f.ICname.Text = "SMITH"
             CallPrivate(f, "fields_lostfocus", f.ICname, EventArgs.Empty)
+            ' A resource cell is stored when it is left, and removed when it is left cleared.
+            For Each cell In {"ENGINE 3", ""}
+                f.ResourceGrid.CurrentCell = f.ResourceGrid(1, 0)
+                f.ResourceGrid.BeginEdit(True)
+                f.ResourceGrid.EditingControl.Text = cell
+                f.ResourceGrid.CurrentCell = f.ResourceGrid(2, 0)
+                Assert.Equal(If(cell = "", Nothing, cell), Scalar("SELECT value1 FROM ICS201 WHERE incident='" & mission & "' AND type='RESC_L00C1'"))
+            Next
         End Using
         Assert.Equal("TEST ICP", Scalar("SELECT facility FROM ICS201 WHERE incident='" & mission & "' AND type='IC'"))
         Using f As New ICS201
@@ -199,6 +215,8 @@ Public Class ICSFormsTests
             f.ICS202Objective.Text = "LOCATE THE AIRCRAFT"
             f.ICApproval.Checked = True
             Assert.Equal(user_name, f.F016.Text)
+            f.F026.Checked = True
+            f.F019.Text = "ICE ON THE RIDGE"
             CallPrivate(f, "ICS202Enter_Click")
         End Using
         Using f = NewICS202()
@@ -206,7 +224,11 @@ Public Class ICSFormsTests
             Opening(Sub() CallPrivate(f, "MenuItem4_Click"))
             Dim pdf As String = BuildTargetPDFfolder("12/14/26 06:00") & "\ICS202.pdf"
             Assert.Equal("LOCATE THE AIRCRAFT", PdfField(pdf, "F006"))
+            Assert.True(f.F026.Checked)
             CallPrivate(f, "MenuItem2_Click")
+            ' Nothing of the deleted 202 stays to be saved into the next one.
+            Assert.False(f.F026.Checked)
+            Assert.Equal("", f.F019.Text)
         End Using
         Assert.Null(Scalar("SELECT fid FROM ICS202 WHERE incident='" & mission & "'"))
     End Sub

@@ -27,6 +27,9 @@ Public Class SituationTests
         console.RouteStartLatDeg.Text = "39" : console.RouteStartLatMin.Text = "30" : console.RouteStartLongDeg.Text = "119" : console.RouteStartLongMin.Text = "45"
         console.RouteEndLatDeg.Text = "39" : console.RouteEndLatMin.Text = "45" : console.RouteEndLongDeg.Text = "119" : console.RouteEndLongMin.Text = "15"
         CallPrivate(console, "Button6_Click")
+        console.RouteStatus.Text = "Active" : console.RouteStartLatDeg.Text = "38"
+        CallPrivate(console, "Button6_Click")
+        Assert.Equal("Active 38", Scalar("SELECT CONCAT(V02, ' ', V03) FROM SituationObjects WHERE objType='Route' AND V00='Valley' AND incidentName='" & myMissionName & "'"))
         console.showSituation.Checked = True
         CallPrivate(console, "fillGrid")
         Assert.Contains("Valley", console.grid.Rows.Cast(Of DataGridViewRow).Select(Function(g) CStr(g.Cells(1).Value)))
@@ -67,6 +70,10 @@ Public Class SituationTests
         End Using
         Dim rows = SQLquery("SELECT sectionID, pod FROM Grid WHERE incident='" & myMissionName & "' ORDER BY sectionID").Tables(0).Rows
         Assert.Equal({"A40", "B60"}, rows.Cast(Of DataRow).Select(Function(g) g(0) & g(1)))
+        ' A grid not yet searched, with no POD, is stored for each of its sections.
+        console.GridNumber.Text = "11" : console.GridSubs.SelectedIndex = 0 : console.GridStatus.Text = "Queued" : console.GridPOD.Text = ""
+        CallPrivate(console, "Button7_Click")
+        Assert.Equal(4L, Scalar("SELECT COUNT(*) FROM SituationObjects WHERE V00='SLC' AND V01='11' AND incidentName='" & myMissionName & "'"))
         pod.Close()
         console.Close()
     End Sub
@@ -100,7 +107,7 @@ Public Class SituationTests
         SQLexecute("INSERT INTO sortieList (tailNo, sortieNumber, incident, status, estDeparture) VALUES ('N9876C', 'S1', '" & incident_Numbers(0) & "', 'Active', '" & MYSQLdate(Now) & "')")
         Dim report = Sub(lat As String, day As String) AnswerDialog(Of AssetLocationTool)(Sub(t)
                                                                                  t.AssetID.Text = "CAP 4521" : t.WMIRSsortie.Text = "S1" : t.eventDate.Text = day : t.EventTime.Text = "10:30"
-                                                                                 t.LatDegrees.Text = lat : t.LatMinutes.Text = "30" : t.LongDegrees.Text = "111" : t.LongMinutes.Text = "15"
+                                                                                 t.LatDegrees.Text = lat : t.LatMinutes.Text = "30" : t.LongDegrees.Text = "-111" : t.LongMinutes.Text = "15"
                                                                              End Sub, Sub() CallPrivate(console, "Button5_Click"))
         Try
             Using w As New DialogWatcher()
@@ -109,6 +116,7 @@ Public Class SituationTests
                 report("north", "12/14/2026")
                 Assert.Contains("You did not enter a valid Latitude!", w.Messages.Last)
                 report("40", "12/14/2026")
+                report("41", "12/14/2026") ' the aircraft's object is moved
             End Using
             ' The console lists the sortie's aircraft, and no blank row for the aircraft it placed.
             CallPrivate(console, "fillGrid")
@@ -117,8 +125,9 @@ Public Class SituationTests
         Finally
             SQLexecute("DELETE FROM sortieList WHERE tailNo='N9876C' AND sortieNumber='S1'")
         End Try
-        Dim row = SQLquery("SELECT V00, V05, V06 FROM SituationObjects WHERE '" & myMissionName & "' IN (incident, incidentName) AND `group`='Situation'").Tables(0).Rows(0)
-        Assert.Equal("N9876C 40 30", row(0) & " " & row(1) & " " & row(2))
+        ' West longitudes are stored as positive degrees and minutes, when placed and when moved.
+        Dim row = SQLquery("SELECT V00, V05, V06, V07, V08 FROM SituationObjects WHERE '" & myMissionName & "' IN (incident, incidentName) AND `group`='Situation'").Tables(0).Rows(0)
+        Assert.Equal("N9876C 41 30 111 15", String.Join(" ", row.ItemArray))
         Assert.False(dataEOF(SQLquery("SELECT id FROM LocalCommLog WHERE callSign='CAP 4521' AND sortieNumber='S1'")))
         console.Close()
     End Sub

@@ -62,6 +62,9 @@ Public Class TaskBuilderTests
     <Fact>
     Public Sub ATaskRequestIsBuiltFromItsTargetsAndItsPdfMerged()
         Dim f = OpenBuilder()
+        SQLexecute("UPDATE Targets SET desired='2026-12-19 09:00:00' WHERE incident='" & incident & "' AND targetName='School'")
+        ' The incident's task 1 was deleted; task 2 remains.
+        SQLexecute("INSERT INTO TaskRequests (incident, shortName, taskNo) VALUES ('" & incident & "', 'KEPT RUN', 2)")
         myDocumentFolder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath, incident)).FullName
         f.Agency.Text = "Red Cross"
         f.shortName.Text = "New ..."
@@ -70,6 +73,7 @@ Public Class TaskBuilderTests
         CallPrivate(f, "newShortName_LostFocus")
         f.targetList.SelectedIndex = 0
         f.targetList.SelectedIndex = 0
+        Assert.Equal("19DEC20260900", f.dueDTG.Text) ' the earlier of the two targets' due times
         Assert.Equal("Purple", Scalar("SELECT v02 FROM SituationObjects WHERE incident='" & UCase(incident) & "' AND v00='School'"))
         CallPrivate(f, "Grid_CellMouseUp", f.Grid, New DataGridViewCellMouseEventArgs(0, 1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
         Assert.Equal("Queued", Scalar("SELECT v02 FROM SituationObjects WHERE incident='" & UCase(incident) & "' AND v00='School'"))
@@ -83,6 +87,7 @@ Public Class TaskBuilderTests
             f.Button1.PerformClick()
         End Using
         Dim taskNo = Scalar("SELECT taskNo FROM TaskRequests WHERE incident='" & UCase(incident) & "' AND shortName='LEVEE RUN' AND dueDTG='20DEC20261300' AND agency='Red Cross'")
+        Assert.Equal(3, taskNo)
         Assert.Equal("Levee", Scalar("SELECT targetName FROM TaskRequestNames WHERE taskNo=" & taskNo & " AND incident='" & UCase(incident) & "'"))
         Assert.Equal("Scheduled", Scalar("SELECT v02 FROM SituationObjects WHERE incident='" & UCase(incident) & "' AND v00='Levee'"))
         Dim form As New PdfReader(BuildTargetPDFfolder("common") & "\Task Request Form.pdf")
@@ -149,6 +154,7 @@ Public Class TaskBuilderTests
     <Fact>
     Public Sub TheBasicTaskingBuilderSavesAndPrintsARequest()
         SQLexecute("INSERT INTO ICS202 (incident, incidentDate, objectives) VALUES ('" & NewMission(incident) & "', '" & MYSQLdate(Incident_Date) & "', 'Photograph the bridges')")
+        SQLexecute("INSERT INTO TaskRequests (incident, shortName, taskNo) VALUES ('" & incident & "', 'KEPT RUN', 2)")
         Dim f As New TaskingBuilder
         f.Show()
         Assert.Equal("Photograph the bridges", f.ICS202Objectives.Text)
@@ -169,6 +175,7 @@ Public Class TaskBuilderTests
             f.btnEnterUpdate.PerformClick()
         End Using
         Assert.Equal("20Dec20261300", Scalar("SELECT safetyDTG FROM TaskRequests WHERE dueDTG='20Dec20261300' AND incident='" & incident & "' AND shortName='BRIDGE RUN' AND reqType='Basic' AND agency='COUNTY EM'"))
+        Assert.Equal(3, Scalar("SELECT taskNo FROM TaskRequests WHERE incident='" & incident & "' AND shortName='BRIDGE RUN'"))
         Try
             f.PrintToolStripMenuItem.PerformClick()
         Catch ex As ComponentModel.Win32Exception ' Mono here opens no document
