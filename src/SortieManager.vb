@@ -222,7 +222,9 @@ Public Class SortieManager
         Dim ds = SQLquery("SELECT sortie, opPeriod, etd FROM sorties WHERE wing='" & WingID & "' AND mission='" & incident_Numbers(0) & "' AND opPeriod='" & CDate(sortie_Period.Text) & "' ORDER BY sortie")
         If dataEOF(ds) = False Then
             For Each r As DataRow In ds.Tables(0).Rows
-                Dim thisDate = CDate(Format(CDate(r.Item("opPeriod").ToString), "MM/dd/yyyy") & " " & Format(CDate(r.Item("etd")), "HH:mm"))
+                If IsDate(r.Item("etd").ToString) Then
+                    Dim thisDate = CDate(Format(CDate(r.Item("opPeriod").ToString), "MM/dd/yyyy") & " " & Format(CDate(r.Item("etd")), "HH:mm"))
+                End If
                 sortieList.Items.Add(r.Item("sortie"))
             Next
         End If
@@ -272,7 +274,7 @@ Public Class SortieManager
                     Dim theCategory As String = "Aircraft"
                     Dim theKind As String = "Aircrew"
                     Dim theType As String = "Pilot"
-                    Dim theETA As DateTime = CDate(Format(CDate(sortie_Period.Text), "MM/dd/yyyy ") & r.Item("etd").ToString)
+                    Dim theETA As DateTime = CDate(Format(CDate(sortie_Period.Text), "MM/dd/yyyy ") & Format(CDate(r.Item("etd")), "HH:mm"))
                     Dim theOrigin As String
                     theOrigin = r.Item("departure").ToString
                     Dim theArrival As DateTime
@@ -312,7 +314,7 @@ Public Class SortieManager
                         Dim theCategory As String = "Aircraft"
                         Dim theKind As String = "Aircrew"
                         Dim theType As String = "Aircrew"
-                        Dim theETA As DateTime = CDate(Format(CDate(sortie_Period.Text), "MM/dd/yyyy ") & r.Item("etd").ToString)
+                        Dim theETA As DateTime = CDate(Format(CDate(sortie_Period.Text), "MM/dd/yyyy ") & Format(CDate(r.Item("etd")), "HH:mm"))
                         Dim theOrigin As String
                         theOrigin = r.Item("departure").ToString
                         Dim theArrival As DateTime

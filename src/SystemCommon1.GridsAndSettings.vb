@@ -310,7 +310,7 @@ Partial Module SystemCommon1
         Dim tempDate As Date = row.Item("incidentDate")
         form = row.Item("task") : Dim origin As String = row.Item("destination")
 
-        SQL = "UPDATE CAPF104 set ata='" & ata & "', destination='" & fixTic(airport) & "' WHERE fid='" & fixTic(fid) & "'"
+        SQL = "UPDATE CAPF104 set ata='" & MYSQLdate(ata) & "', destination='" & fixTic(airport) & "' WHERE fid='" & fixTic(fid) & "'"
         SQLexecute(SQL)
 
         SQL = "INSERT INTO CAPF104 (fid, incident, incidentDate, sortie, status, wing, wingPay) VALUES ('" & Now.ToFileTimeUtc.ToString & "', '" & fixTic(incident_Numbers(0)) & "', '" & MYSQLdate(tempDate) & "', 0, '" & fixTic(Trim(System.Environment.MachineName)) & "', '" & fixTic(Trim(WingID)) & "',-1)"

@@ -161,7 +161,6 @@ Partial Module SystemCommon1
 
         For Each oneRec In ds.Tables(0).Rows
 
-            If oneRec("vehType").ToString = "Ground Team" Then iconType = "hiker.png"
             fid = Now.ToFileTimeUtc.ToString
 
             ' write a location reference for "staging area"
@@ -226,7 +225,7 @@ Partial Module SystemCommon1
             readSPOT(oneRec("number").ToString & " - " & oneRec("asset").ToString)
 
             ' check SPOT data
-            ds2 = SQLquery("SELECT latitude, longitude, eventTimeStamp FROM APRS WHERE id='" & fixTic(oneRec("asset").ToString) & "'")
+            ds2 = SQLquery("SELECT latitude, longitude, eventTimeStamp FROM APRS WHERE id='" & fixTic(oneRec("asset").ToString) & "' ORDER BY eventTimeStamp DESC")
             If Not dataEOF(ds2) Then
                 ' get data from SPOT website
                 twoRec = ds2.Tables(0).Rows(0)
@@ -235,7 +234,7 @@ Partial Module SystemCommon1
                 ' update if SPOT is newer
                 If CDate(twoRec("eventTimeStamp")) > CDate(VehTable(vehCount).lastTime) Then
                     VehTable(vehCount).latitude = twoRec("latitude")
-                    VehTable(vehCount).longitude = twoRec("longitude")
+                    VehTable(vehCount).longitude = -twoRec("longitude") ' the tracker counts west negative, the table west positive
                     VehTable(vehCount).lastTime = CDate(twoRec("eventTimeStamp")).ToString
                     VehTable(vehCount).status = "Active"
                 End If
@@ -280,6 +279,7 @@ Partial Module SystemCommon1
             End Try
 
             ' now replace content
+            iconType = If(VehTable(x).type = "Ground Team", "hiker.png", "truck.png")
             KMLworkspace = KMLworkspace.Replace("truck.png", iconType)
             KMLworkspace = KMLworkspace.Replace("V00", tailCallsign)
             KMLworkspace = KMLworkspace.Replace("V03", "ffffffff")
@@ -300,6 +300,8 @@ Partial Module SystemCommon1
                 End While
 
                 showMap = True
+                Directory.CreateDirectory(DropBoxPath)
+                File.WriteAllText(DropBoxPath & "\Vehicle - " & VehTable(x).tail & ".kml", KMLworkspace)
 
                 Dim q1 As String = "V03='" & color & "'"
                 q1 &= ", V04='" & fixTic(desciption) & "'"

@@ -352,7 +352,7 @@ Public Class TaskingBuilder
 
         itextFieldNames.Add("1 INCIDENT NO", incident_Number)
         itextFieldNames.Add("2 REQST DTG", Format(CDate(RequestDTG.Text), "ddMMMyyyyHHmm"))
-        itextFieldNames.Add("3 DUE DTG", Format(CDate(durDTG.Text), "ddMMMyyyyHHmm"))
+        itextFieldNames.Add("3 DUE DTG", If(IsDate(durDTG.Text), Format(CDate(durDTG.Text), "ddMMMyyyyHHmm"), ""))
         itextFieldNames.Add("4 Task No", taskNo.Text)
         itextFieldNames.Add("5 Short Name", RequestNames.Text)
         itextFieldNames.Add("6 Agency", AgencyName.Text)

@@ -131,6 +131,7 @@ Public Class demoSortieListManager
         ' selRow must be set before clearForm, which leaves the panel disabled until the next
         ' line.
         Dim r As Integer = e.RowIndex
+        If r < 0 Then Exit Sub
         selRow = r
         clearForm()
         Panel2.Enabled = True

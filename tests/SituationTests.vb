@@ -156,6 +156,7 @@ Public Class SituationTests
         Dim ops As New demoSortieListManager
         ops.Show()
         Dim row = ops.Grid.Rows.Cast(Of DataGridViewRow).First(Function(g) Convert.ToString(g.Cells(1).Value) = "S7").Index
+        CallPrivate(ops, "Grid_CellClick", ops.Grid, New DataGridViewCellEventArgs(0, -1)) ' the column header
         CallPrivate(ops, "Grid_CellClick", ops.Grid, New DataGridViewCellEventArgs(0, row))
         ops.Tail.Text = "N2"
         ops.ETD.Text = "11:00 12/14/2026"
@@ -220,13 +221,16 @@ Public Class SituationTests
     Public Sub VehiclesAreDrawnFromTheirTrackerWhenTheirStagingAreaIsUnknown()
         Dim console = OpenConsole()
         GoogleDelayTime = 0
-        For Each asset In {"GT-1", "GT-2", "GT-3"}
-            SQLexecute("INSERT INTO ICS218 (wing, incident, incidentDate, aircraft, asset, number, vehType, stagingArea) VALUES ('" & WingID & "', '" & incident_Number & "', '" & MYSQLdate(Incident_Date) & "', 0, '" & asset & "', '1', 'Ground Team', 'NOWHERE')")
+        For Each asset In {"GT-1", "GT-2", "GT-3", "TRK-1"}
+            SQLexecute("INSERT INTO ICS218 (wing, incident, incidentDate, aircraft, asset, number, vehType, stagingArea) VALUES ('" & WingID & "', '" & incident_Number & "', '" & MYSQLdate(Incident_Date) & "', 0, '" & asset & "', '1', '" & If(asset = "TRK-1", "Truck', 'FLG", "Ground Team', 'NOWHERE") & "')")
         Next
-        SQLexecute("INSERT INTO APRS (id, latitude, longitude, eventTimeStamp) VALUES ('GT-3', 39.5, 119.75, '" & MYSQLdate(Now) & "')")
+        ' Two tracker reports, longitudes west negative, the older one stored first.
+        SQLexecute("INSERT INTO APRS (id, latitude, longitude, eventTimeStamp) VALUES ('GT-3', 38.25, -118.5, '" & MYSQLdate(DateAdd(DateInterval.Hour, -2, Now)) & "'), ('GT-3', 39.5, -119.75, '" & MYSQLdate(Now) & "')")
         showVehicleLocation()
         Dim row = SQLquery("SELECT V05, V07 FROM SituationObjects WHERE V00='GT-3' AND incidentName='" & myMissionName & "'").Tables(0).Rows(0)
         Assert.Equal("39 119", row(0) & " " & row(1))
+        Assert.Contains("hiker.png", File.ReadAllText(DropBoxPath & "/Vehicle - GT-3.kml"))
+        Assert.Contains("truck.png", File.ReadAllText(DropBoxPath & "/Vehicle - TRK-1.kml"))
         console.Close()
     End Sub
 

@@ -209,7 +209,8 @@ Public Class TargetRequestTests
     Public Sub TheSortieBoardListsAndShowsSortiesChecksInTheCrewAndOpensTheTaskingOrder()
         NewMission(incident)
         Incident_Date = #12/15/2026 06:00:00 AM# : opPeriodHours = 12
-        SQLexecute("INSERT INTO sorties (wing, mission, opPeriod, sortie, etd, asset, pilotName, pilotID, crew, departure, status) VALUES ('" & WingID & "', '" & incident & "', '" & CStr(Incident_Date) & "', 'S-1', '08:30', 'N123CP', 'Smith, John A', '123456', 'Doe, Jane B (234567)', 'KCXP', 'Released')")
+        SQLexecute("INSERT INTO sorties (wing, mission, opPeriod, sortie, etd, asset, pilotName, pilotID, crew, departure, status) VALUES ('" & WingID & "', '" & incident & "', '" & CStr(Incident_Date) & "', 'S-1', '12/15/2026 08:30', 'N123CP', 'Smith, John A', '123456', 'Doe, Jane B (234567)', 'KCXP', 'Released')")
+        SQLexecute("INSERT INTO sorties (wing, mission, opPeriod, sortie) VALUES ('" & WingID & "', '" & incident & "', '" & CStr(Incident_Date) & "', 'S-2')") ' no ETD yet
         SQLexecute("INSERT INTO Assets (organization, assetCallSign, assetID) VALUES ('" & myOrganization & "', 'CAP" & incident & "', 'N" & incident & "')")
         Dim report As New AssetLocationTool
         report.AssetID.Text = "CAP" & incident
@@ -219,7 +220,7 @@ Public Class TargetRequestTests
         End Using
         Dim f As New SortieManager
         f.Show()
-        Assert.Equal({"S-1", "New..."}, f.sortieList.Items.Cast(Of String))
+        Assert.Equal({"S-1", "S-2", "New..."}, f.sortieList.Items.Cast(Of String))
         f.sortieList.SelectedIndex = 0
         Assert.Equal("Doe, Jane B (234567)", f.Crew.Text)
         Assert.Equal("Smith, John A", Scalar("SELECT name FROM ICS211 WHERE capid=123456 AND incident='" & incident & "' AND qualification LIKE 'Pilot%'"))

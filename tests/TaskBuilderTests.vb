@@ -170,6 +170,10 @@ Public Class TaskBuilderTests
         Using New FormAnswerer(AddressOf PickDate)
             f.btnEnterUpdate.PerformClick()
             f.btnEnterUpdate.PerformClick() ' the update, still without a due time
+            Try
+                f.PrintToolStripMenuItem.PerformClick()
+            Catch ex As ComponentModel.Win32Exception ' Mono here opens no document
+            End Try
             CallPrivate(f, "durDTG_Click")
             CallPrivate(f, "safetyTime_Click")
             f.btnEnterUpdate.PerformClick()
